@@ -1,0 +1,12 @@
+''' <summary>
+''' Values of the signed-in user and company, read from the settings by Principal.Main.
+''' </summary>
+Public Module NetVariables
+    Public Glb_Usuario As String = ""
+    Public Glb_Id_Usuario As String = ""
+    Public Glb_TipoPerfil As String = ""
+    Public Glb_PerfilUsuario As String = ""
+    Public Glb_Id_Empresa As String = ""
+    Public GLb_NombreEmpresa As String = ""
+    Public Glb_Periodo_proyeccionVentas As String = ""
+End Module

@@ -1,0 +1,33 @@
+Imports System.Configuration
+
+''' <summary>
+''' Start of the program: reads the signed-in user and company from the settings (sign-in itself is
+''' not part of this program), opens the connection and runs the main menu.
+''' </summary>
+Public Module Principal
+
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+        LeeConfiguracion()
+        Try
+            Conexiones.Glb_cnnServer()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error (Conexión)")
+            Return
+        End Try
+        Application.Run(New frmMenuPrincipal())
+    End Sub
+
+    Public Sub LeeConfiguracion()
+        Dim valores = ConfigurationManager.AppSettings
+        Glb_Usuario = valores("Usuario")
+        Glb_Id_Usuario = valores("IdUsuario")
+        Glb_TipoPerfil = valores("TipoPerfil")
+        Glb_PerfilUsuario = valores("PerfilUsuario")
+        Glb_Id_Empresa = valores("IdEmpresa")
+        GLb_NombreEmpresa = valores("NombreEmpresa")
+        Glb_Periodo_proyeccionVentas = valores("PeriodoProyeccionVentas")
+    End Sub
+
+End Module

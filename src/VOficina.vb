@@ -1,0 +1,32 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Permissions of the user's profile on the buttons of a screen.
+''' </summary>
+Public Module VOficina
+
+    ''' <summary>
+    ''' Hides each button given (new, modify, query, delete) whose action the signed-in user's profile
+    ''' lacks on the form. A slot may be Nothing.
+    ''' </summary>
+    Public Sub EvaluarAcciones(ByVal nombreForma As String, ByVal btnAlta As Button, ByVal btnCambio As Button, ByVal btnConsulta As Button, ByVal btnBaja As Button)
+        Dim Cm As New SqlCommand("AccionesPerfilForma", Conexiones.Glb_cnnServer())
+        Cm.CommandType = CommandType.StoredProcedure
+        Cm.Parameters.AddWithValue("@ParCadUsuario", NetVariables.Glb_Usuario)
+        Cm.Parameters.AddWithValue("@ParCadForma", nombreForma)
+        Dim ds As New DataSet
+        Dim da As New SqlDataAdapter(Cm)
+        da.Fill(ds)
+
+        Dim acciones As DataRow = Nothing
+        If ds.Tables(0).Rows.Count > 0 Then acciones = ds.Tables(0).Rows(0)
+        Dim botones() As Button = {btnAlta, btnCambio, btnConsulta, btnBaja}
+        Dim columnas() As String = {"alta", "cambio", "consulta", "baja"}
+        For i As Integer = 0 To botones.Length - 1
+            If botones(i) IsNot Nothing AndAlso (acciones Is Nothing OrElse Not CBool(acciones(columnas(i)))) Then
+                botones(i).Visible = False
+            End If
+        Next
+    End Sub
+
+End Module

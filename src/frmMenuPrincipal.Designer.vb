@@ -1,0 +1,54 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMenuPrincipal
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.flpMenu = New System.Windows.Forms.FlowLayoutPanel
+        Me.btnSalir = New System.Windows.Forms.Button
+        Me.flpMenu.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'flpMenu
+        '
+        Me.flpMenu.Controls.Add(Me.btnSalir)
+        Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
+        Me.flpMenu.Name = "flpMenu"
+        Me.flpMenu.Padding = New System.Windows.Forms.Padding(10)
+        '
+        'btnSalir
+        '
+        Me.btnSalir.Name = "btnSalir"
+        Me.btnSalir.Size = New System.Drawing.Size(260, 30)
+        Me.btnSalir.Text = "&Salir"
+        '
+        'frmMenuPrincipal
+        '
+        Me.ClientSize = New System.Drawing.Size(290, 420)
+        Me.Controls.Add(Me.flpMenu)
+        Me.Name = "frmMenuPrincipal"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "dorraRio - Menú principal"
+        Me.flpMenu.ResumeLayout(False)
+        Me.ResumeLayout(False)
+    End Sub
+
+    Friend WithEvents flpMenu As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnSalir As System.Windows.Forms.Button
+End Class
