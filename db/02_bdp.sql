@@ -224,4 +224,317 @@ BEGIN
   ORDER BY nombreCategoria, esSubcategoria, nombreSubcategoria;
 END$$
 
+-- ------------------------------------------------------------------ BDP records
+
+-- Combo lists: the value in the first column, the text in the second; "-01" is no selection.
+CREATE PROCEDURE BdpListaAnios()
+BEGIN
+  SELECT '-01' AS valor, '-- SELECCIONE --' AS texto
+  UNION ALL
+  SELECT CAST(a AS CHAR), CAST(a AS CHAR)
+  FROM (SELECT YEAR(NOW()) - 2 + n AS a FROM (SELECT 0 AS n UNION SELECT 1 UNION SELECT 2 UNION SELECT 3) x
+        UNION SELECT anio FROM Bdp) anios;
+END$$
+
+CREATE PROCEDURE BdpEstatus()
+BEGIN
+  SELECT '-01' AS valor, '-- TODOS --' AS texto UNION ALL SELECT 'ACT', 'ACTIVO' UNION ALL SELECT 'INA', 'INACTIVO';
+END$$
+
+CREATE PROCEDURE BdpCatalogoRegistrados()
+BEGIN
+  SELECT '-01' AS valor, '-- SELECCIONE --' AS texto
+  UNION ALL
+  SELECT * FROM (SELECT CAST(b.idBdp AS CHAR), CONCAT(b.anio, ' - ', t.descripcion, ' (', b.idBdp, ')', IF(b.activo, ' ACTIVO', ''))
+                 FROM Bdp b JOIN TiposBdp t ON t.idTipoBdp = b.idTipoBdp ORDER BY b.anio DESC, b.idBdp) r;
+END$$
+
+CREATE PROCEDURE BdpTipos()
+BEGIN
+  SELECT '-01' AS valor, '-- SELECCIONE --' AS texto UNION ALL SELECT idTipoBdp, descripcion FROM TiposBdp;
+END$$
+
+CREATE PROCEDURE BdpListaPorAnio(IN ParCadAnio VARCHAR(10), IN ParCadEstatus VARCHAR(10))
+BEGIN
+  SELECT b.idBdp, b.anio, b.monto, b.diasValidosPrev, b.idTipoBdp, b.usuario, b.activo, b.fum,
+         (SELECT COUNT(*) FROM Categorias c WHERE c.idBdp = b.idBdp) AS noCategorias,
+         (SELECT COUNT(*) FROM Periodos p WHERE p.idBdp = b.idBdp) AS noPeriodos
+  FROM Bdp b
+  WHERE b.anio = ParCadAnio
+    AND (ParCadEstatus = '-01' OR (ParCadEstatus = 'ACT' AND b.activo = 1) OR (ParCadEstatus = 'INA' AND b.activo = 0))
+  ORDER BY b.idBdp;
+END$$
+
+CREATE PROCEDURE BdpDetalle(IN ParCadIdBdp VARCHAR(20))
+BEGIN
+  SELECT anio, monto, diasValidosPrev, idTipoBdp FROM Bdp WHERE idBdp = ParCadIdBdp;
+END$$
+
+CREATE PROCEDURE BdpInsertaActualiza(IN ParCadIdBdp VARCHAR(20), IN ParCadAnio VARCHAR(10), IN ParCadMonto VARCHAR(30),
+  IN ParCadDiasValidosPrev VARCHAR(10), IN ParCadUsuario VARCHAR(50), IN ParCadEmpresa VARCHAR(10), IN ParCadIdTipoBdp VARCHAR(10),
+  OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF NOT EXISTS(SELECT 1 FROM TiposBdp WHERE idTipoBdp = ParCadIdTipoBdp) THEN
+    SET ParCadMsg = 'El tipo de BDP no existe'; LEAVE proc;
+  END IF;
+  IF ParCadIdBdp = '' THEN
+    INSERT INTO Bdp (anio, monto, diasValidosPrev, idTipoBdp, empresa, usuario)
+    VALUES (ParCadAnio, ParCadMonto, ParCadDiasValidosPrev, ParCadIdTipoBdp, ParCadEmpresa, ParCadUsuario);
+    SET ParCadMsg = 'Registro de BDP creado';
+  ELSE
+    UPDATE Bdp SET anio = ParCadAnio, monto = ParCadMonto, diasValidosPrev = ParCadDiasValidosPrev, idTipoBdp = ParCadIdTipoBdp,
+                   empresa = ParCadEmpresa, usuario = ParCadUsuario, fum = NOW()
+    WHERE idBdp = ParCadIdBdp;
+    IF ROW_COUNT() = 0 THEN
+      SET ParCadMsg = 'No existe el registro de BDP indicado'; LEAVE proc;
+    END IF;
+    SET ParCadMsg = 'Registro de BDP modificado';
+  END IF;
+  SET ParBitOpExitosa = 1;
+END$$
+
+CREATE PROCEDURE BdpElimina(IN ParCadIdBdp VARCHAR(20), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF EXISTS(SELECT 1 FROM Periodos WHERE idBdp = ParCadIdBdp) THEN
+    SET ParCadMsg = 'No es posible eliminar el registro de BDP: ya cuenta con períodos'; LEAVE proc;
+  END IF;
+  DELETE FROM Bdp WHERE idBdp = ParCadIdBdp;
+  IF ROW_COUNT() = 0 THEN
+    SET ParCadMsg = 'No existe el registro de BDP indicado'; LEAVE proc;
+  END IF;
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Registro de BDP eliminado';
+END$$
+
+CREATE PROCEDURE BdpActiva(IN ParCadIdBdp VARCHAR(20), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  DECLARE anioBdp INT;
+  SET ParBitOpExitosa = 0;
+  SELECT anio INTO anioBdp FROM Bdp WHERE idBdp = ParCadIdBdp;
+  IF anioBdp IS NULL THEN
+    SET ParCadMsg = 'No existe el registro de BDP indicado'; LEAVE proc;
+  END IF;
+  UPDATE Bdp SET activo = (idBdp = ParCadIdBdp), fum = NOW() WHERE anio = anioBdp;
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Registro de BDP activado';
+END$$
+
+-- ------------------------------------------------------------------ periods
+
+-- Dates as text dd/MM/yyyy: PeriodoController reads them in the es-MX culture.
+CREATE PROCEDURE PeriodosCatalogo(IN ParCadIdBdp VARCHAR(20))
+BEGIN
+  SELECT idPeriodo, DATE_FORMAT(fechaInicio, '%d/%m/%Y') AS fechaInicioPeriodo, DATE_FORMAT(fechaFin, '%d/%m/%Y') AS fechaFinPeriodo,
+         DATE_FORMAT(fechaMaximaReclamo, '%d/%m/%Y') AS fechaMaximaReclamo, finalizado AS periodoFinalizado, empresa, usuario, activo,
+         DATE_FORMAT(fum, '%d/%m/%Y %H:%i:%s') AS Fum
+  FROM Periodos WHERE idBdp = ParCadIdBdp ORDER BY fechaInicio;
+END$$
+
+CREATE PROCEDURE PeriodoDetalle(IN ParCadIdPeriodo VARCHAR(20))
+BEGIN
+  SELECT idBdp AS idBDP, DATE_FORMAT(fechaInicio, '%d/%m/%Y') AS fechaInicioPeriodo, DATE_FORMAT(fechaFin, '%d/%m/%Y') AS fechaFinPeriodo,
+         DATE_FORMAT(fechaMaximaReclamo, '%d/%m/%Y') AS fechaMaximaReclamo, finalizado AS periodoFinalizado, empresa, usuario, activo,
+         DATE_FORMAT(fum, '%d/%m/%Y %H:%i:%s') AS Fum
+  FROM Periodos WHERE idPeriodo = ParCadIdPeriodo;
+END$$
+
+CREATE PROCEDURE PeriodoInsertaActualiza(IN ParCadIdPeriodo VARCHAR(20), IN ParCadIdBdp VARCHAR(20), IN ParDatFechaInicio DATE,
+  IN ParDatFechaFin DATE, IN ParDatFechaMaximaReclamo DATE, IN ParCadUsuario VARCHAR(50), IN ParCadEmpresa VARCHAR(10),
+  OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF NOT EXISTS(SELECT 1 FROM Bdp WHERE idBdp = ParCadIdBdp) THEN
+    SET ParCadMsg = 'No existe el registro de BDP indicado'; LEAVE proc;
+  END IF;
+  IF ParDatFechaFin <= ParDatFechaInicio OR ParDatFechaMaximaReclamo < ParDatFechaFin THEN
+    SET ParCadMsg = 'Las fechas del período no son válidas'; LEAVE proc;
+  END IF;
+  IF EXISTS(SELECT 1 FROM Periodos WHERE idBdp = ParCadIdBdp AND CAST(idPeriodo AS CHAR) <> ParCadIdPeriodo
+            AND fechaInicio <= ParDatFechaFin AND fechaFin >= ParDatFechaInicio) THEN
+    SET ParCadMsg = 'El período se traslapa con otro período del BDP'; LEAVE proc;
+  END IF;
+  IF ParCadIdPeriodo = '' THEN
+    INSERT INTO Periodos (idBdp, fechaInicio, fechaFin, fechaMaximaReclamo, empresa, usuario)
+    VALUES (ParCadIdBdp, ParDatFechaInicio, ParDatFechaFin, ParDatFechaMaximaReclamo, ParCadEmpresa, ParCadUsuario);
+    SET ParCadMsg = 'Período registrado';
+  ELSE
+    UPDATE Periodos SET idBdp = ParCadIdBdp, fechaInicio = ParDatFechaInicio, fechaFin = ParDatFechaFin,
+                        fechaMaximaReclamo = ParDatFechaMaximaReclamo, empresa = ParCadEmpresa, usuario = ParCadUsuario, fum = NOW()
+    WHERE idPeriodo = ParCadIdPeriodo;
+    SET ParCadMsg = 'Período modificado';
+  END IF;
+  SET ParBitOpExitosa = 1;
+END$$
+
+CREATE PROCEDURE PeriodoElimina(IN ParCadIdPeriodo VARCHAR(20), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  DELETE FROM Periodos WHERE idPeriodo = ParCadIdPeriodo;
+  IF ROW_COUNT() = 0 THEN
+    SET ParCadMsg = 'No existe el período indicado'; LEAVE proc;
+  END IF;
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Período eliminado';
+END$$
+
+-- ------------------------------------------------------------------ categories
+
+CREATE PROCEDURE CategoriasCatalogo(IN ParCadIdBdp VARCHAR(20))
+BEGIN
+  SELECT c.idCategoria AS id, c.nombre, c.pctjeDescuento, c.fum AS Fum,
+         (SELECT COUNT(*) FROM Subcategorias s WHERE s.idCategoria = c.idCategoria) AS totalSubcategorias
+  FROM Categorias c WHERE c.idBdp = ParCadIdBdp ORDER BY c.nombre;
+END$$
+
+CREATE PROCEDURE CategoriaTotalSubcategorias(IN ParCadIdCategoria VARCHAR(20))
+BEGIN
+  SELECT CAST(COUNT(*) AS INT) AS total FROM Subcategorias WHERE idCategoria = ParCadIdCategoria;
+END$$
+
+CREATE PROCEDURE CategoriaDetalle(IN ParCadIdCategoria VARCHAR(20))
+BEGIN
+  SELECT idBdp AS bdp, nombre, pctjeDescuento AS porcentaje, empresa, usuario, activo FROM Categorias WHERE idCategoria = ParCadIdCategoria;
+END$$
+
+CREATE PROCEDURE CategoriaInsertaActualiza(IN ParCadIdCategoria VARCHAR(20), IN ParCadNombre VARCHAR(100), IN ParCadIdBdp VARCHAR(20),
+  IN ParNumPorcentaje DECIMAL(5,2), IN ParCadEmpresa VARCHAR(10), IN ParCadUsuario VARCHAR(50), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF EXISTS(SELECT 1 FROM Categorias WHERE idBdp = ParCadIdBdp AND nombre = ParCadNombre AND CAST(idCategoria AS CHAR) <> ParCadIdCategoria) THEN
+    SET ParCadMsg = CONCAT('Ya existe la categoría ', ParCadNombre, ' en el BDP'); LEAVE proc;
+  END IF;
+  IF ParCadIdCategoria = '' THEN
+    IF EXISTS(SELECT 1 FROM Bdp WHERE idBdp = ParCadIdBdp AND abierto = 1) THEN
+      SET ParCadMsg = 'El sistema BDP está abierto: no es posible añadir categorías'; LEAVE proc;
+    END IF;
+    INSERT INTO Categorias (idBdp, nombre, pctjeDescuento, empresa, usuario)
+    VALUES (ParCadIdBdp, ParCadNombre, ParNumPorcentaje, ParCadEmpresa, ParCadUsuario);
+    SET ParCadMsg = 'Categoría registrada';
+  ELSE
+    UPDATE Categorias SET nombre = ParCadNombre, pctjeDescuento = ParNumPorcentaje, empresa = ParCadEmpresa,
+                          usuario = ParCadUsuario, fum = NOW()
+    WHERE idCategoria = ParCadIdCategoria;
+    SET ParCadMsg = 'Categoría modificada';
+  END IF;
+  SET ParBitOpExitosa = 1;
+END$$
+
+CREATE PROCEDURE CategoriaElimina(IN ParCadIdCategoria VARCHAR(20), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  DELETE FROM Subcategorias WHERE idCategoria = ParCadIdCategoria;
+  DELETE FROM RelacionCatCtasContables WHERE idCategoria = ParCadIdCategoria;
+  DELETE FROM Categorias WHERE idCategoria = ParCadIdCategoria;
+  IF ROW_COUNT() = 0 THEN
+    SET ParCadMsg = 'No existe la categoría indicada'; LEAVE proc;
+  END IF;
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Categoría eliminada';
+END$$
+
+-- ------------------------------------------------------------------ subcategories
+
+CREATE PROCEDURE SubcategoriasCatalogo(IN ParCadIdCategoria VARCHAR(20))
+BEGIN
+  SELECT idSubcategoria, nombre, descripcion, aplicaPctjePadre, aplicaPctjePropio, pctjePersonalizado, usuario, fum AS fecha,
+         requiereAnexo, archivoAnexo IS NOT NULL AS anexoCapturado, IFNULL(nombreArchivoAnexo, '') AS nombreArchivoAnexo,
+         requiereJustificacion, maxArticulosJustificacion
+  FROM Subcategorias WHERE idCategoria = ParCadIdCategoria ORDER BY nombre;
+END$$
+
+CREATE PROCEDURE SubcategoriaDetalle(IN ParCadIdSubcategoria VARCHAR(20))
+BEGIN
+  SELECT idCategoria, nombre, descripcion, aplicaPctjePadre, aplicaPctjePropio, pctjePersonalizado, requiereAnexo,
+         requiereJustificacion, maxArticulosJustificacion
+  FROM Subcategorias WHERE idSubcategoria = ParCadIdSubcategoria;
+END$$
+
+CREATE PROCEDURE SubcategoriaInsertaActualiza(IN ParCadIdSubcategoria VARCHAR(20), IN ParCadIdCategoria VARCHAR(20), IN ParCadNombre VARCHAR(100),
+  IN ParCadDescripcion VARCHAR(2000), IN ParBitAplicaPctjePadre BOOLEAN, IN ParBitAplicaPctjePropio BOOLEAN, IN ParNumPctjeReembolso DECIMAL(5,2),
+  IN ParBitRequiereAnexo BOOLEAN, IN ParCadIdEmpresa VARCHAR(10), IN ParCadUsuario VARCHAR(50), IN ParBitRequiereJustificacion BOOLEAN,
+  IN ParIntMaxArticulosJustificacion SMALLINT, OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF ParBitAplicaPctjePadre = ParBitAplicaPctjePropio THEN
+    SET ParCadMsg = 'Indique si la subcategoría aplica el porcentaje de la categoría o uno personalizado'; LEAVE proc;
+  END IF;
+  IF ParBitAplicaPctjePropio AND (ParNumPctjeReembolso <= 0 OR ParNumPctjeReembolso > 100) THEN
+    SET ParCadMsg = 'El porcentaje de reembolso debe estar entre 0.1 y 100'; LEAVE proc;
+  END IF;
+  IF EXISTS(SELECT 1 FROM Subcategorias WHERE idCategoria = ParCadIdCategoria AND nombre = ParCadNombre AND CAST(idSubcategoria AS CHAR) <> ParCadIdSubcategoria) THEN
+    SET ParCadMsg = CONCAT('Ya existe la subcategoría ', ParCadNombre, ' en la categoría'); LEAVE proc;
+  END IF;
+  IF ParCadIdSubcategoria = '' THEN
+    IF EXISTS(SELECT 1 FROM Bdp b JOIN Categorias c ON c.idBdp = b.idBdp WHERE c.idCategoria = ParCadIdCategoria AND b.abierto = 1) THEN
+      SET ParCadMsg = 'El sistema BDP está abierto: no es posible añadir subcategorías'; LEAVE proc;
+    END IF;
+    INSERT INTO Subcategorias (idCategoria, nombre, descripcion, aplicaPctjePadre, aplicaPctjePropio, pctjePersonalizado, requiereAnexo,
+                               requiereJustificacion, maxArticulosJustificacion, empresa, usuario)
+    VALUES (ParCadIdCategoria, ParCadNombre, ParCadDescripcion, ParBitAplicaPctjePadre, ParBitAplicaPctjePropio, ParNumPctjeReembolso,
+            ParBitRequiereAnexo, ParBitRequiereJustificacion, ParIntMaxArticulosJustificacion, ParCadIdEmpresa, ParCadUsuario);
+    SET ParCadMsg = 'Subcategoría registrada';
+  ELSE
+    UPDATE Subcategorias SET idCategoria = ParCadIdCategoria, nombre = ParCadNombre, descripcion = ParCadDescripcion,
+      aplicaPctjePadre = ParBitAplicaPctjePadre, aplicaPctjePropio = ParBitAplicaPctjePropio, pctjePersonalizado = ParNumPctjeReembolso,
+      requiereAnexo = ParBitRequiereAnexo, requiereJustificacion = ParBitRequiereJustificacion,
+      maxArticulosJustificacion = ParIntMaxArticulosJustificacion, empresa = ParCadIdEmpresa, usuario = ParCadUsuario, fum = NOW()
+    WHERE idSubcategoria = ParCadIdSubcategoria;
+    SET ParCadMsg = 'Subcategoría modificada';
+  END IF;
+  SET ParBitOpExitosa = 1;
+END$$
+
+CREATE PROCEDURE SubcategoriaElimina(IN ParCadIdSubcategoria VARCHAR(20), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  DELETE FROM RelacionCatCtasContables WHERE idSubcategoria = ParCadIdSubcategoria;
+  DELETE FROM Subcategorias WHERE idSubcategoria = ParCadIdSubcategoria;
+  IF ROW_COUNT() = 0 THEN
+    SET ParCadMsg = 'No existe la subcategoría indicada'; LEAVE proc;
+  END IF;
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Subcategoría eliminada';
+END$$
+
+-- Dialog filters: set 0 for the subcategory attachments, set 1 for the purchase-request attachments.
+CREATE PROCEDURE AnexosFiltros()
+BEGIN
+  SELECT 'Documentos (*.pdf;*.doc;*.docx;*.xls;*.xlsx;*.ppt;*.pptx)|*.pdf;*.doc;*.docx;*.xls;*.xlsx;*.ppt;*.pptx|Imágenes (*.jpg;*.jpeg;*.png)|*.jpg;*.jpeg;*.png|Todos los archivos (*.*)|*.*' AS filtro;
+  SELECT 'Documentos e imágenes (*.pdf;*.doc;*.docx;*.xls;*.xlsx;*.jpg;*.jpeg;*.png)|*.pdf;*.doc;*.docx;*.xls;*.xlsx;*.jpg;*.jpeg;*.png|Todos los archivos (*.*)|*.*' AS filtro;
+END$$
+
+CREATE PROCEDURE SubcategoriaAnexoGuarda(IN ParCadIdBdp VARCHAR(20), IN ParCadIdCategoria VARCHAR(20), IN ParCadIdSubcategoria VARCHAR(20),
+  IN ParCadNombreArchivo VARCHAR(200), IN ParCadExtension VARCHAR(20), IN ParBinArchivo LONGBLOB, IN ParCadUsuario VARCHAR(50),
+  OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF CHAR_LENGTH(ParCadNombreArchivo) > 200 THEN
+    SET ParCadMsg = 'El nombre del archivo no debe exceder de 200 caracteres'; LEAVE proc;
+  END IF;
+  UPDATE Subcategorias s JOIN Categorias c ON c.idCategoria = s.idCategoria
+  SET s.nombreArchivoAnexo = ParCadNombreArchivo, s.extensionAnexo = ParCadExtension, s.archivoAnexo = ParBinArchivo, s.usuarioAnexo = ParCadUsuario
+  WHERE s.idSubcategoria = ParCadIdSubcategoria AND s.idCategoria = ParCadIdCategoria AND c.idBdp = ParCadIdBdp;
+  IF ROW_COUNT() = 0 THEN
+    SET ParCadMsg = 'No existe la subcategoría indicada'; LEAVE proc;
+  END IF;
+  SET ParBitOpExitosa = 1, ParCadMsg = CONCAT('Archivo ', ParCadNombreArchivo, ' guardado correctamente');
+END$$
+
+CREATE PROCEDURE SubcategoriaAnexoElimina(IN ParCadIdBdp VARCHAR(20), IN ParCadIdCategoria VARCHAR(20), IN ParCadIdSubcategoria VARCHAR(20),
+  OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  UPDATE Subcategorias s JOIN Categorias c ON c.idCategoria = s.idCategoria
+  SET s.nombreArchivoAnexo = NULL, s.extensionAnexo = NULL, s.archivoAnexo = NULL, s.usuarioAnexo = NULL
+  WHERE s.idSubcategoria = ParCadIdSubcategoria AND s.idCategoria = ParCadIdCategoria AND c.idBdp = ParCadIdBdp AND s.archivoAnexo IS NOT NULL;
+  IF ROW_COUNT() = 0 THEN
+    SET ParCadMsg = 'La subcategoría no tiene archivo anexo'; LEAVE proc;
+  END IF;
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Archivo anexo eliminado';
+END$$
+
+CREATE PROCEDURE SubcategoriaAnexoDescarga(IN ParCadIdBdp VARCHAR(20), IN ParCadIdCategoria VARCHAR(20), IN ParCadIdSubcategoria VARCHAR(20))
+BEGIN
+  SELECT s.nombreArchivoAnexo AS nombreArchivo, s.archivoAnexo AS archivo
+  FROM Subcategorias s JOIN Categorias c ON c.idCategoria = s.idCategoria
+  WHERE s.idSubcategoria = ParCadIdSubcategoria AND s.idCategoria = ParCadIdCategoria AND c.idBdp = ParCadIdBdp AND s.archivoAnexo IS NOT NULL;
+END$$
+
 DELIMITER ;

@@ -20,11 +20,41 @@ Public Module Conexiones
         Return _cnnServer
     End Function
 
-    Public Function ChecaPermisoDeUsuario(ByVal usuario As String, ByVal permiso As String) As Boolean
-        Dim Cm As New SqlCommand("ChecaPermisoDeUsuario", Glb_cnnServer())
+    ''' <summary>
+    ''' A command for the stored procedure on the shared connection, with its input parameters
+    ''' given as pairs of name and value.
+    ''' </summary>
+    Public Function ComandoProcedimiento(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As SqlCommand
+        Dim Cm As New SqlCommand(procedimiento, Glb_cnnServer())
         Cm.CommandType = CommandType.StoredProcedure
-        Cm.Parameters.AddWithValue("@ParCadUsuario", usuario)
-        Cm.Parameters.AddWithValue("@ParCadPermiso", permiso)
+        For i As Integer = 0 To parametros.Length - 2 Step 2
+            Cm.Parameters.AddWithValue(CStr(parametros(i)), parametros(i + 1))
+        Next
+        Return Cm
+    End Function
+
+    ''' <summary>Every result set of the procedure.</summary>
+    Public Function ConsultaProcedimiento(ByVal Cm As SqlCommand) As DataSet
+        Dim ds As New DataSet
+        Dim da As New SqlDataAdapter(Cm)
+        da.Fill(ds)
+        Return ds
+    End Function
+
+    ''' <summary>
+    ''' Runs a write procedure, which reports its result through @ParBitOpExitosa and @ParCadMsg
+    ''' (cut at 300 characters).
+    ''' </summary>
+    Public Function EjecutaEscritura(ByVal Cm As SqlCommand, ByRef msgSalida As String) As Boolean
+        Cm.Parameters.Add("@ParBitOpExitosa", SqlDbType.Bit, 1).Direction = ParameterDirection.Output
+        Cm.Parameters.Add("@ParCadMsg", SqlDbType.VarChar, 300).Direction = ParameterDirection.Output
+        Cm.ExecuteNonQuery()
+        msgSalida = Cm.Parameters("@ParCadMsg").Value.ToString()
+        Return CBool(Cm.Parameters("@ParBitOpExitosa").Value)
+    End Function
+
+    Public Function ChecaPermisoDeUsuario(ByVal usuario As String, ByVal permiso As String) As Boolean
+        Dim Cm = ComandoProcedimiento("ChecaPermisoDeUsuario", "@ParCadUsuario", usuario, "@ParCadPermiso", permiso)
         Cm.Parameters.Add("@ParBitTienePermiso", SqlDbType.Bit)
         Cm.Parameters("@ParBitTienePermiso").Direction = ParameterDirection.Output
         Cm.ExecuteNonQuery()

@@ -38,7 +38,6 @@ Public Class frmAbcBdp
         'Cargar información pestaña 2 contiene las categorías
         _utils.BindCombobox(cbAnioCategoria, _bdp.Get_CatalogoBdpRegistrados)
 
-        _utils.LimpiaGrid(dgvListaBdp)
         _utils.LimpiaGrid(dgvInfoPeriodos)
         _utils.LimpiaGrid(dgvCategoria)
     End Sub
@@ -645,7 +644,7 @@ Public Class frmAbcBdp
         idBdp = dgvListaBdp.SelectedRows(0).Cells("DgvIdBdp").Value
         If _bdp.ActivaRegistroBdp(idBdp) Then
             cbEstatusBDP.SelectedValue = "ACT"
-            btnRefrescarPeriodos_Click(Nothing, Nothing)
+            btnRecargarListaBdp_Click(Nothing, Nothing)
         End If
     End Sub
 

@@ -9,6 +9,9 @@ Public Module Principal
     Public Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        ' A refused operation raises an exception with the database's message: it is shown and the
+        ' program goes on.
+        AddHandler Application.ThreadException, Sub(s, e) MsgBox(e.Exception.Message, MsgBoxStyle.Exclamation, "Error")
         LeeConfiguracion()
         Try
             Conexiones.Glb_cnnServer()

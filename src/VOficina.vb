@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Permissions of the user's profile on the buttons of a screen.
 ''' </summary>
@@ -10,13 +8,7 @@ Public Module VOficina
     ''' lacks on the form. A slot may be Nothing.
     ''' </summary>
     Public Sub EvaluarAcciones(ByVal nombreForma As String, ByVal btnAlta As Button, ByVal btnCambio As Button, ByVal btnConsulta As Button, ByVal btnBaja As Button)
-        Dim Cm As New SqlCommand("AccionesPerfilForma", Conexiones.Glb_cnnServer())
-        Cm.CommandType = CommandType.StoredProcedure
-        Cm.Parameters.AddWithValue("@ParCadUsuario", NetVariables.Glb_Usuario)
-        Cm.Parameters.AddWithValue("@ParCadForma", nombreForma)
-        Dim ds As New DataSet
-        Dim da As New SqlDataAdapter(Cm)
-        da.Fill(ds)
+        Dim ds = ConsultaProcedimiento(ComandoProcedimiento("AccionesPerfilForma", "@ParCadUsuario", NetVariables.Glb_Usuario, "@ParCadForma", nombreForma))
 
         Dim acciones As DataRow = Nothing
         If ds.Tables(0).Rows.Count > 0 Then acciones = ds.Tables(0).Rows(0)

@@ -42,7 +42,7 @@ Public Class frmCapturaBDP
         End If
         Dim bdpModif As BDP = _bdp.Get_DetalleBdp(_idBdpEnModificacion)
         ' In edit mode the year is locked, so an update keeps the record's original year.
-        cbAnio.SelectedValue = bdpModif.Anio
+        cbAnio.SelectedValue = bdpModif.Anio.ToString
         cbAnio.Enabled = False
         txtMonto.Text = bdpModif.Monto
         txtDiasReclamo.Text = bdpModif.DiasValidosPrev

@@ -84,7 +84,7 @@ Public Class frmCapturaPeriodo
         dtFechaInicio.MinDate = New Date(anio, 1, 1, 0, 0, 0)
         dtFechaInicio.MaxDate = New Date(anio, 12, 31, 0, 0, 0)
         dtFechaFin.MinDate = dtFechaInicio.MinDate
-        dtFechaFin.MaxDate = dtFechaFin.MaxDate
+        dtFechaFin.MaxDate = dtFechaInicio.MaxDate
         If Not String.IsNullOrWhiteSpace(_idPeriodo) Then
             'Trae los datos del periodo
             Dim detallePeriodo As PeriodoBDP

@@ -20,17 +20,33 @@ Partial Class frmMenuPrincipal
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.flpMenu = New System.Windows.Forms.FlowLayoutPanel
+        Me.btnAbcBdp = New System.Windows.Forms.Button
+        Me.btnCuentasContables = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
         '
         'flpMenu
         '
+        Me.flpMenu.Controls.Add(Me.btnAbcBdp)
+        Me.flpMenu.Controls.Add(Me.btnCuentasContables)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
         Me.flpMenu.Name = "flpMenu"
         Me.flpMenu.Padding = New System.Windows.Forms.Padding(10)
+        '
+        'btnAbcBdp
+        '
+        Me.btnAbcBdp.Name = "btnAbcBdp"
+        Me.btnAbcBdp.Size = New System.Drawing.Size(260, 30)
+        Me.btnAbcBdp.Text = "&BDP - Información general"
+        '
+        'btnCuentasContables
+        '
+        Me.btnCuentasContables.Name = "btnCuentasContables"
+        Me.btnCuentasContables.Size = New System.Drawing.Size(260, 30)
+        Me.btnCuentasContables.Text = "Asignación de &cuentas contables"
         '
         'btnSalir
         '
@@ -50,5 +66,7 @@ Partial Class frmMenuPrincipal
     End Sub
 
     Friend WithEvents flpMenu As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnAbcBdp As System.Windows.Forms.Button
+    Friend WithEvents btnCuentasContables As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

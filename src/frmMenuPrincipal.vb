@@ -3,6 +3,14 @@
 ''' </summary>
 Public Class frmMenuPrincipal
 
+    Private Sub btnAbcBdp_Click(sender As Object, e As EventArgs) Handles btnAbcBdp.Click
+        Call New frmAbcBdp().Show()
+    End Sub
+
+    Private Sub btnCuentasContables_Click(sender As Object, e As EventArgs) Handles btnCuentasContables.Click
+        Call New frmAsignaCuentasContables().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub
