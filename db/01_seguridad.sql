@@ -63,4 +63,5 @@ DELIMITER ;
 -- Actions of each profile on the screens that ask for them (new, modify, query, delete).
 INSERT INTO AccionesPerfil VALUES
   (1, 'frmAbcBdp', 1, 1, 1, 1), (2, 'frmAbcBdp', 0, 0, 1, 0),
-  (1, 'frmAsignaCuentasContables', 1, 1, 1, 1), (2, 'frmAsignaCuentasContables', 0, 0, 1, 0);
+  (1, 'frmAsignaCuentasContables', 1, 1, 1, 1), (2, 'frmAsignaCuentasContables', 0, 0, 1, 0),
+  (1, 'frmPresupuesto', 1, 1, 1, 1), (2, 'frmPresupuesto', 0, 0, 1, 0);

@@ -95,6 +95,36 @@ CREATE TABLE TiposCambio (
   fum DATETIME NOT NULL DEFAULT NOW()
 );
 
+-- Budget of a BDP per region, category of the region and subcategory of the category; the keys of
+-- the levels not reached are 0. Frozen and used amounts belong to the purchase orders.
+CREATE TABLE Presupuestos (
+  idBdp INT NOT NULL,
+  idRegion VARCHAR(10) NOT NULL,
+  idCategoria INT NOT NULL DEFAULT 0,
+  idSubcategoria INT NOT NULL DEFAULT 0,
+  monto DECIMAL(18,2) NOT NULL DEFAULT 0,
+  montoCongelado DECIMAL(18,2) NOT NULL DEFAULT 0,
+  montoUtilizado DECIMAL(18,2) NOT NULL DEFAULT 0,
+  usuario VARCHAR(50) NOT NULL,
+  fum DATETIME NOT NULL DEFAULT NOW(),
+  PRIMARY KEY (idBdp, idRegion, idCategoria, idSubcategoria)
+);
+
+-- Each budget row with what its children were given and what it and its descendants froze or used.
+CREATE VIEW PresupuestoNodos AS
+SELECT p.idBdp, p.idRegion, p.idCategoria, p.idSubcategoria, p.monto,
+  (SELECT IFNULL(SUM(h.monto), 0) FROM Presupuestos h
+   WHERE h.idBdp = p.idBdp AND h.idRegion = p.idRegion
+     AND ((p.idCategoria = 0 AND h.idCategoria <> 0 AND h.idSubcategoria = 0)
+       OR (p.idCategoria <> 0 AND p.idSubcategoria = 0 AND h.idCategoria = p.idCategoria AND h.idSubcategoria <> 0))) AS montoAsignadoHijos,
+  (SELECT IFNULL(SUM(d.montoCongelado), 0) FROM Presupuestos d
+   WHERE d.idBdp = p.idBdp AND d.idRegion = p.idRegion AND (p.idCategoria = 0 OR d.idCategoria = p.idCategoria)
+     AND (p.idSubcategoria = 0 OR d.idSubcategoria = p.idSubcategoria)) AS montoCongelado,
+  (SELECT IFNULL(SUM(d.montoUtilizado), 0) FROM Presupuestos d
+   WHERE d.idBdp = p.idBdp AND d.idRegion = p.idRegion AND (p.idCategoria = 0 OR d.idCategoria = p.idCategoria)
+     AND (p.idSubcategoria = 0 OR d.idSubcategoria = p.idSubcategoria)) AS montoUtilizado
+FROM Presupuestos p;
+
 INSERT INTO TiposBdp VALUES ('NAC', 'NACIONAL'), ('EXP', 'EXPORTACIÓN');
 INSERT INTO CuentasContables VALUES ('6010-001', 'GASTOS DE PROMOCIÓN', 1), ('6010-002', 'PUBLICIDAD', 1),
   ('6010-003', 'MATERIAL PROMOCIONAL', 1), ('2105-001', 'ACREEDORES DIVERSOS', 0);
@@ -535,6 +565,119 @@ BEGIN
   SELECT s.nombreArchivoAnexo AS nombreArchivo, s.archivoAnexo AS archivo
   FROM Subcategorias s JOIN Categorias c ON c.idCategoria = s.idCategoria
   WHERE s.idSubcategoria = ParCadIdSubcategoria AND s.idCategoria = ParCadIdCategoria AND c.idBdp = ParCadIdBdp AND s.archivoAnexo IS NOT NULL;
+END$$
+
+-- ------------------------------------------------------------------ budget
+
+CREATE PROCEDURE PresupuestoRegiones(IN ParCadIdBdp VARCHAR(20), IN ParCadUsuario VARCHAR(50))
+BEGIN
+  SELECT '-01' AS valor, '-- SELECCIONE --' AS texto
+  UNION ALL
+  SELECT * FROM (SELECT r.Id_Region, r.Nombre FROM cli.Regiones r JOIN Bdp b ON b.empresa = r.Id_Empresa
+                 WHERE b.idBdp = ParCadIdBdp ORDER BY r.Nombre) regiones;
+END$$
+
+CREATE PROCEDURE PresupuestoDatosGlobales(IN ParCadIdBdp VARCHAR(20), IN ParCadUsuario VARCHAR(50))
+BEGIN
+  SELECT b.monto AS montoTotal, b.monto - IFNULL(SUM(n.monto), 0) AS montoDisponible, IFNULL(SUM(n.monto), 0) AS montoAsignado,
+         IFNULL(SUM(n.montoCongelado), 0) AS montoCongelado
+  FROM Bdp b LEFT JOIN PresupuestoNodos n ON n.idBdp = b.idBdp AND n.idCategoria = 0
+  WHERE b.idBdp = ParCadIdBdp GROUP BY b.idBdp, b.monto;
+END$$
+
+-- The region, every category of the BDP in it and every subcategory, with their figures.
+CREATE PROCEDURE PresupuestoRegion(IN ParCadIdBdp VARCHAR(20), IN ParCadIdRegion VARCHAR(10), IN ParCadUsuario VARCHAR(50))
+BEGIN
+  SELECT e.esRegion, e.esCategoria, e.esSubcategoria, r.Id_Region AS region, r.Nombre AS nombreRegion,
+         e.categoria, e.nombreCategoria, e.subcategoria, e.nombreSubcategoria,
+         IFNULL(n.monto, 0) AS monto,
+         IFNULL(IF(e.esSubcategoria, n.monto - n.montoCongelado - n.montoUtilizado, n.monto - n.montoAsignadoHijos), 0) AS montoDisponible,
+         IFNULL(n.montoCongelado, 0) AS montoCongelado, IFNULL(n.montoAsignadoHijos, 0) AS montoAsignadoHijos
+  FROM (SELECT 1 AS esRegion, 0 AS esCategoria, 0 AS esSubcategoria, 0 AS idCategoria, 0 AS idSubcategoria,
+               '' AS categoria, '' AS nombreCategoria, '' AS subcategoria, '' AS nombreSubcategoria, 0 AS orden1, '' AS orden2
+        UNION ALL
+        SELECT 0, 1, 0, c.idCategoria, 0, CAST(c.idCategoria AS CHAR), c.nombre, '', '', 1, c.nombre
+        FROM Categorias c WHERE c.idBdp = ParCadIdBdp
+        UNION ALL
+        SELECT 0, 0, 1, c.idCategoria, s.idSubcategoria, CAST(c.idCategoria AS CHAR), c.nombre, CAST(s.idSubcategoria AS CHAR), s.nombre, 1, c.nombre
+        FROM Categorias c JOIN Subcategorias s ON s.idCategoria = c.idCategoria WHERE c.idBdp = ParCadIdBdp) e
+  JOIN cli.Regiones r ON r.Id_Region = ParCadIdRegion
+  LEFT JOIN PresupuestoNodos n ON n.idBdp = ParCadIdBdp AND n.idRegion = ParCadIdRegion
+       AND n.idCategoria = e.idCategoria AND n.idSubcategoria = e.idSubcategoria
+  ORDER BY e.orden1, e.orden2, e.idCategoria, e.esSubcategoria, e.nombreSubcategoria;
+END$$
+
+-- Sets the budget of a region (category and subcategory '' or 0), of a category of the region
+-- (subcategory '' or 0) or of a subcategory. It must cover what its children were given and what
+-- it froze or used, and fit in what its parent has.
+CREATE PROCEDURE PresupuestoGuarda(IN ParCadIdBdp VARCHAR(20), IN ParCadIdRegion VARCHAR(10), IN ParCadIdCategoria VARCHAR(20),
+  IN ParCadIdSubcategoria VARCHAR(20), IN ParNumMonto DECIMAL(18,2), IN ParCadUsuario VARCHAR(50),
+  OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  DECLARE categoria INT DEFAULT IF(IFNULL(ParCadIdCategoria, '') = '', 0, ParCadIdCategoria);
+  DECLARE subcategoria INT DEFAULT IF(IFNULL(ParCadIdSubcategoria, '') = '', 0, ParCadIdSubcategoria);
+  DECLARE comprometido DECIMAL(18,2) DEFAULT 0;
+  DECLARE disponiblePadre DECIMAL(18,2);
+  SET ParBitOpExitosa = 0;
+  IF ParNumMonto IS NULL OR ParNumMonto < 0 THEN
+    SET ParCadMsg = 'El monto debe ser un número mayor o igual a cero'; LEAVE proc;
+  END IF;
+  SELECT montoAsignadoHijos + IF(subcategoria <> 0, montoCongelado + montoUtilizado, 0) INTO comprometido
+  FROM PresupuestoNodos WHERE idBdp = ParCadIdBdp AND idRegion = ParCadIdRegion AND idCategoria = categoria AND idSubcategoria = subcategoria;
+  IF ParNumMonto < IFNULL(comprometido, 0) THEN
+    SET ParCadMsg = CONCAT('El monto no puede ser menor a lo ya asignado o comprometido: ', FORMAT(comprometido, 2)); LEAVE proc;
+  END IF;
+  IF categoria = 0 THEN
+    SELECT b.monto - IFNULL((SELECT SUM(p.monto) FROM Presupuestos p WHERE p.idBdp = b.idBdp AND p.idCategoria = 0 AND p.idRegion <> ParCadIdRegion), 0)
+      INTO disponiblePadre FROM Bdp b WHERE b.idBdp = ParCadIdBdp;
+  ELSEIF subcategoria = 0 THEN
+    SELECT IFNULL(MAX(p.monto), 0) - IFNULL((SELECT SUM(h.monto) FROM Presupuestos h WHERE h.idBdp = ParCadIdBdp AND h.idRegion = ParCadIdRegion
+                                             AND h.idCategoria NOT IN (0, categoria) AND h.idSubcategoria = 0), 0)
+      INTO disponiblePadre FROM Presupuestos p WHERE p.idBdp = ParCadIdBdp AND p.idRegion = ParCadIdRegion AND p.idCategoria = 0;
+  ELSE
+    SELECT IFNULL(MAX(p.monto), 0) - IFNULL((SELECT SUM(h.monto) FROM Presupuestos h WHERE h.idBdp = ParCadIdBdp AND h.idRegion = ParCadIdRegion
+                                             AND h.idCategoria = categoria AND h.idSubcategoria NOT IN (0, subcategoria)), 0)
+      INTO disponiblePadre FROM Presupuestos p WHERE p.idBdp = ParCadIdBdp AND p.idRegion = ParCadIdRegion AND p.idCategoria = categoria AND p.idSubcategoria = 0;
+  END IF;
+  IF disponiblePadre IS NULL THEN
+    SET ParCadMsg = 'No existe el registro de BDP indicado'; LEAVE proc;
+  END IF;
+  IF ParNumMonto > disponiblePadre THEN
+    SET ParCadMsg = CONCAT('El monto excede lo disponible para asignar: ', FORMAT(disponiblePadre, 2)); LEAVE proc;
+  END IF;
+  INSERT INTO Presupuestos (idBdp, idRegion, idCategoria, idSubcategoria, monto, usuario)
+  VALUES (ParCadIdBdp, ParCadIdRegion, categoria, subcategoria, ParNumMonto, ParCadUsuario)
+  ON DUPLICATE KEY UPDATE monto = ParNumMonto, usuario = ParCadUsuario, fum = NOW();
+  SET ParBitOpExitosa = 1, ParCadMsg = 'Presupuesto actualizado';
+END$$
+
+CREATE PROCEDURE BdpAbreSistema(IN ParCadIdBdp VARCHAR(20), OUT ParBitOpExitosa BOOLEAN, OUT ParCadMsg VARCHAR(300))
+proc: BEGIN
+  SET ParBitOpExitosa = 0;
+  IF NOT EXISTS(SELECT 1 FROM Bdp WHERE idBdp = ParCadIdBdp) THEN
+    SET ParCadMsg = 'No existe el registro de BDP indicado'; LEAVE proc;
+  END IF;
+  IF EXISTS(SELECT 1 FROM Bdp WHERE idBdp = ParCadIdBdp AND abierto = 1) THEN
+    SET ParCadMsg = 'El sistema BDP ya se encuentra abierto'; LEAVE proc;
+  END IF;
+  UPDATE Bdp SET abierto = 1, fum = NOW() WHERE idBdp = ParCadIdBdp;
+  SET ParBitOpExitosa = 1,
+      ParCadMsg = 'Sistema BDP abierto: ya no se podrán añadir categorías ni subcategorías, ni eliminar cuentas contables';
+END$$
+
+-- Set 0: categories and subcategories with their accounts; set 1: the budget of every region.
+CREATE PROCEDURE BdpResumen(IN ParCadIdBdp VARCHAR(20))
+BEGIN
+  SELECT c.nombre AS nombreCategoria, IFNULL(s.nombre, '') AS nombreSubcategoria, r.ctaContable AS id_cuentactb, cc.nombre AS nombreCtaContable
+  FROM RelacionCatCtasContables r JOIN Categorias c ON c.idCategoria = r.idCategoria
+  LEFT JOIN Subcategorias s ON s.idSubcategoria = r.idSubcategoria JOIN CuentasContables cc ON cc.ctaContable = r.ctaContable
+  WHERE r.idBdp = ParCadIdBdp ORDER BY c.nombre, s.nombre, r.ctaContable;
+  SELECT rg.Nombre AS Region, IFNULL(c.nombre, '') AS nombreCategoria, IFNULL(s.nombre, '') AS nombre, n.monto,
+         IF(n.idSubcategoria <> 0, n.monto - n.montoCongelado - n.montoUtilizado, n.monto - n.montoAsignadoHijos) AS montoDisponible,
+         n.montoCongelado, n.montoUtilizado, n.montoAsignadoHijos
+  FROM PresupuestoNodos n JOIN cli.Regiones rg ON rg.Id_Region = n.idRegion
+  LEFT JOIN Categorias c ON c.idCategoria = n.idCategoria LEFT JOIN Subcategorias s ON s.idSubcategoria = n.idSubcategoria
+  WHERE n.idBdp = ParCadIdBdp ORDER BY rg.Nombre, c.nombre, n.idSubcategoria <> 0, s.nombre;
 END$$
 
 DELIMITER ;

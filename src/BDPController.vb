@@ -76,6 +76,19 @@ Public Class BDPController
         Return Verifica(_conexiones.Write_BdpOperacion("bdp.BdpActiva", idBdp, msg), msg)
     End Function
 
+    ''' <summary>
+    ''' Opens the BDP: no more categories or subcategories, no deletion of account relations. The
+    ''' procedure's message comes back in salida whatever the result.
+    ''' </summary>
+    Public Function AbreSistemaBdp(ByVal idBdp As String, ByRef salida As String) As Boolean
+        Return _conexiones.Write_BdpOperacion("bdp.BdpAbreSistema", idBdp, salida)
+    End Function
+
+    ''' <summary>Table 0: categories with their accounts; table 1: the budget per region.</summary>
+    Public Function GetResumenBdp(ByVal idBdp As String) As DataSet
+        Return _conexiones.Get_Resumen(idBdp)
+    End Function
+
     Private Function Verifica(ByVal ok As Boolean, ByVal msg As String) As Boolean
         If Not ok Then
             Throw New Exception(msg)

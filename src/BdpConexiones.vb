@@ -15,6 +15,10 @@ Public Class BdpConexiones
         Return ConsultaProcedimiento(ComandoProcedimiento("bdp.BdpDetalle", "@ParCadIdBdp", idBdp)).Tables(0)
     End Function
 
+    Public Function Get_Resumen(ByVal idBdp As String) As DataSet
+        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.BdpResumen", "@ParCadIdBdp", idBdp))
+    End Function
+
     ''' <summary>An empty idBdp inserts a new record.</summary>
     Public Function Write_BdpInsertaActualiza(ByVal idBdp As String, ByVal anio As String, ByVal monto As String, ByVal diasValidosPrev As String,
                                               ByVal usuario As String, ByVal empresa As String, ByVal idTipoBdp As String, ByRef msgSalida As String) As Boolean

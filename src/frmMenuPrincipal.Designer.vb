@@ -22,6 +22,7 @@ Partial Class frmMenuPrincipal
         Me.flpMenu = New System.Windows.Forms.FlowLayoutPanel
         Me.btnAbcBdp = New System.Windows.Forms.Button
         Me.btnCuentasContables = New System.Windows.Forms.Button
+        Me.btnPresupuesto = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -30,6 +31,7 @@ Partial Class frmMenuPrincipal
         '
         Me.flpMenu.Controls.Add(Me.btnAbcBdp)
         Me.flpMenu.Controls.Add(Me.btnCuentasContables)
+        Me.flpMenu.Controls.Add(Me.btnPresupuesto)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -47,6 +49,12 @@ Partial Class frmMenuPrincipal
         Me.btnCuentasContables.Name = "btnCuentasContables"
         Me.btnCuentasContables.Size = New System.Drawing.Size(260, 30)
         Me.btnCuentasContables.Text = "Asignación de &cuentas contables"
+        '
+        'btnPresupuesto
+        '
+        Me.btnPresupuesto.Name = "btnPresupuesto"
+        Me.btnPresupuesto.Size = New System.Drawing.Size(260, 30)
+        Me.btnPresupuesto.Text = "&Presupuesto"
         '
         'btnSalir
         '
@@ -68,5 +76,6 @@ Partial Class frmMenuPrincipal
     Friend WithEvents flpMenu As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents btnAbcBdp As System.Windows.Forms.Button
     Friend WithEvents btnCuentasContables As System.Windows.Forms.Button
+    Friend WithEvents btnPresupuesto As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

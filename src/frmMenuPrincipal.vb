@@ -11,6 +11,10 @@ Public Class frmMenuPrincipal
         Call New frmAsignaCuentasContables().Show()
     End Sub
 
+    Private Sub btnPresupuesto_Click(sender As Object, e As EventArgs) Handles btnPresupuesto.Click
+        Call New frmPresupuesto().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub
