@@ -64,4 +64,5 @@ DELIMITER ;
 INSERT INTO AccionesPerfil VALUES
   (1, 'frmAbcBdp', 1, 1, 1, 1), (2, 'frmAbcBdp', 0, 0, 1, 0),
   (1, 'frmAsignaCuentasContables', 1, 1, 1, 1), (2, 'frmAsignaCuentasContables', 0, 0, 1, 0),
-  (1, 'frmPresupuesto', 1, 1, 1, 1), (2, 'frmPresupuesto', 0, 0, 1, 0);
+  (1, 'frmPresupuesto', 1, 1, 1, 1), (2, 'frmPresupuesto', 0, 0, 1, 0),
+  (1, 'frmPrincipalSolicitudes', 1, 1, 1, 1), (2, 'frmPrincipalSolicitudes', 1, 0, 1, 0);

@@ -9,6 +9,7 @@ Public Class CatalogoController
         Proveedores
         ClientesRfc
         ProveedoresRfc
+        Beneficiarios
     End Enum
 
     Private _conexiones As New CatalogoConexiones

@@ -22,13 +22,13 @@ Public Module Conexiones
 
     ''' <summary>
     ''' A command for the stored procedure on the shared connection, with its input parameters
-    ''' given as pairs of name and value.
+    ''' given as pairs of name and value; Nothing is sent as NULL.
     ''' </summary>
     Public Function ComandoProcedimiento(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As SqlCommand
         Dim Cm As New SqlCommand(procedimiento, Glb_cnnServer())
         Cm.CommandType = CommandType.StoredProcedure
         For i As Integer = 0 To parametros.Length - 2 Step 2
-            Cm.Parameters.AddWithValue(CStr(parametros(i)), parametros(i + 1))
+            Cm.Parameters.AddWithValue(CStr(parametros(i)), If(parametros(i + 1), DBNull.Value))
         Next
         Return Cm
     End Function

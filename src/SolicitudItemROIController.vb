@@ -29,7 +29,7 @@ Public Class SolicitudItemROIController
     End Function
 
     Private Sub CargaItems()
-        Dim dtROI As DataTable = _conexiones.Get_ItemsROI(_idSolicitud, _renglonROI)
+        Dim dtROI As DataTable = _conexiones.Get_ItemsROI(_idSolicitud, _renglonSolicitud)
         Dim rowROI As DataRow = Nothing
         Dim item As SolicitudItemROI
 

@@ -23,6 +23,7 @@ Partial Class frmMenuPrincipal
         Me.btnAbcBdp = New System.Windows.Forms.Button
         Me.btnCuentasContables = New System.Windows.Forms.Button
         Me.btnPresupuesto = New System.Windows.Forms.Button
+        Me.btnSolicitudes = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -32,6 +33,7 @@ Partial Class frmMenuPrincipal
         Me.flpMenu.Controls.Add(Me.btnAbcBdp)
         Me.flpMenu.Controls.Add(Me.btnCuentasContables)
         Me.flpMenu.Controls.Add(Me.btnPresupuesto)
+        Me.flpMenu.Controls.Add(Me.btnSolicitudes)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -56,6 +58,12 @@ Partial Class frmMenuPrincipal
         Me.btnPresupuesto.Size = New System.Drawing.Size(260, 30)
         Me.btnPresupuesto.Text = "&Presupuesto"
         '
+        'btnSolicitudes
+        '
+        Me.btnSolicitudes.Name = "btnSolicitudes"
+        Me.btnSolicitudes.Size = New System.Drawing.Size(260, 30)
+        Me.btnSolicitudes.Text = "&Solicitudes de compra"
+        '
         'btnSalir
         '
         Me.btnSalir.Name = "btnSalir"
@@ -77,5 +85,6 @@ Partial Class frmMenuPrincipal
     Friend WithEvents btnAbcBdp As System.Windows.Forms.Button
     Friend WithEvents btnCuentasContables As System.Windows.Forms.Button
     Friend WithEvents btnPresupuesto As System.Windows.Forms.Button
+    Friend WithEvents btnSolicitudes As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

@@ -15,6 +15,10 @@ Public Class frmMenuPrincipal
         Call New frmPresupuesto().Show()
     End Sub
 
+    Private Sub btnSolicitudes_Click(sender As Object, e As EventArgs) Handles btnSolicitudes.Click
+        Call New frmPrincipalSolicitudes().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub

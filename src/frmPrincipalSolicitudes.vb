@@ -317,7 +317,7 @@ Public Class frmPrincipalSolicitudes
     ''' </summary>
     Private Sub tabPrincipal_Selected(sender As Object, e As TabControlEventArgs) Handles tabPrincipal.Selected
         If tabPrincipal.SelectedIndex = tabIndice.TabIndex Then
-            btnNuevaSolicitud.Enabled = True
+            btnNuevaSolicitud.Enabled = _idBdp IsNot Nothing
             btnSalir.Enabled = True
             btnVerDetalle.Enabled = True
 

@@ -26,8 +26,20 @@ Public Module DatosPrueba
         Return CStr(Ejecuta("INSERT INTO bdp.Categorias (idBdp, nombre, pctjeDescuento, empresa, usuario) VALUES (@p0, @p1, 10, '1', 'ADMIN'); SELECT LAST_INSERT_ID()", idBdp, nombre))
     End Function
 
-    Public Function NuevaSubcategoria(idCategoria As String, nombre As String) As String
-        Return CStr(Ejecuta("INSERT INTO bdp.Subcategorias (idCategoria, nombre, descripcion, aplicaPctjePadre, aplicaPctjePropio, empresa, usuario) VALUES (@p0, @p1, 'PRUEBA', 1, 0, '1', 'ADMIN'); SELECT LAST_INSERT_ID()", idCategoria, nombre))
+    Public Function NuevaSubcategoria(idCategoria As String, nombre As String, Optional requiereAnexo As Boolean = False, Optional maxArticulosROI As Integer = -1) As String
+        Return CStr(Ejecuta("INSERT INTO bdp.Subcategorias (idCategoria, nombre, descripcion, aplicaPctjePadre, aplicaPctjePropio, empresa, usuario, requiereAnexo, requiereJustificacion, maxArticulosJustificacion, nombreArchivoAnexo, archivoAnexo) VALUES (@p0, @p1, 'PRUEBA', 1, 0, '1', 'ADMIN', @p2, @p3 >= 0, GREATEST(@p3, 0), IF(@p2, 'plantilla.txt', NULL), IF(@p2, 'PLANTILLA', NULL)); SELECT LAST_INSERT_ID()", idCategoria, nombre, requiereAnexo, maxArticulosROI))
+    End Function
+
+    ''' <summary>An open BDP with a category whose subcategories have their concept of expense.</summary>
+    Public Function BdpAbiertoConConceptos(anio As Integer, ByRef idCategoria As String, ByRef subcategorias As String()) As String
+        Dim idBdp = NuevoBdp(anio)
+        Ejecuta("UPDATE bdp.Bdp SET abierto = (idBdp = @p0), activo = (idBdp = @p0) WHERE anio = @p1", idBdp, anio)
+        idCategoria = NuevaCategoria(idBdp, "PUBLICIDAD")
+        subcategorias = {NuevaSubcategoria(idCategoria, "CARTELES", requiereAnexo:=True), NuevaSubcategoria(idCategoria, "EXHIBIDORES", maxArticulosROI:=2)}
+        For Each idSubcategoria In subcategorias
+            Ejecuta("INSERT INTO bdp.RelacionCatCtasContables (idBdp, esCategoria, esSubcategoria, idCategoria, idSubcategoria, ctaContable, usuario) VALUES (@p0, 0, 1, @p1, @p2, '6010-003', 'ADMIN')", idBdp, idCategoria, idSubcategoria)
+        Next
+        Return idBdp
     End Function
 
 End Module

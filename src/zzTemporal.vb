@@ -1,0 +1,3 @@
+Partial Public Class frmSolicitudOrdenCompra
+Inherits Form
+End Class

@@ -1,0 +1,131 @@
+Public Class SolicitudesTests
+
+    Private ReadOnly _solicitudes As New SolicitudController()
+
+    ''' <summary>A saved request with a line per subcategory: 1 needs an attachment, 2 an ROI justification.</summary>
+    Private Function NuevaSolicitud(anio As Integer, ByRef idBdp As String) As Solicitud
+        Dim idCategoria = ""
+        Dim subcategorias As String() = Nothing
+        idBdp = DatosPrueba.BdpAbiertoConConceptos(anio, idCategoria, subcategorias)
+        Dim solicitud As New Solicitud With {.Categoria = idCategoria, .Observaciones = "CARTELES", .FechaHoraCreacion = Now,
+                                             .IdSolicitud = "", .IdVendedor = "V001", .NoAplicaVendedor = False}
+        Assert.True(_solicitudes.GuardaSolicitud(solicitud, "ADMIN"))
+        solicitud = _solicitudes.CargaSolicitud(solicitud.IdSolicitud)
+        For Each idSubcategoria In subcategorias
+            solicitud.AnadeDetalle(New SolicitudDetalle With {.IdSubcategoria = idSubcategoria, .Concepto = "MATERIAL PROMOCIONAL",
+                                   .CtaContableConcepto = "6010-003", .Cantidad = 3, .Descripcion = "CARTEL", .EsBeneficiarioCliente = True,
+                                   .IdCliente = "1003", .RfcCliente = "CBA030303EF3", .DescripcionCliente = "COMERCIAL DEL BAJIO SA DE CV"})
+        Next
+        Assert.True(_solicitudes.GuardaDetalleSolicitud(solicitud, "ADMIN"))
+        Return solicitud
+    End Function
+
+    <Fact>
+    Public Sub NuevaSolicitudConLineasSeGuardaYSeReabre()
+        Dim idBdp = ""
+        Dim solicitud = NuevaSolicitud(2050, idBdp)
+        Dim bdpDelAnio = _solicitudes.ObtenListaBdpActivos(2050)
+        Assert.Equal(idBdp, bdpDelAnio("idBdp").ToString)
+        Assert.True(CBool(bdpDelAnio("sistemaAbierto")))
+
+        Dim leida = _solicitudes.CargaSolicitud(solicitud.IdSolicitud)
+        Assert.Equal(idBdp, leida.IdBdp)
+        Assert.True(leida.UsuarioPuedeModificar)
+        Assert.Equal({1S, 2S}, leida.Detalle.Select(Function(d) d.Renglon).ToArray())
+        Assert.True(leida.Detalle(1).EsBeneficiarioCliente)
+        Assert.Equal("COMERCIAL DEL BAJIO SA DE CV", leida.Detalle(1).DescripcionCliente)
+        Assert.Contains(_solicitudes.ObtenIndiceSolicitudes("ADMIN").Rows.Cast(Of DataRow), Function(r) r("idSolicitud").ToString = solicitud.IdSolicitud)
+
+        ' A removed line goes on save; the other keeps its number.
+        leida.RemueveDetalle(New SolicitudDetalle With {.IdSolicitud = leida.IdSolicitud, .Renglon = 1})
+        leida.AnadeDetalle(New SolicitudDetalle With {.IdSubcategoria = leida.Detalle(0).IdSubcategoria, .Concepto = "X", .CtaContableConcepto = "6010-003",
+                                                      .Cantidad = 1, .Descripcion = "OTRO", .DescripcionCliente = "TIENDA"})
+        _solicitudes.GuardaDetalleSolicitud(leida, "ADMIN")
+        Assert.Equal({2S, 3S}, _solicitudes.CargaSolicitud(solicitud.IdSolicitud).Detalle.Select(Function(d) d.Renglon).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CatalogosDeConceptosYBeneficiarios()
+        Dim idCategoria = ""
+        Dim subcategorias As String() = Nothing
+        Dim idBdp = DatosPrueba.BdpAbiertoConConceptos(2051, idCategoria, subcategorias)
+        Dim conceptos = _solicitudes.CargaCatalogoConceptos(idBdp, idCategoria, "-01", "MATERIAL")
+        Assert.Equal(2, conceptos.Rows.Count)
+        Assert.Equal("6010-003", conceptos.Rows(0)("cuentaContable"))
+        Assert.Equal(1, _solicitudes.CargaCatalogoConceptos(idBdp, idCategoria, subcategorias(1), "").Rows.Count)
+
+        Dim beneficiarios = New CatalogoController().ObtenCatalogo(CatalogoController.Catalogos.Beneficiarios, "BAJIO", "ADMIN")
+        Assert.Equal({"1003", "CLIENTE", "CBA030303EF3"}, {beneficiarios.Rows(0)("id_cliente").ToString, beneficiarios.Rows(0)("cliente"), beneficiarios.Rows(0)("rfc")})
+        Assert.Equal("COMERCIAL DEL BAJIO SA DE CV", _solicitudes.CargaDetallesCliente("ADMIN", 1003).Rows(0)("nombre"))
+        Assert.Equal("JUAN PEREZ LOPEZ", New CatalogoController().ObtenCatalogosClave(CatalogoController.Catalogos.Vendedores, "V001"))
+    End Sub
+
+    <Fact>
+    Public Sub CambiosDeEstatusYCancelacion()
+        Dim idBdp = ""
+        Dim solicitud = NuevaSolicitud(2052, idBdp)
+        Dim msg As String = ""
+        Assert.True(_solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnModificacionUsuario, EnumEstados.EnCotizacion, False, "ADMIN", msg), msg)
+        Assert.Equal("3", _solicitudes.CargaSolicitud(solicitud.IdSolicitud).Estado)
+        Assert.False(_solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnCotizacion, EnumEstados.EnCotizacion, False, "ADMIN", msg))
+        Assert.Equal("No es posible pasar la solicitud de ""En cotización"" a ""En cotización""", msg)
+        ' Lines can no longer be changed, nor the request cancelled by its user.
+        Assert.Throws(Of Exception)(Sub() _solicitudes.GuardaDetalleSolicitud(solicitud, "ADMIN"))
+        Assert.False(_solicitudes.SolicitudCancela(solicitud.IdSolicitud, "2052", "ADMIN", msg))
+
+        Assert.True(_solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnCotizacion, EnumEstados.EnModificacionUsuario, False, "ADMIN", msg), msg)
+        Assert.True(_solicitudes.SolicitudCancela(solicitud.IdSolicitud, "2052", "ADMIN", msg), msg)
+        Assert.Equal("4", _solicitudes.CargaSolicitud(solicitud.IdSolicitud).Estado)
+    End Sub
+
+    <Fact>
+    Public Sub AnexoDeLaLineaRegresaLosMismosBytes()
+        Dim idBdp = ""
+        Dim solicitud = NuevaSolicitud(2053, idBdp)
+        Dim listado = _solicitudes.AnexoListadoArticulos(solicitud.IdSolicitud)
+        Dim linea = listado.Rows.Cast(Of DataRow).Single()
+        Assert.Equal("plantilla.txt", linea("nombreAnexoPlantilla"))
+        Dim bytes(9000) As Byte
+        Call New Random(3).NextBytes(bytes)
+        Dim msg As String = ""
+
+        Assert.True(_solicitudes.AnexoGuardaArchivo(idBdp, linea("idSubcategoria"), solicitud.IdSolicitud, 1, "plantilla.txt", "foto.jpg", ".jpg", bytes, msg), msg)
+        Assert.Equal(bytes, CType(_solicitudes.AnexoDescarga(solicitud.IdSolicitud, 1, False, True, False).Rows(0)("archivoCapturado"), Byte()))
+        Assert.Equal("PLANTILLA", Text.Encoding.ASCII.GetString(CType(_solicitudes.AnexoDescarga(solicitud.IdSolicitud, 1, True, False, False).Rows(0)("archivoAnexoPlantilla"), Byte())))
+        Assert.Equal(1, _solicitudes.AnexoDescarga(solicitud.IdSolicitud, 0, False, True, True).Rows.Count)
+
+        Assert.True(_solicitudes.AnexoElimina(solicitud.IdSolicitud, 1, msg), msg)
+        Assert.True(IsDBNull(_solicitudes.AnexoDescarga(solicitud.IdSolicitud, 1, False, True, False).Rows(0)("archivoCapturado")))
+        Assert.False(_solicitudes.AnexoElimina(solicitud.IdSolicitud, 1, msg))
+    End Sub
+
+    <Fact>
+    Public Sub JustificacionROIDeLaLineaQueLaRequiere()
+        Dim idBdp = ""
+        Dim solicitud = NuevaSolicitud(2054, idBdp)
+        Dim roi As New SolicitudItemROIController(solicitud.IdSolicitud, 0)
+        Dim info = roi.InfoROI(solicitud.IdSolicitud)
+        Assert.Equal({"True", "2"}, {info(0), info(1)})
+        Assert.False(_solicitudes.VerificaROINecesarioCapturado(solicitud.IdSolicitud))
+
+        roi = New SolicitudItemROIController(solicitud.IdSolicitud, 2)
+        roi.AnadeItem("A100", "ACEITE", "1500", "10")
+        roi.AnadeItem("A200", "ACEITE 5W30", "300", "20")
+        roi.AnadeItem("A300", "ANTICONGELANTE", "80", "30")
+        Assert.Throws(Of Exception)(Function() roi.AnadeItem("A400", "ACEITE", "0", "5"))
+        ' Removing an article renumbers the rest from 1.
+        Assert.True(roi.EliminaItem(1))
+        Assert.Equal({1S, 2S}, roi.Items.Select(Function(i) i.Renglon).ToArray())
+        Dim msg As String = ""
+        Assert.True(roi.ActualizaJustificacion(msg), msg)
+        Assert.True(_solicitudes.VerificaROINecesarioCapturado(solicitud.IdSolicitud))
+
+        ' Reopened, the articles are those of request line 2.
+        Dim reabierto As New SolicitudItemROIController(solicitud.IdSolicitud, 2)
+        Assert.Equal({"A200", "A300"}, reabierto.Items.Select(Function(i) i.Articulo).ToArray())
+        reabierto.AnadeItem("A400", "ACEITE HIDRAULICO", "900", "5")
+        Assert.False(reabierto.ActualizaJustificacion(msg))
+        Assert.Equal("La justificación admite como máximo 2 artículos", msg)
+    End Sub
+
+End Class
