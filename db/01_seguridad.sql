@@ -42,7 +42,8 @@ INSERT INTO Perfiles VALUES (1, 'ADMINISTRADOR', 'INCLUYENTE'), (2, 'CAPTURISTA'
 INSERT INTO Usuarios VALUES ('ADMIN', 1, 'ADMINISTRADOR DEL SISTEMA', 1, '1', 'admin@dorrario.example'),
                             ('CAPTURA', 2, 'CAPTURISTA DE PRUEBA', 2, '1', 'captura@dorrario.example');
 INSERT INTO PermisosUsuario VALUES ('ADMIN', 'SOLICITUDES_ORDENCOMPRA'), ('ADMIN', 'AUTORIZAR_ORDENCOMPRA'),
-                                   ('ADMIN', 'CREAR_COTIZACIONES');
+                                   ('ADMIN', 'CREAR_COTIZACIONES'), ('ADMIN', 'BDP_DESCARGARANEXOS'), ('ADMIN', 'BDP_CAPTURARCOTIZACION'),
+                                   ('ADMIN', 'BDP_COTIZACIONIXRARIO');
 
 DELIMITER $$
 
@@ -65,4 +66,6 @@ INSERT INTO AccionesPerfil VALUES
   (1, 'frmAbcBdp', 1, 1, 1, 1), (2, 'frmAbcBdp', 0, 0, 1, 0),
   (1, 'frmAsignaCuentasContables', 1, 1, 1, 1), (2, 'frmAsignaCuentasContables', 0, 0, 1, 0),
   (1, 'frmPresupuesto', 1, 1, 1, 1), (2, 'frmPresupuesto', 0, 0, 1, 0),
-  (1, 'frmPrincipalSolicitudes', 1, 1, 1, 1), (2, 'frmPrincipalSolicitudes', 1, 0, 1, 0);
+  (1, 'frmPrincipalSolicitudes', 1, 1, 1, 1), (2, 'frmPrincipalSolicitudes', 1, 0, 1, 0),
+  (1, 'frmSolicitudOrdenCompra', 1, 1, 1, 1), (2, 'frmSolicitudOrdenCompra', 0, 0, 1, 0),
+  (1, 'frmPrincipalCotizaciones', 1, 1, 1, 1), (2, 'frmPrincipalCotizaciones', 0, 0, 1, 0);

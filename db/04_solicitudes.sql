@@ -295,6 +295,14 @@ proc: BEGIN
   SET ParBitOpExitosa = 1, ParCadMsg = CONCAT('Anexo del artículo ', ParIntRenglon, ' eliminado');
 END$$
 
+-- Complete when every line whose subcategory requires an attachment has it captured.
+CREATE PROCEDURE SolicitudAnexosCompletos(IN ParCadIdSolicitud VARCHAR(20), OUT ParBitAnexosCompletos BOOLEAN)
+BEGIN
+  SET ParBitAnexosCompletos = NOT EXISTS(
+    SELECT 1 FROM SolicitudDetalle d JOIN Subcategorias s ON s.idSubcategoria = d.idSubcategoria
+    WHERE d.idSolicitud = ParCadIdSolicitud AND s.requiereAnexo = 1 AND d.archivoCapturado IS NULL);
+END$$
+
 -- The first line whose subcategory requires an ROI justification.
 CREATE PROCEDURE SolicitudROIInfo(IN ParCadIdSolicitud VARCHAR(20))
 BEGIN

@@ -14,6 +14,21 @@ Public Class Solicitud
     ''' <summary>The status id, as text.</summary>
     Public Property Estado As String
     Public Property Detalle As New List(Of SolicitudDetalle)
+    ' A quotation of the request: its supplier, currency and the name of its file.
+    Public Property IdProveedor As String
+    Public Property TipoProveedor As String
+    Public Property RfcProveedor As String
+    Public Property NombreProveedor As String
+    Public Property FacturaEnDolares As Boolean
+    Public Property TipoCambio As Decimal
+    Public Property MotivoSeleccion As String
+
+    ''' <summary>The sum of the lines' amounts.</summary>
+    Public ReadOnly Property MontoTotal As Decimal
+        Get
+            Return Detalle.Sum(Function(d) d.Costo)
+        End Get
+    End Property
 
     ''' <summary>Its user may change it only while it is in modification by the user.</summary>
     Public ReadOnly Property UsuarioPuedeModificar As Boolean
@@ -28,7 +43,8 @@ Public Class Solicitud
         Detalle.Add(linea)
     End Sub
 
+    ''' <summary>The lines left go into a new list, so that a grid bound to the old one binds anew (Mono).</summary>
     Public Sub RemueveDetalle(ByVal linea As SolicitudDetalle)
-        Detalle.RemoveAll(Function(d) d.Renglon = linea.Renglon)
+        Detalle = Detalle.Where(Function(d) d.Renglon <> linea.Renglon).ToList()
     End Sub
 End Class

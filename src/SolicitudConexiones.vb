@@ -76,6 +76,13 @@ Public Class SolicitudConexiones
         Return Consulta("bdp.SolicitudClienteDetalle", "@ParCadUsuario", usuario, "@ParIntIdCliente", idCliente)
     End Function
 
+    Public Function Get_AnexosCompletos(ByVal idSolicitud As String) As Boolean
+        Dim Cm = ComandoProcedimiento("bdp.SolicitudAnexosCompletos", "@ParCadIdSolicitud", idSolicitud)
+        Cm.Parameters.Add("@ParBitAnexosCompletos", SqlDbType.Bit).Direction = ParameterDirection.Output
+        Cm.ExecuteNonQuery()
+        Return CBool(Cm.Parameters("@ParBitAnexosCompletos").Value)
+    End Function
+
     Public Function Get_AnexosListado(ByVal idSolicitud As String) As DataTable
         Return Consulta("bdp.SolicitudAnexosListado", "@ParCadIdSolicitud", idSolicitud)
     End Function

@@ -111,6 +111,11 @@ Public Class SolicitudController
         Return _conexiones.Get_Cliente(usuario, idCliente)
     End Function
 
+    ''' <summary>True when every line whose subcategory requires an attachment has it captured.</summary>
+    Public Function SolicitudPuedeAvanzarAnexos(ByVal idSolicitud As String) As Boolean
+        Return _conexiones.Get_AnexosCompletos(idSolicitud)
+    End Function
+
     Public Function AnexoListadoArticulos(ByVal idSolicitud As String) As DataTable
         Return _conexiones.Get_AnexosListado(idSolicitud)
     End Function

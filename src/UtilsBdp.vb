@@ -27,7 +27,6 @@ Public Class UtilsBdp
     Public Sub LimpiaGrid(ByVal g As DataGridView)
         g.DataSource = Nothing
         g.Rows.Clear()
-        g.Enabled = False
     End Sub
 
     Public Sub LimpiaActiva(ByVal c As Control)

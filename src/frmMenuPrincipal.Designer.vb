@@ -24,6 +24,7 @@ Partial Class frmMenuPrincipal
         Me.btnCuentasContables = New System.Windows.Forms.Button
         Me.btnPresupuesto = New System.Windows.Forms.Button
         Me.btnSolicitudes = New System.Windows.Forms.Button
+        Me.btnCotizaciones = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -34,6 +35,7 @@ Partial Class frmMenuPrincipal
         Me.flpMenu.Controls.Add(Me.btnCuentasContables)
         Me.flpMenu.Controls.Add(Me.btnPresupuesto)
         Me.flpMenu.Controls.Add(Me.btnSolicitudes)
+        Me.flpMenu.Controls.Add(Me.btnCotizaciones)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -64,6 +66,12 @@ Partial Class frmMenuPrincipal
         Me.btnSolicitudes.Size = New System.Drawing.Size(260, 30)
         Me.btnSolicitudes.Text = "&Solicitudes de compra"
         '
+        'btnCotizaciones
+        '
+        Me.btnCotizaciones.Name = "btnCotizaciones"
+        Me.btnCotizaciones.Size = New System.Drawing.Size(260, 30)
+        Me.btnCotizaciones.Text = "C&otizaciones"
+        '
         'btnSalir
         '
         Me.btnSalir.Name = "btnSalir"
@@ -86,5 +94,6 @@ Partial Class frmMenuPrincipal
     Friend WithEvents btnCuentasContables As System.Windows.Forms.Button
     Friend WithEvents btnPresupuesto As System.Windows.Forms.Button
     Friend WithEvents btnSolicitudes As System.Windows.Forms.Button
+    Friend WithEvents btnCotizaciones As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

@@ -19,6 +19,10 @@ Public Class frmMenuPrincipal
         Call New frmPrincipalSolicitudes().Show()
     End Sub
 
+    Private Sub btnCotizaciones_Click(sender As Object, e As EventArgs) Handles btnCotizaciones.Click
+        Call New frmPrincipalCotizaciones().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub

@@ -6,7 +6,7 @@
 Public Class frmPrincipalSolicitudes
 
     Private _frmIndiceSolicitud As frmIndiceSolicitudes
-    Private _frmDetalleSolicitud As frmSolicitarCompra
+    Private WithEvents _frmDetalleSolicitud As frmSolicitarCompra
     Private _frmCotizaciones As frmSolicitudOrdenCompra
     Private _frmBotones As Form
     ''' <summary>
@@ -345,6 +345,11 @@ Public Class frmPrincipalSolicitudes
             btnEnviarCotizacion.Enabled = True
             btnCancelarSolicitud.Enabled = True
         End If
+    End Sub
+
+    Private Sub _frmDetalleSolicitud_PasaCotizacion(idBdp As String, idSolicitud As String) Handles _frmDetalleSolicitud.PasaCotizacion
+        _frmCotizaciones = New frmSolicitudOrdenCompra(idBdp, idSolicitud)
+        _frmCotizaciones.Show()
     End Sub
 
     Private Sub tlpCapturaBD_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles tlpCapturaBD.Paint

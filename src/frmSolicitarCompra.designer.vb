@@ -53,6 +53,7 @@ Partial Class frmSolicitarCompra
         Me.btnBuscarConcepto = New System.Windows.Forms.Button()
         Me.btnBuscarBeneficiario = New System.Windows.Forms.Button()
         Me.btnAnexos = New System.Windows.Forms.Button()
+        Me.btnCotizaciones = New System.Windows.Forms.Button()
         Me.btnJustificacionROI = New System.Windows.Forms.Button()
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -258,6 +259,7 @@ Partial Class frmSolicitarCompra
         Me.TableLayoutPanel1.Controls.Add(Me.btnBuscarConcepto, 2, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.btnBuscarBeneficiario, 2, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.btnAnexos, 9, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnCotizaciones, 9, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.btnJustificacionROI, 8, 3)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(4, 209)
@@ -485,6 +487,16 @@ Partial Class frmSolicitarCompra
         Me.btnAnexos.Text = "&Ver anexos"
         Me.btnAnexos.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnAnexos.UseVisualStyleBackColor = True
+        '
+        'btnCotizaciones
+        '
+        Me.btnCotizaciones.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnCotizaciones.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnCotizaciones.Margin = New System.Windows.Forms.Padding(0)
+        Me.btnCotizaciones.Name = "btnCotizaciones"
+        Me.btnCotizaciones.TabIndex = 22
+        Me.btnCotizaciones.Text = "C&otizaciones"
+        Me.btnCotizaciones.UseVisualStyleBackColor = True
         '
         'btnJustificacionROI
         '
@@ -717,6 +729,7 @@ Partial Class frmSolicitarCompra
     Friend WithEvents DgvEliminar As DataGridViewButtonColumn
     Friend WithEvents lblMensajeEspecial As Label
     Friend WithEvents btnAnexos As Button
+    Friend WithEvents btnCotizaciones As Button
     Friend WithEvents lblVendedor As Label
     Friend WithEvents txtIdVendedor As TextBox
     Friend WithEvents btnBuscarVendedor As Button

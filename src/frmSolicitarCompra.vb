@@ -429,7 +429,7 @@ Public Class frmSolicitarCompra
         End Try
     End Sub
 
-    Private Sub btnCotizaciones_Click(sender As Object, e As EventArgs)
+    Private Sub btnCotizaciones_Click(sender As Object, e As EventArgs) Handles btnCotizaciones.Click
         Try
             ' Quotes can be started only while the request is in EnCotizacion and the user holds
             ' the CREAR_COTIZACIONES permission.

@@ -33,7 +33,7 @@ Partial Public Class frmSolicitudOrdenCompra
         ' Other profiles keep the buttons as designed.
         If UCase(Trim(Glb_TipoPerfil)) = "INCLUYENTE" Then
             Call EvaluarAcciones(Me.Name, Nothing, Me.btnGuardarCotizacion, Me.btnDescargarAnexos, Nothing)
-            Call EvaluarAcciones(Me.Name, Nothing, Me.btnMarcarSolicitudEnviadaIxrario, Nothing, Nothing)
+            Call EvaluarAcciones(Me.Name, Nothing, Me.btnMarcarSolicitudEnviadaChevron, Nothing, Nothing)
             Call EvaluarAcciones(Me.Name, Nothing, Me.btnMarcarCotizacionComoAceptada, Nothing, Nothing)
             Call EvaluarAcciones(Me.Name, Nothing, Me.btnSubirArchivo, Me.btnConsultarArchivo, Nothing)
 
@@ -51,7 +51,7 @@ Partial Public Class frmSolicitudOrdenCompra
 
             If (ChecaPermisoDeUsuario(Glb_Usuario, "BDP_COTIZACIONIXRARIO") = False) Then
                 Me.btnMarcarCotizacionComoAceptada.Visible = False
-                Me.btnMarcarSolicitudEnviadaIxrario.Visible = False
+                Me.btnMarcarSolicitudEnviadaChevron.Visible = False
             End If
 
         End If
@@ -141,6 +141,7 @@ Partial Public Class frmSolicitudOrdenCompra
         Me.cbxAplicaImpuestos.Enabled = False
         Me.cbxAplicaRetenciones.Enabled = False
         _utils.LimpiaGrid(Me.dgvArticulos)
+        _estoyModificandoArticulo = False
     End Sub
 
     Private Sub HabilitaCapturaArticulos()
@@ -176,11 +177,11 @@ Partial Public Class frmSolicitudOrdenCompra
         If _estoyConsultandoDetalle = True Then
             Me.btnGuardarCotizacion.Enabled = True
             Me.btnMarcarCotizacionComoAceptada.Enabled = True
-            Me.btnMarcarSolicitudEnviadaIxrario.Enabled = True
+            Me.btnMarcarSolicitudEnviadaChevron.Enabled = True
         Else
             Me.btnGuardarCotizacion.Enabled = False
             Me.btnMarcarCotizacionComoAceptada.Enabled = False
-            Me.btnMarcarSolicitudEnviadaIxrario.Enabled = False
+            Me.btnMarcarSolicitudEnviadaChevron.Enabled = False
         End If
     End Sub
 
@@ -258,7 +259,7 @@ Partial Public Class frmSolicitudOrdenCompra
             Me.txtNombreProveedor.Text = _nombreProveedor
             Me.txtNombreProveedor.Enabled = False
 
-            cbxCotizacion.Checked = infoSolicitud.FacturaEnDolares
+            cbxDolares.Checked = infoSolicitud.FacturaEnDolares
             txtTipoCambio.Text = infoSolicitud.TipoCambio
 
             If (String.IsNullOrWhiteSpace(infoSolicitud.MotivoSeleccion)) Then

@@ -165,7 +165,9 @@ Partial Public Class frmSolicitudOrdenCompra
             solDetalle = _ordenCompraController.SolicitudDetalle.FirstOrDefault(Function(x) x.Renglon = _renglonEnModificacion)
             solDetalle.RfcCliente = rfcBeneficiario
             solDetalle.DescripcionCliente = nombreBeneficiario
-            solDetalle.Concepto = cuentaContable
+            solDetalle.IdSubcategoria = subcategoria
+            solDetalle.CtaContableConcepto = cuentaContable
+            solDetalle.Concepto = descripcionConcepto
             solDetalle.Cantidad = Convert.ToInt32(cantidad)
             solDetalle.Costo = importeArticulo
             solDetalle.Descripcion = descripcionProducto
@@ -177,7 +179,9 @@ Partial Public Class frmSolicitudOrdenCompra
             solDetalle = New SolicitudDetalle()
             solDetalle.RfcCliente = rfcBeneficiario
             solDetalle.DescripcionCliente = nombreBeneficiario
-            solDetalle.Concepto = cuentaContable
+            solDetalle.IdSubcategoria = subcategoria
+            solDetalle.CtaContableConcepto = cuentaContable
+            solDetalle.Concepto = descripcionConcepto
             solDetalle.Cantidad = Convert.ToInt32(cantidad)
             solDetalle.Costo = importeArticulo
             solDetalle.Descripcion = descripcionProducto
@@ -253,12 +257,12 @@ Partial Public Class frmSolicitudOrdenCompra
             Exit Sub
         End Try
 
-        'Pinta impuestos
-        BindGridImpuestos()
-
         'Limpia interfaz
         DesactivaSeccionImpuestos()
         HabilitaSeccionImpuestos()
+
+        'Pinta impuestos
+        BindGridImpuestos()
     End Sub
 
     ''' <summary>
@@ -538,7 +542,7 @@ Partial Public Class frmSolicitudOrdenCompra
         If grid.SelectedRows.Count > 0 Then
             Dim concepto As String = grid.SelectedRows(0).Cells("DgvConcepto").Value
 
-            txtConcepto.Text = concepto
+            txtRegistro.Text = concepto
         End If
     End Sub
 

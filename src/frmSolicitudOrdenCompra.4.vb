@@ -209,7 +209,7 @@ Partial Public Class frmSolicitudOrdenCompra
         End If
     End Sub
 
-    Private Sub btnMarcarSolicitudEnviadaIxrario_Click(sender As Object, e As EventArgs) Handles btnMarcarSolicitudEnviadaIxrario.Click
+    Private Sub btnMarcarSolicitudEnviadaIxrario_Click(sender As Object, e As EventArgs) Handles btnMarcarSolicitudEnviadaChevron.Click
         Dim valEstCot As String = _utils.ObtenValorCombo(cbCotizacion)
         ' With no quote selected the combo gives "-01", which parses to -1. The check below
         ' therefore also catches "no selection", as well as 0.
@@ -234,7 +234,7 @@ Partial Public Class frmSolicitudOrdenCompra
         ' frmCambiaEstatus reads these entries by key, so the key names must match exactly. The
         ' EstatusAnterior and EstatusNuevo texts are only labels shown to the user.
         Dim parametros As New Dictionary(Of String, Object)
-        parametros.Add("IdSolicitud", valEstCot)
+        parametros.Add("IdSolicitud", _idSolicitud)
         parametros.Add("IdEstatusAnterior", Integer.Parse(_ordenCompraController.Solicitud.Estado))
         parametros.Add("IdEstatusNuevo", Integer.Parse(5))
         parametros.Add("RequiereAutorizacion", False)
@@ -266,7 +266,7 @@ Partial Public Class frmSolicitudOrdenCompra
         End If
 
         Dim parametros As New Dictionary(Of String, Object)
-        parametros.Add("IdSolicitud", valEstCot)
+        parametros.Add("IdSolicitud", _idSolicitud)
         parametros.Add("IdEstatusAnterior", Integer.Parse(_ordenCompraController.Solicitud.Estado))
         parametros.Add("IdEstatusNuevo", Integer.Parse(10))
         parametros.Add("RequiereAutorizacion", False)
@@ -434,7 +434,7 @@ Partial Public Class frmSolicitudOrdenCompra
         End If
 
         Dim parametros As New Dictionary(Of String, Object)
-        parametros.Add("IdSolicitud", valOpc)
+        parametros.Add("IdSolicitud", _idSolicitud)
         ' The previous state is read through CargaSolicitud here, not from
         ' _ordenCompraController.Solicitud as in the Ixrario buttons.
         parametros.Add("IdEstatusAnterior", Integer.Parse(_solicitudController.CargaSolicitud(_idSolicitud).Estado))
@@ -459,7 +459,7 @@ Partial Public Class frmSolicitudOrdenCompra
         End If
 
         Dim parametros As New Dictionary(Of String, Object)
-        parametros.Add("IdSolicitud", valOpc)
+        parametros.Add("IdSolicitud", _idSolicitud)
         parametros.Add("IdEstatusAnterior", Integer.Parse(_solicitudController.CargaSolicitud(_idSolicitud).Estado))
         parametros.Add("IdEstatusNuevo", Integer.Parse(14))
         parametros.Add("RequiereAutorizacion", True)
@@ -509,7 +509,7 @@ Partial Public Class frmSolicitudOrdenCompra
             Exit Sub
         End If
         Dim subCtrl As New SubcategoriaController
-        Dim subDet As SubcategoriaRENVEREL = subCtrl.CargaSubcategoriaDetalle(valOpc)
+        Dim subDet As SubcategoriaBDP = subCtrl.CargaSubcategoriaDetalle(valOpc)
         ' The ROI chart is available only for subcategories that require justification.
         btnROI.Enabled = subDet.RequiereJustificacion
     End Sub

@@ -2,24 +2,6 @@ Public Class SolicitudesTests
 
     Private ReadOnly _solicitudes As New SolicitudController()
 
-    ''' <summary>A saved request with a line per subcategory: 1 needs an attachment, 2 an ROI justification.</summary>
-    Private Function NuevaSolicitud(anio As Integer, ByRef idBdp As String) As Solicitud
-        Dim idCategoria = ""
-        Dim subcategorias As String() = Nothing
-        idBdp = DatosPrueba.BdpAbiertoConConceptos(anio, idCategoria, subcategorias)
-        Dim solicitud As New Solicitud With {.Categoria = idCategoria, .Observaciones = "CARTELES", .FechaHoraCreacion = Now,
-                                             .IdSolicitud = "", .IdVendedor = "V001", .NoAplicaVendedor = False}
-        Assert.True(_solicitudes.GuardaSolicitud(solicitud, "ADMIN"))
-        solicitud = _solicitudes.CargaSolicitud(solicitud.IdSolicitud)
-        For Each idSubcategoria In subcategorias
-            solicitud.AnadeDetalle(New SolicitudDetalle With {.IdSubcategoria = idSubcategoria, .Concepto = "MATERIAL PROMOCIONAL",
-                                   .CtaContableConcepto = "6010-003", .Cantidad = 3, .Descripcion = "CARTEL", .EsBeneficiarioCliente = True,
-                                   .IdCliente = "1003", .RfcCliente = "CBA030303EF3", .DescripcionCliente = "COMERCIAL DEL BAJIO SA DE CV"})
-        Next
-        Assert.True(_solicitudes.GuardaDetalleSolicitud(solicitud, "ADMIN"))
-        Return solicitud
-    End Function
-
     <Fact>
     Public Sub NuevaSolicitudConLineasSeGuardaYSeReabre()
         Dim idBdp = ""

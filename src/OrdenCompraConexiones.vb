@@ -1,0 +1,79 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Stored procedures of the quotations of a purchase request and of turning one into a purchase
+''' order.
+''' </summary>
+Public Class OrdenCompraConexiones
+
+    Private Function Consulta(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As DataTable
+        Return ConsultaProcedimiento(ComandoProcedimiento(procedimiento, parametros)).Tables(0)
+    End Function
+
+    Private Shared Sub AnadeTabla(ByVal Cm As SqlCommand, ByVal nombre As String, ByVal tipo As String, ByVal tabla As DataTable)
+        Dim parametro = Cm.Parameters.AddWithValue(nombre, tabla)
+        parametro.SqlDbType = SqlDbType.Structured
+        parametro.TypeName = tipo
+    End Sub
+
+    Public Function Get_ListadoCotizaciones(ByVal idSolicitud As String, ByVal folioProveedor As Integer) As DataTable
+        Return Consulta("bdp.CotizacionListado", "@ParCadIdSolicitud", idSolicitud, "@ParIntFolioProveedor", folioProveedor)
+    End Function
+
+    ''' <summary>Tables: 0 the header, 1 the lines, 2 the lines' taxes, 3 the quotation's taxes.</summary>
+    Public Function Get_Cotizacion(ByVal idSolicitud As String, ByVal folio As Integer) As DataSet
+        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.CotizacionConsulta", "@ParCadIdSolicitud", idSolicitud, "@ParIntFolio", folio))
+    End Function
+
+    Public Function Write_CotizacionInserta(ByVal idSolicitud As String, ByVal usuario As String, ByVal idProveedor As String, ByVal tipoProveedor As String,
+                                            ByVal idEmpresa As String, ByRef folio As String, ByRef msgSalida As String) As Boolean
+        Dim Cm = ComandoProcedimiento("bdp.CotizacionInserta", "@ParCadIdSolicitud", idSolicitud, "@ParCadUsuario", usuario, "@ParCadIdProveedor", idProveedor,
+                                      "@ParCadTipoProveedor", tipoProveedor, "@ParCadIdEmpresa", idEmpresa)
+        Cm.Parameters.Add("@ParIntFolio", SqlDbType.Int).Direction = ParameterDirection.Output
+        Dim ok = EjecutaEscritura(Cm, msgSalida)
+        folio = Cm.Parameters("@ParIntFolio").Value.ToString
+        Return ok
+    End Function
+
+    ''' <summary>The lines, their taxes and the quotation's taxes go as table-valued parameters.</summary>
+    Public Function Write_CotizacionGuarda(ByVal idSolicitud As String, ByVal folio As Integer, ByVal usuario As String, ByVal facturaEnDolares As Boolean,
+                                           ByVal tipoCambio As Decimal, ByVal detalle As DataTable, ByVal impuestosDetalle As DataTable,
+                                           ByVal impuestos As DataTable, ByRef msgSalida As String) As Boolean
+        Dim Cm = ComandoProcedimiento("bdp.CotizacionGuarda", "@ParCadIdSolicitud", idSolicitud, "@ParIntFolio", folio, "@ParCadUsuario", usuario,
+                                      "@ParBitFacturaEnDolares", facturaEnDolares, "@ParNumTipoCambio", tipoCambio)
+        AnadeTabla(Cm, "@ParTblDetalle", "bdp.TipoCotizacionDetalle", detalle)
+        AnadeTabla(Cm, "@ParTblImpuestosDetalle", "bdp.TipoCotizacionImpuesto", impuestosDetalle)
+        AnadeTabla(Cm, "@ParTblImpuestos", "bdp.TipoCotizacionImpuesto", impuestos)
+        Return EjecutaEscritura(Cm, msgSalida)
+    End Function
+
+    Public Function Get_CatalogoImpuestos(ByVal cuentaCtb As String) As DataTable
+        Return Consulta("bdp.ImpuestosCatalogo", "@ParCadCuentaCtb", cuentaCtb)
+    End Function
+
+    Public Function Get_CatalogoProveedores(ByVal sugerencia As String) As DataTable
+        Return Consulta("bdp.ProveedoresCatalogo", "@ParCadSugerencia", sugerencia)
+    End Function
+
+    Public Function Get_Proveedor(ByVal usuario As String, ByVal idProveedor As Integer) As DataTable
+        Return Consulta("bdp.ProveedorDetalle", "@ParCadUsuario", usuario, "@ParIntIdProveedor", idProveedor)
+    End Function
+
+    Public Function Write_ArchivoCotizacion(ByVal idSolicitud As String, ByVal folio As Integer, ByVal archivo As Byte(), ByVal nombreArchivo As String,
+                                            ByRef msgSalida As String) As Boolean
+        Dim Cm = ComandoProcedimiento("bdp.CotizacionArchivoGuarda", "@ParCadIdSolicitud", idSolicitud, "@ParIntFolio", folio, "@ParCadNombreArchivo", nombreArchivo)
+        Cm.Parameters.Add("@ParBinArchivo", SqlDbType.VarBinary, -1).Value = archivo
+        Return EjecutaEscritura(Cm, msgSalida)
+    End Function
+
+    Public Function Get_ArchivoCotizacion(ByVal idSolicitud As String, ByVal folio As Integer) As DataTable
+        Return Consulta("bdp.CotizacionArchivoConsulta", "@ParCadIdSolicitud", idSolicitud, "@ParIntFolio", folio)
+    End Function
+
+    Public Function Write_ConvierteEnOrdenCompra(ByVal folio As String, ByVal usuario As String, ByVal anio As String, ByVal opcion As Integer,
+                                                 ByRef msgSalida As String) As Boolean
+        Return EjecutaEscritura(ComandoProcedimiento("bdp.CotizacionConvierteEnOrdenCompra", "@ParCadFolio", folio, "@ParCadUsuario", usuario,
+                                                     "@ParCadAnio", anio, "@ParIntOpcion", opcion), msgSalida)
+    End Function
+
+End Class

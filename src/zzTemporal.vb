@@ -1,3 +1,0 @@
-Partial Public Class frmSolicitudOrdenCompra
-Inherits Form
-End Class
