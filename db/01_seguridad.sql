@@ -68,4 +68,5 @@ INSERT INTO AccionesPerfil VALUES
   (1, 'frmPresupuesto', 1, 1, 1, 1), (2, 'frmPresupuesto', 0, 0, 1, 0),
   (1, 'frmPrincipalSolicitudes', 1, 1, 1, 1), (2, 'frmPrincipalSolicitudes', 1, 0, 1, 0),
   (1, 'frmSolicitudOrdenCompra', 1, 1, 1, 1), (2, 'frmSolicitudOrdenCompra', 0, 0, 1, 0),
-  (1, 'frmPrincipalCotizaciones', 1, 1, 1, 1), (2, 'frmPrincipalCotizaciones', 0, 0, 1, 0);
+  (1, 'frmPrincipalCotizaciones', 1, 1, 1, 1), (2, 'frmPrincipalCotizaciones', 0, 0, 1, 0),
+  (1, 'frmPrincipalOrdenesCompra', 1, 1, 1, 1), (2, 'frmPrincipalOrdenesCompra', 0, 0, 1, 0);

@@ -86,6 +86,17 @@ BEGIN
                  WHERE c.idSolicitud = ParCadIdSolicitud AND (ParIntFolioProveedor = -1 OR c.folio = ParIntFolioProveedor) ORDER BY c.folio) l;
 END$$
 
+-- The lines of a quotation, their taxes and the quotation's taxes.
+CREATE PROCEDURE CotizacionLineas(IN ParIntFolio INT)
+BEGIN
+  SELECT renglon, IFNULL(CAST(idSubcategoria AS CHAR), '') AS idSubcategoria, concepto, ctaContableConcepto, cantidad, descripcion, costo,
+         aplicaImpuestos, aplicaRetenciones, impuestos, retenciones, costoNeto, esBeneficiarioCliente, esBeneficiarioPersonalizado,
+         IFNULL(rfcCliente, '') AS rfcCliente, IFNULL(descripcionCliente, '') AS descripcionCliente
+  FROM CotizacionDetalle WHERE folio = ParIntFolio ORDER BY renglon;
+  SELECT renglon, ctaContableImp, tipoImp, concepto, pctjeImp FROM CotizacionDetalleImpuestos WHERE folio = ParIntFolio AND renglon > 0;
+  SELECT renglon, ctaContableImp, tipoImp, concepto, pctjeImp FROM CotizacionDetalleImpuestos WHERE folio = ParIntFolio AND renglon = 0;
+END$$
+
 CREATE PROCEDURE CotizacionConsulta(IN ParCadIdSolicitud VARCHAR(20), IN ParIntFolio INT)
 BEGIN
   SELECT CAST(s.idSolicitud AS CHAR) AS idSolicitud, CAST(s.idBdp AS CHAR) AS idBdp, CAST(s.idCategoria AS CHAR) AS idCategoria, s.observaciones,
@@ -93,12 +104,7 @@ BEGIN
          IFNULL(c.nombreArchivo, '') AS motivoSeleccion
   FROM Cotizaciones c JOIN Solicitudes s ON s.idSolicitud = c.idSolicitud JOIN Proveedores p ON p.idProveedor = c.idProveedor
   WHERE c.folio = ParIntFolio AND c.idSolicitud = ParCadIdSolicitud;
-  SELECT renglon, IFNULL(CAST(idSubcategoria AS CHAR), '') AS idSubcategoria, concepto, ctaContableConcepto, cantidad, descripcion, costo,
-         aplicaImpuestos, aplicaRetenciones, impuestos, retenciones, costoNeto, esBeneficiarioCliente, esBeneficiarioPersonalizado,
-         IFNULL(rfcCliente, '') AS rfcCliente, IFNULL(descripcionCliente, '') AS descripcionCliente
-  FROM CotizacionDetalle WHERE folio = ParIntFolio ORDER BY renglon;
-  SELECT renglon, ctaContableImp, tipoImp, concepto, pctjeImp FROM CotizacionDetalleImpuestos WHERE folio = ParIntFolio AND renglon > 0;
-  SELECT renglon, ctaContableImp, tipoImp, concepto, pctjeImp FROM CotizacionDetalleImpuestos WHERE folio = ParIntFolio AND renglon = 0;
+  CALL CotizacionLineas(ParIntFolio);
 END$$
 
 -- A quotation of a request in quotation, with the request's lines and no amounts yet.

@@ -76,4 +76,66 @@ Public Class OrdenCompraConexiones
                                                      "@ParCadAnio", anio, "@ParIntOpcion", opcion), msgSalida)
     End Function
 
+    ''' <summary>Tables: 0 the order's header, 1 its lines, 2 their taxes, 3 the quotation's taxes.</summary>
+    Public Function Get_OrdenCompra(ByVal idOrdenCompra As String) As DataSet
+        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.OrdenCompraConsulta", "@ParCadIdOrdenCompra", idOrdenCompra))
+    End Function
+
+    Public Function Get_SucursalesParaGasto() As DataTable
+        Return Consulta("bdp.SucursalesParaGasto")
+    End Function
+
+    Public Function Write_OrdenCompraModifica(ByVal idOrdenCompra As String, ByVal sucursal As String, ByRef msgSalida As String) As Boolean
+        Return EjecutaEscritura(ComandoProcedimiento("bdp.OrdenCompraModifica", "@ParCadIdOrdenCompra", idOrdenCompra, "@ParCadSucursal", sucursal), msgSalida)
+    End Function
+
+    Public Function Write_OrdenCompraConfirma(ByVal idOrdenCompra As String, ByRef msgSalida As String) As Boolean
+        Return EjecutaEscritura(ComandoProcedimiento("bdp.OrdenCompraConfirma", "@ParCadIdOrdenCompra", idOrdenCompra), msgSalida)
+    End Function
+
+    Public Function Get_IndiceFiltros(ByVal idRegion As String, ByVal idZona As String, ByVal usuario As String) As DataSet
+        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.OrdenesCompraFiltros", "@ParCadIdRegion", idRegion, "@ParCadIdZona", idZona, "@ParCadUsuario", usuario))
+    End Function
+
+    Public Function Get_Indice(ByVal sucursal As String, ByVal categoria As String, ByVal idRegion As String, ByVal idZona As String, ByVal fechaInicio As DateTime,
+                               ByVal fechaFin As DateTime, ByVal usuario As String, ByVal idProveedor As Integer, ByVal idVendedor As String,
+                               ByVal beneficiarioCliente As Boolean, ByVal beneficiarioOtro As Boolean, ByVal nombreCliente As String) As DataTable
+        Return Consulta("bdp.OrdenesCompraIndice", "@ParCadSucursal", sucursal, "@ParCadIdCategoria", categoria, "@ParCadIdRegion", idRegion,
+                        "@ParCadIdZona", idZona, "@ParDatFechaInicio", fechaInicio, "@ParDatFechaFin", fechaFin, "@ParCadUsuario", usuario,
+                        "@ParIntIdProveedor", idProveedor, "@ParCadIdVendedor", idVendedor, "@ParBitBeneficiarioCliente", beneficiarioCliente,
+                        "@ParBitBeneficiarioOtro", beneficiarioOtro, "@ParCadNombreCliente", nombreCliente)
+    End Function
+
+    Public Function Get_SucursalesGasto(ByVal idOrdenCompra As String) As DataTable
+        Return Consulta("bdp.OrdenCompraSucursalesGasto", "@ParCadIdOrdenCompra", idOrdenCompra)
+    End Function
+
+    Public Function Write_SucursalesGasto(ByVal idOrdenCompra As String, ByVal relacion As DataTable, ByRef msgSalida As String) As Boolean
+        Dim Cm = ComandoProcedimiento("bdp.OrdenCompraSucursalesGastoGuarda", "@ParCadIdOrdenCompra", idOrdenCompra)
+        AnadeTabla(Cm, "@ParTblRelacion", "bdp.TipoRelacionSucursalesGasto", relacion)
+        Return EjecutaEscritura(Cm, msgSalida)
+    End Function
+
+    Public Function Get_Evidencias(ByVal idOrdenCompra As String, ByVal usuario As String) As DataSet
+        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.EvidenciaLista", "@ParCadIdOrdenCompra", idOrdenCompra, "@ParCadUsuario", usuario))
+    End Function
+
+    Public Function Write_Evidencia(ByVal idOrdenCompra As String, ByVal tipoEvidencia As Short, ByVal nombreNormalizado As String, ByVal nombreArchivo As String,
+                                    ByVal archivo As Byte(), ByVal usuario As String, ByVal anio As String, ByVal numFactura As String, ByVal fechaFactura As Date,
+                                    ByRef msgSalida As String) As Boolean
+        Dim Cm = ComandoProcedimiento("bdp.EvidenciaGuarda", "@ParCadIdOrdenCompra", idOrdenCompra, "@ParIntTipoEvidencia", tipoEvidencia,
+                                      "@ParCadNombreNormalizado", nombreNormalizado, "@ParCadNombreArchivo", nombreArchivo, "@ParCadUsuario", usuario,
+                                      "@ParCadAnio", anio, "@ParCadNoFactura", numFactura, "@ParDatFechaFactura", fechaFactura)
+        Cm.Parameters.Add("@ParBinArchivo", SqlDbType.VarBinary, -1).Value = archivo
+        Return EjecutaEscritura(Cm, msgSalida)
+    End Function
+
+    Public Function Get_EvidenciaArchivo(ByVal folio As Short) As Byte()
+        Return CType(Consulta("bdp.EvidenciaArchivo", "@ParIntFolio", folio).Rows(0)("archivo"), Byte())
+    End Function
+
+    Public Function Write_EvidenciaElimina(ByVal folio As Short, ByRef msgSalida As String) As Boolean
+        Return EjecutaEscritura(ComandoProcedimiento("bdp.EvidenciaElimina", "@ParIntFolio", folio), msgSalida)
+    End Function
+
 End Class

@@ -35,16 +35,23 @@ Public Class OrdenCompraController
         If datos.Tables(0).Rows.Count = 0 Then
             Throw New Exception(String.Format("No existe la cotización {0} de la solicitud {1}", folio, idSolicitud))
         End If
+        LeeCotizacion(datos, idSolicitud)
+        _solicitud.MotivoSeleccion = datos.Tables(0).Rows(0)("motivoSeleccion").ToString
+        FolioSolicitudCotizacion = folio
+    End Sub
+
+    ''' <summary>Table 0 the header; 1 to 3 the lines, their taxes and the quotation's taxes.</summary>
+    Private Sub LeeCotizacion(ByVal datos As DataSet, ByVal id As String)
         Dim dtr = datos.Tables(0).Rows(0)
         _solicitud = New Solicitud With {
-            .IdSolicitud = dtr("idSolicitud").ToString, .IdBdp = dtr("idBdp").ToString, .Categoria = dtr("idCategoria").ToString,
+            .IdSolicitud = id, .IdBdp = dtr("idBdp").ToString, .Categoria = dtr("idCategoria").ToString,
             .Observaciones = dtr("observaciones").ToString, .Estado = dtr("idEstatus").ToString, .IdProveedor = dtr("idProveedor").ToString,
             .TipoProveedor = dtr("tipoProveedor").ToString, .RfcProveedor = dtr("rfcProveedor").ToString, .NombreProveedor = dtr("nombreProveedor").ToString,
-            .FacturaEnDolares = CBool(dtr("facturaEnDolares")), .TipoCambio = dtr("tipoCambio"), .MotivoSeleccion = dtr("motivoSeleccion").ToString}
+            .FacturaEnDolares = CBool(dtr("facturaEnDolares")), .TipoCambio = dtr("tipoCambio")}
         For Each linea As DataRow In datos.Tables(1).Rows
             Dim renglon = CShort(linea("renglon"))
             _solicitud.Detalle.Add(New SolicitudDetalle With {
-                .IdSolicitud = _solicitud.IdSolicitud, .Renglon = renglon, .IdSubcategoria = linea("idSubcategoria").ToString,
+                .IdSolicitud = id, .Renglon = renglon, .IdSubcategoria = linea("idSubcategoria").ToString,
                 .Concepto = linea("concepto").ToString, .CtaContableConcepto = linea("ctaContableConcepto").ToString, .Cantidad = linea("cantidad"),
                 .Descripcion = linea("descripcion").ToString, .Costo = linea("costo"), .AplicaImpuestos = CBool(linea("aplicaImpuestos")),
                 .AplicaRetenciones = CBool(linea("aplicaRetenciones")), .Impuestos = linea("impuestos"), .Retenciones = linea("retenciones"),
@@ -54,7 +61,6 @@ Public Class OrdenCompraController
                 .DetalleImpuestos = LeeImpuestos(datos.Tables(2).Select("renglon = " & renglon))})
         Next
         GridImpuestos = LeeImpuestos(datos.Tables(3).Select())
-        FolioSolicitudCotizacion = folio
     End Sub
 
     Private Shared Function LeeImpuestos(ByVal renglones As DataRow()) As List(Of SolicitudDetalleImpuesto)
@@ -170,5 +176,96 @@ Public Class OrdenCompraController
                                                      ByVal opc As Integer) As Boolean
         Return _conexiones.Write_ConvierteEnOrdenCompra(folio, usuario, anio, opc, mensaje)
     End Function
+
+#Region "Órdenes de compra"
+
+    ''' <summary>
+    ''' Loads the order (its id in Solicitud.IdSolicitud) with the lines and taxes of its quotation;
+    ''' iva and ret are its taxes and retentions, as text.
+    ''' </summary>
+    Public Sub CargaDetalleOrdenCompra(ByVal idOrdenCompra As String, ByRef iva As String, ByRef ret As String)
+        Dim datos = _conexiones.Get_OrdenCompra(idOrdenCompra)
+        If datos.Tables(0).Rows.Count = 0 Then
+            Throw New Exception("No existe la orden de compra " & idOrdenCompra)
+        End If
+        LeeCotizacion(datos, idOrdenCompra)
+        Dim dtr = datos.Tables(0).Rows(0)
+        _solicitud.Sucursal = dtr("sucursal").ToString
+        _solicitud.TipoCambioIxrario = dtr("tipoCambioIxrario")
+        _solicitud.MontoBdp = dtr("montoBdp")
+        iva = CDec(dtr("impuestos")).ToString()
+        ret = CDec(dtr("retenciones")).ToString()
+    End Sub
+
+    ''' <summary>"-01", PRORRATEO and the branches.</summary>
+    Public Function ObtenSucursalesParaGasto() As DataTable
+        Return _conexiones.Get_SucursalesParaGasto()
+    End Function
+
+    Public Function OrdenCompraModifica(ByVal idOrdenCompra As String, ByVal sucursal As String, ByRef msg As String) As Boolean
+        Return _conexiones.Write_OrdenCompraModifica(idOrdenCompra, sucursal, msg)
+    End Function
+
+    Public Function OrdenCompraConfirma(ByVal idOrdenCompra As String, ByRef msg As String) As Boolean
+        Return _conexiones.Write_OrdenCompraConfirma(idOrdenCompra, msg)
+    End Function
+
+    ''' <summary>Tables: 0 categories, 1 regions, 2 zones, 3 branches, 4 suppliers, 5 salespeople.</summary>
+    Public Function OrdenesCompraIndiceFiltros(ByVal idRegion As String, ByVal idZona As String, ByVal usuario As String) As DataSet
+        Return _conexiones.Get_IndiceFiltros(idRegion, idZona, usuario)
+    End Function
+
+    Public Function ObtenIndiceOrdenesCompra(ByVal sucursal As String, ByVal categoria As String, ByVal idRegion As String, ByVal idZona As String,
+                                             ByVal fechaInicio As DateTime, ByVal fechaFin As DateTime, ByVal usuario As String, ByVal idProveedor As Integer,
+                                             ByVal idVendedor As String, ByVal beneficiarioCliente As Boolean, ByVal beneficiarioOtro As Boolean,
+                                             ByVal nombreCliente As String) As DataTable
+        Return _conexiones.Get_Indice(sucursal, categoria, idRegion, idZona, fechaInicio, fechaFin, usuario, idProveedor, idVendedor,
+                                      beneficiarioCliente, beneficiarioOtro, nombreCliente)
+    End Function
+
+    ''' <summary>Every branch with its region, whether it takes part in the split, its percentage and cost.</summary>
+    Public Function ObtenRelacionSucursalesGastos(ByVal idOrdenCompra As String) As DataTable
+        Return _conexiones.Get_SucursalesGasto(idOrdenCompra)
+    End Function
+
+    Public Function CreaTablaRelacionSucursalesGastos() As DataTable
+        Dim tabla As New DataTable
+        tabla.Columns.Add("idOrdenCompra", GetType(String))
+        tabla.Columns.Add("idSucursal", GetType(String))
+        tabla.Columns.Add("idRegion", GetType(String))
+        tabla.Columns.Add("porcentajeGastos", GetType(Decimal))
+        Return tabla
+    End Function
+
+    Public Sub AnadeRenglonSucursalGastos(ByVal idOrdenCompra As String, ByVal sucursal As String, ByVal idRegion As String, ByVal porcentaje As Decimal,
+                                          ByVal tabla As DataTable)
+        tabla.Rows.Add(idOrdenCompra, sucursal, idRegion, porcentaje)
+    End Sub
+
+    ''' <summary>The split must add up to 100%.</summary>
+    Public Function GuardaRelacionSucursalesGastos(ByVal idOrdenCompra As String, ByVal tabla As DataTable, ByRef msg As String) As Boolean
+        Return _conexiones.Write_SucursalesGasto(idOrdenCompra, tabla, msg)
+    End Function
+
+    ''' <summary>Tables: 0 the evidence types, 1 the order's evidence, 2 the user's role and the files accepted.</summary>
+    Public Function EvidenciaLista(ByVal idOrdenCompra As String, ByVal usuario As String) As DataSet
+        Return _conexiones.Get_Evidencias(idOrdenCompra, usuario)
+    End Function
+
+    Public Function EvidenciaGuarda(ByVal idOrdenCompra As String, ByVal tipoEvidencia As Short, ByVal nombreNormalizado As String, ByVal nombreArchivo As String,
+                                    ByVal archivo As Byte(), ByVal usuario As String, ByVal anio As String, ByVal numFactura As String, ByVal fechaFactura As Date,
+                                    ByRef alerta As String) As Boolean
+        Return _conexiones.Write_Evidencia(idOrdenCompra, tipoEvidencia, nombreNormalizado, nombreArchivo, archivo, usuario, anio, numFactura, fechaFactura, alerta)
+    End Function
+
+    Public Function EvidenciaCargaArchivo(ByVal folio As Short) As Byte()
+        Return _conexiones.Get_EvidenciaArchivo(folio)
+    End Function
+
+    Public Function EvidenciaElimina(ByVal folio As Short, ByRef alerta As String) As Boolean
+        Return _conexiones.Write_EvidenciaElimina(folio, alerta)
+    End Function
+
+#End Region
 
 End Class

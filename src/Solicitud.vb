@@ -22,6 +22,11 @@ Public Class Solicitud
     Public Property FacturaEnDolares As Boolean
     Public Property TipoCambio As Decimal
     Public Property MotivoSeleccion As String
+    ' A purchase order: its branch ("PRORRATEO" when split), the BDP's exchange rate on its date and
+    ' the part of its cost the BDP reimburses.
+    Public Property Sucursal As String
+    Public Property TipoCambioIxrario As Decimal
+    Public Property MontoBdp As Decimal
 
     ''' <summary>The sum of the lines' amounts.</summary>
     Public ReadOnly Property MontoTotal As Decimal

@@ -124,7 +124,6 @@ Partial Class frmEspecifiqueSucursalesGasto
         '
         Me.DgvPctjeGastos.HeaderText = "Pctje"
         Me.DgvPctjeGastos.Name = "DgvPctjeGastos"
-        Me.DgvPctjeGastos.ReadOnly = True
         Me.DgvPctjeGastos.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DgvPctjeGastos.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '

@@ -47,13 +47,13 @@ Public Class frmEspecifiqueSucursalesGasto
 
         If e.ColumnIndex = dgvSucursalesGasto.Columns("DgvActivo").Index Then
 
-            If CBool(dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvActivo").Value) Then
+            If CBool(dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvActivo").EditedFormattedValue) Then
                 dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvPctjeGastos").ReadOnly = False
             Else
                 ' Unchecking a branch resets its percentage to 0 so it stops counting toward the
                 ' total.
                 dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvPctjeGastos").Value = 0.00
-                dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvPctjeGastos").ReadOnly = False
+                dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvPctjeGastos").ReadOnly = True
             End If
 
         End If
@@ -64,6 +64,7 @@ Public Class frmEspecifiqueSucursalesGasto
 
         If e.ColumnIndex = dgvSucursalesGasto.Columns("DgvPctjeGastos").Index AndAlso Not CBool(dgvSucursalesGasto.Rows(e.RowIndex).Cells("DgvActivo").Value) Then
             MsgBox("No es posible editar sin que se haya activado", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error (Asigna porcentaje)")
+            e.Cancel = True
         End If
 
     End Sub

@@ -252,6 +252,7 @@ Partial Class frmIndiceCotizaciones
         Me.btnBuscarCliente.Image = CType(resources.GetObject("btnBuscarCliente.Image"), System.Drawing.Image)
         Me.btnBuscarCliente.Location = New System.Drawing.Point(723, 377)
         Me.btnBuscarCliente.Name = "btnBuscarCliente"
+        Me.btnBuscarCliente.Text = "..."
         Me.btnBuscarCliente.Size = New System.Drawing.Size(34, 16)
         Me.btnBuscarCliente.TabIndex = 10
         Me.btnBuscarCliente.UseVisualStyleBackColor = True
@@ -333,6 +334,7 @@ Partial Class frmIndiceCotizaciones
         Me.btnBuscarVendedor.Image = CType(resources.GetObject("btnBuscarVendedor.Image"), System.Drawing.Image)
         Me.btnBuscarVendedor.Location = New System.Drawing.Point(203, 377)
         Me.btnBuscarVendedor.Name = "btnBuscarVendedor"
+        Me.btnBuscarVendedor.Text = "..."
         Me.btnBuscarVendedor.Size = New System.Drawing.Size(34, 16)
         Me.btnBuscarVendedor.TabIndex = 18
         Me.btnBuscarVendedor.UseVisualStyleBackColor = True
@@ -343,6 +345,7 @@ Partial Class frmIndiceCotizaciones
         Me.btnBUscarProveedor.Image = CType(resources.GetObject("btnBUscarProveedor.Image"), System.Drawing.Image)
         Me.btnBUscarProveedor.Location = New System.Drawing.Point(203, 399)
         Me.btnBUscarProveedor.Name = "btnBUscarProveedor"
+        Me.btnBUscarProveedor.Text = "..."
         Me.btnBUscarProveedor.Size = New System.Drawing.Size(34, 16)
         Me.btnBUscarProveedor.TabIndex = 19
         Me.btnBUscarProveedor.UseVisualStyleBackColor = True

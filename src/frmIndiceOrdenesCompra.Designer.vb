@@ -362,6 +362,7 @@ Partial Class frmIndiceOrdenesCompra
         Me.btnBuscarCliente.Image = CType(resources.GetObject("btnBuscarCliente.Image"), System.Drawing.Image)
         Me.btnBuscarCliente.Location = New System.Drawing.Point(203, 421)
         Me.btnBuscarCliente.Name = "btnBuscarCliente"
+        Me.btnBuscarCliente.Text = "..."
         Me.btnBuscarCliente.Size = New System.Drawing.Size(34, 23)
         Me.btnBuscarCliente.TabIndex = 11
         Me.btnBuscarCliente.UseVisualStyleBackColor = True

@@ -38,14 +38,14 @@ Public Class frmIndiceOrdenesCompra
         _utils.LimpiaActiva(cbZona)
         _utils.LimpiaActiva(cbCategoria)
         _utils.LimpiaActiva(cbVendedor)
-        ' The range defaults to January 1 of the current year through today. The start can never
-        ' go past December 31 of the current year.
+        ' The range defaults to January 1 of the current year through today. Neither date can go
+        ' past December 31 of the current year.
         dtFechaInicioBusqueda.Value = New DateTime(DateTime.Today.Year, 1, 1)
         dtFechaFinBusqueda.Value = DateTime.Today
         dtFechaInicioBusqueda.MinDate = New DateTime(2023, 1, 1)
         dtFechaInicioBusqueda.MaxDate = New DateTime(DateTime.Today.Year, 12, 31)
         dtFechaFinBusqueda.MinDate = dtFechaInicioBusqueda.MinDate
-        dtFechaFinBusqueda.MaxDate = dtFechaFinBusqueda.MaxDate
+        dtFechaFinBusqueda.MaxDate = dtFechaInicioBusqueda.MaxDate
 
         _utils.LimpiaActiva(txtIdCliente)
         cbxBeneficiarioCliente.Checked = True

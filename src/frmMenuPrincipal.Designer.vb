@@ -25,6 +25,7 @@ Partial Class frmMenuPrincipal
         Me.btnPresupuesto = New System.Windows.Forms.Button
         Me.btnSolicitudes = New System.Windows.Forms.Button
         Me.btnCotizaciones = New System.Windows.Forms.Button
+        Me.btnOrdenesCompra = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -36,6 +37,7 @@ Partial Class frmMenuPrincipal
         Me.flpMenu.Controls.Add(Me.btnPresupuesto)
         Me.flpMenu.Controls.Add(Me.btnSolicitudes)
         Me.flpMenu.Controls.Add(Me.btnCotizaciones)
+        Me.flpMenu.Controls.Add(Me.btnOrdenesCompra)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -72,6 +74,12 @@ Partial Class frmMenuPrincipal
         Me.btnCotizaciones.Size = New System.Drawing.Size(260, 30)
         Me.btnCotizaciones.Text = "C&otizaciones"
         '
+        'btnOrdenesCompra
+        '
+        Me.btnOrdenesCompra.Name = "btnOrdenesCompra"
+        Me.btnOrdenesCompra.Size = New System.Drawing.Size(260, 30)
+        Me.btnOrdenesCompra.Text = "&Órdenes de compra"
+        '
         'btnSalir
         '
         Me.btnSalir.Name = "btnSalir"
@@ -95,5 +103,6 @@ Partial Class frmMenuPrincipal
     Friend WithEvents btnPresupuesto As System.Windows.Forms.Button
     Friend WithEvents btnSolicitudes As System.Windows.Forms.Button
     Friend WithEvents btnCotizaciones As System.Windows.Forms.Button
+    Friend WithEvents btnOrdenesCompra As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

@@ -23,6 +23,10 @@ Public Class frmMenuPrincipal
         Call New frmPrincipalCotizaciones().Show()
     End Sub
 
+    Private Sub btnOrdenesCompra_Click(sender As Object, e As EventArgs) Handles btnOrdenesCompra.Click
+        Call New frmPrincipalOrdenesCompra().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub

@@ -805,6 +805,7 @@ Partial Class frmOrdenCompra
         Me.btnBuscarProveedor.Image = CType(resources.GetObject("btnBuscarProveedor.Image"), System.Drawing.Image)
         Me.btnBuscarProveedor.Location = New System.Drawing.Point(648, 28)
         Me.btnBuscarProveedor.Name = "btnBuscarProveedor"
+        Me.btnBuscarProveedor.Text = "..."
         Me.btnBuscarProveedor.Size = New System.Drawing.Size(37, 19)
         Me.btnBuscarProveedor.TabIndex = 46
         Me.btnBuscarProveedor.UseVisualStyleBackColor = True
@@ -825,6 +826,7 @@ Partial Class frmOrdenCompra
         Me.btnBuscarSucursales.Image = CType(resources.GetObject("btnBuscarSucursales.Image"), System.Drawing.Image)
         Me.btnBuscarSucursales.Location = New System.Drawing.Point(261, 28)
         Me.btnBuscarSucursales.Name = "btnBuscarSucursales"
+        Me.btnBuscarSucursales.Text = "..."
         Me.btnBuscarSucursales.Size = New System.Drawing.Size(37, 19)
         Me.btnBuscarSucursales.TabIndex = 51
         Me.btnBuscarSucursales.UseVisualStyleBackColor = True
@@ -880,6 +882,7 @@ Partial Class frmOrdenCompra
         Me.Button4.Image = CType(resources.GetObject("Button4.Image"), System.Drawing.Image)
         Me.Button4.Location = New System.Drawing.Point(562, 178)
         Me.Button4.Name = "Button4"
+        Me.Button4.Text = "..."
         Me.Button4.Size = New System.Drawing.Size(34, 16)
         Me.Button4.TabIndex = 57
         Me.Button4.UseVisualStyleBackColor = True
@@ -964,6 +967,7 @@ Partial Class frmOrdenCompra
         Me.btnBuscarImpuesto.Image = CType(resources.GetObject("btnBuscarImpuesto.Image"), System.Drawing.Image)
         Me.btnBuscarImpuesto.Location = New System.Drawing.Point(89, 203)
         Me.btnBuscarImpuesto.Name = "btnBuscarImpuesto"
+        Me.btnBuscarImpuesto.Text = "..."
         Me.btnBuscarImpuesto.Size = New System.Drawing.Size(34, 16)
         Me.btnBuscarImpuesto.TabIndex = 65
         Me.btnBuscarImpuesto.UseVisualStyleBackColor = True

@@ -212,6 +212,7 @@ Partial Class frmSolicitarCompra
         Me.btnBuscarVendedor.Location = New System.Drawing.Point(236, 149)
         Me.btnBuscarVendedor.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.btnBuscarVendedor.Name = "btnBuscarVendedor"
+        Me.btnBuscarVendedor.Text = "..."
         Me.btnBuscarVendedor.Size = New System.Drawing.Size(48, 35)
         Me.btnBuscarVendedor.TabIndex = 8
         Me.btnBuscarVendedor.UseVisualStyleBackColor = True
@@ -457,6 +458,7 @@ Partial Class frmSolicitarCompra
         Me.btnBuscarConcepto.Location = New System.Drawing.Point(296, 64)
         Me.btnBuscarConcepto.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.btnBuscarConcepto.Name = "btnBuscarConcepto"
+        Me.btnBuscarConcepto.Text = "..."
         Me.btnBuscarConcepto.Size = New System.Drawing.Size(138, 49)
         Me.btnBuscarConcepto.TabIndex = 17
         Me.btnBuscarConcepto.TextAlign = System.Drawing.ContentAlignment.BottomCenter
@@ -469,6 +471,7 @@ Partial Class frmSolicitarCompra
         Me.btnBuscarBeneficiario.Location = New System.Drawing.Point(296, 182)
         Me.btnBuscarBeneficiario.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.btnBuscarBeneficiario.Name = "btnBuscarBeneficiario"
+        Me.btnBuscarBeneficiario.Text = "..."
         Me.btnBuscarBeneficiario.Size = New System.Drawing.Size(112, 28)
         Me.btnBuscarBeneficiario.TabIndex = 18
         Me.btnBuscarBeneficiario.UseVisualStyleBackColor = True

@@ -1,0 +1,117 @@
+Public Class OrdenesCompraTests
+
+    Private ReadOnly _ordenCompra As New OrdenCompraController()
+
+    ''' <summary>
+    ''' A purchase order made the way the quotation screens make it: a quotation of supplier 1 with
+    ''' line 1 at 1,000 plus 16% tax less 10% retention, approved, authorised and converted.
+    ''' </summary>
+    Private Function NuevaOrden(anio As Integer, ByRef solicitud As Solicitud) As String
+        Dim idBdp = ""
+        solicitud = DatosPrueba.NuevaSolicitud(anio, idBdp)
+        Dim solicitudes As New SolicitudController()
+        Dim msg As String = ""
+        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnModificacionUsuario, EnumEstados.EnCotizacion, False, "ADMIN", msg), msg)
+        Dim folio As String = ""
+        Assert.True(_ordenCompra.CreaNuevaCotizacion(solicitud.IdSolicitud, "ADMIN", "1", "MORAL", "1", folio, msg), msg)
+        _ordenCompra.CargaCotizacion(solicitud.IdSolicitud, CShort(folio))
+        _ordenCompra.AnadeImpuesto("2110-001", "IVA 16%", "A", "16")
+        _ordenCompra.AnadeImpuesto("2160-001", "RETENCION ISR 10%", "R", "10")
+        Dim linea = _ordenCompra.SolicitudDetalle(0)
+        linea.Costo = 1000 : linea.Impuestos = 160 : linea.Retenciones = 100 : linea.CostoNeto = 1060
+        linea.DetalleImpuestos = _ordenCompra.GridImpuestos.ToList()
+        Assert.True(_ordenCompra.GuardaModificacionesCotizacion(solicitud.IdSolicitud, "ADMIN", msg), msg)
+        Dim cotizaciones As New CotizacionController()
+        Assert.True(cotizaciones.ApruebaCotizacion("ADMIN", idBdp, solicitud.IdSolicitud, anio.ToString, CInt(folio), msg), msg)
+        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnCotizacion, 13, True, "ADMIN", msg), msg)
+        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, 13, 14, True, "ADMIN", msg), msg)
+        Assert.True(_ordenCompra.ConvierteCotizacionEnOrdenCompra(folio, "ADMIN", anio.ToString, msg, 1), msg)
+        Return CStr(DatosPrueba.Ejecuta("SELECT idOrdenCompra FROM bdp.OrdenesCompra WHERE folioCotizacion = @p0", folio))
+    End Function
+
+    <Fact>
+    Public Sub OrdenSeBuscaSeAbreSeAsignaSucursalYSeConfirma()
+        Dim solicitud As Solicitud = Nothing
+        Dim idOrden = NuevaOrden(2070, solicitud)
+        Dim indice = _ordenCompra.ObtenIndiceOrdenesCompra("-01", solicitud.Categoria, "-01", "-01", Today, Today.AddDays(1), "ADMIN", 1, "V001", True, False, "CBA030303EF3")
+        Dim fila = indice.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(idOrden, fila("idOrdenCompra").ToString)
+        Assert.Equal({1060D, 100D}, {CDec(fila("costoTotal")), CDec(fila("montoBdp"))})
+        Assert.Equal(0, _ordenCompra.ObtenIndiceOrdenesCompra("-01", solicitud.Categoria, "-01", "-01", Today.AddDays(1), Today.AddDays(2), "ADMIN", -1, "-01", True, True, "").Rows.Count)
+
+        Dim iva As String = "", ret As String = ""
+        _ordenCompra.CargaDetalleOrdenCompra(idOrden, iva, ret)
+        Assert.Equal({160D, 100D, 1000D}, {Decimal.Parse(iva), Decimal.Parse(ret), _ordenCompra.Solicitud.MontoTotal})
+        Assert.Equal("-01", _ordenCompra.Solicitud.Sucursal)
+
+        Dim msg As String = ""
+        Assert.False(_ordenCompra.OrdenCompraConfirma(idOrden, msg))
+        Assert.False(_ordenCompra.OrdenCompraModifica(idOrden, "-01", msg))
+        Assert.True(_ordenCompra.OrdenCompraModifica(idOrden, "CUU", msg), msg)
+        Assert.True(_ordenCompra.OrdenCompraConfirma(idOrden, msg), msg)
+        ' Once confirmed it can no longer be changed.
+        Assert.False(_ordenCompra.OrdenCompraModifica(idOrden, "PRORRATEO", msg))
+        Assert.Equal(String.Format("La orden de compra {0} ya fue confirmada; no es posible modificarla", idOrden), msg)
+    End Sub
+
+    <Fact>
+    Public Sub PantallaDeIndiceListaLasOrdenesDelAnio()
+        Dim solicitud As Solicitud = Nothing
+        Dim idOrden = NuevaOrden(2073, solicitud)
+        Using indice As New frmIndiceOrdenesCompra()
+            indice.Show()
+            ' Neither date of the search goes past the end of the current year.
+            Dim fin = CType(indice.Controls.Find("dtFechaFinBusqueda", True).Single(), DateTimePicker)
+            Assert.Equal(New Date(Today.Year, 12, 31), fin.MaxDate)
+            indice.Refrescar()
+            Dim idBdp As String = "", seleccionada As String = ""
+            indice.ObtenOrdenCompraSeleccionada(idBdp, seleccionada)
+            Assert.Equal({solicitud.IdBdp, idOrden}, {idBdp, seleccionada})
+            indice.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProrrateoEntreSucursalesDebeSumar100()
+        Dim solicitud As Solicitud = Nothing
+        Dim idOrden = NuevaOrden(2071, solicitud)
+        Dim msg As String = ""
+        Assert.True(_ordenCompra.OrdenCompraModifica(idOrden, "PRORRATEO", msg), msg)
+        Dim sucursales = _ordenCompra.ObtenRelacionSucursalesGastos(idOrden).Rows.Cast(Of DataRow).ToList()
+        Dim relacion = _ordenCompra.CreaTablaRelacionSucursalesGastos()
+        _ordenCompra.AnadeRenglonSucursalGastos(idOrden, sucursales(0)("Id_Sucursal"), sucursales(0)("Id_Region"), 60, relacion)
+        _ordenCompra.AnadeRenglonSucursalGastos(idOrden, sucursales(1)("Id_Sucursal"), sucursales(1)("Id_Region"), 30, relacion)
+        Assert.False(_ordenCompra.GuardaRelacionSucursalesGastos(idOrden, relacion, msg))
+        Assert.Equal("La suma de los porcentajes de las sucursales debe ser 100%", msg)
+
+        relacion.Rows(1)("porcentajeGastos") = 40D
+        Assert.True(_ordenCompra.GuardaRelacionSucursalesGastos(idOrden, relacion, msg), msg)
+        Dim guardada = _ordenCompra.ObtenRelacionSucursalesGastos(idOrden).Rows.Cast(Of DataRow).Where(Function(r) CBool(r("activa"))).ToList()
+        Assert.Equal({636D, 424D}, guardada.Select(Function(r) Math.Round(CDec(r("totalGastos")), 2)).ToArray())
+        Assert.True(_ordenCompra.OrdenCompraConfirma(idOrden, msg), msg)
+    End Sub
+
+    <Fact>
+    Public Sub EvidenciaRegresaLosMismosBytesYSeElimina()
+        Dim solicitud As Solicitud = Nothing
+        Dim idOrden = NuevaOrden(2072, solicitud)
+        Dim lista = _ordenCompra.EvidenciaLista(idOrden, "ADMIN")
+        Dim tipos = lista.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray()
+        Assert.Equal({"-01", "FACTURA", "FACTURAXML", "ARTICULO1;1", "ARTICULO2;2"}, tipos)
+        Assert.False(CBool(lista.Tables(2).Rows(0)("usuarioNormal")))
+
+        Dim bytes(7000) As Byte
+        Call New Random(11).NextBytes(bytes)
+        Dim alerta As String = ""
+        Assert.True(_ordenCompra.EvidenciaGuarda(idOrden, 1, "ARTICULO1", "foto.jpg", bytes, "ADMIN", "2072", "", Today, alerta), alerta)
+        Dim evidencia = _ordenCompra.EvidenciaLista(idOrden, "ADMIN").Tables(1).Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"FOTOGRAFIA", "CARTEL", "foto.jpg"}, {evidencia("tipoEvidencia").ToString, evidencia("descripcion").ToString, evidencia("nombreArchivo").ToString})
+        Dim folio = CShort(evidencia("folio"))
+        Assert.Equal(bytes, _ordenCompra.EvidenciaCargaArchivo(folio))
+
+        Assert.True(_ordenCompra.EvidenciaElimina(folio, alerta), alerta)
+        Assert.False(_ordenCompra.EvidenciaElimina(folio, alerta))
+        Assert.Equal(0, _ordenCompra.EvidenciaLista(idOrden, "ADMIN").Tables(1).Rows.Count)
+    End Sub
+
+End Class
