@@ -138,4 +138,24 @@ Public Class OrdenCompraConexiones
         Return EjecutaEscritura(ComandoProcedimiento("bdp.EvidenciaElimina", "@ParIntFolio", folio), msgSalida)
     End Function
 
+    Public Function Get_ReclamoFiltros(ByVal anio As String) As DataSet
+        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.ReclamoFiltros", "@ParCadAnio", anio))
+    End Function
+
+    Public Function Get_ReclamoOrdenes(ByVal anio As String, ByVal periodo As String) As DataTable
+        Return Consulta("bdp.ReclamoOrdenesCompra", "@ParCadAnio", anio, "@ParCadIdPeriodo", periodo)
+    End Function
+
+    Public Function Get_ReclamoValidacion(ByVal ordenes As DataTable) As DataSet
+        Dim Cm = ComandoProcedimiento("bdp.ReclamoValidacion")
+        AnadeTabla(Cm, "@ParTblOrdenes", "bdp.TipoOrdenesCompra", ordenes)
+        Return ConsultaProcedimiento(Cm)
+    End Function
+
+    Public Function Get_ReclamoPresentacion(ByVal anio As String, ByVal ordenes As DataTable) As DataSet
+        Dim Cm = ComandoProcedimiento("bdp.ReclamoPresentacion", "@ParCadAnio", anio)
+        AnadeTabla(Cm, "@ParTblOrdenes", "bdp.TipoOrdenesCompra", ordenes)
+        Return ConsultaProcedimiento(Cm)
+    End Function
+
 End Class

@@ -268,4 +268,40 @@ Public Class OrdenCompraController
 
 #End Region
 
+#Region "Reclamos"
+
+    ''' <summary>Tables: 0 the BDP years, 1 the periods of the year given ("-01": none).</summary>
+    Public Function ReclamoFiltros(ByVal anio As String) As DataSet
+        Return _conexiones.Get_ReclamoFiltros(anio)
+    End Function
+
+    ''' <summary>The confirmed orders created in the period, to be marked for the claim.</summary>
+    Public Function ReclamoCargaOrdenesCompra(ByVal anio As String, ByVal periodo As String) As DataTable
+        Return _conexiones.Get_ReclamoOrdenes(anio, periodo)
+    End Function
+
+    ''' <summary>Tables: 0 the orders' articles without a photograph, 1 the orders without an invoice.</summary>
+    Public Function ReclamoEfectuaValidacion(ByVal ordenes As List(Of String)) As DataSet
+        Return _conexiones.Get_ReclamoValidacion(TablaOrdenes(ordenes))
+    End Function
+
+    ''' <summary>
+    ''' Tables: 0 the categories with their number of orders, 1 the orders (by category, in the same
+    ''' order), 2 the photographs of their articles (likewise).
+    ''' </summary>
+    Public Function ReclamoCargaDatosParaPresentacion(ByVal anio As String, ByVal ordenes As List(Of String)) As DataSet
+        Return _conexiones.Get_ReclamoPresentacion(anio, TablaOrdenes(ordenes))
+    End Function
+
+    Private Shared Function TablaOrdenes(ByVal ordenes As List(Of String)) As DataTable
+        Dim tabla As New DataTable
+        tabla.Columns.Add("idOrdenCompra", GetType(String))
+        For Each orden In ordenes
+            tabla.Rows.Add(orden)
+        Next
+        Return tabla
+    End Function
+
+#End Region
+
 End Class

@@ -96,15 +96,12 @@ Public Class frmGeneracionPowerPoint
                             tabla.Cell(renglones + 2, columnas).Shape.TextFrame.TextRange.Text = compraOrdenRenglon(columnas).ToString
                         Next
                     Next
-                    If renglonesFacturas > 0 Then
-                        indiceDiapositiva = indiceDiapositiva + 1
-                        lblDescripcionActividadDetalle.Text = "Generando nueva diapositiva"
-                    End If
+                    indiceDiapositiva = indiceDiapositiva + 1
+                    lblDescripcionActividadDetalle.Text = "Generando nueva diapositiva"
 
                 Next
 
                 'Evidencia
-                indiceDiapositiva = indiceDiapositiva + 1
                 Dim evidenciaCategoria As List(Of DataRow) = ObtenerEvidenciaCategoria(idCategoria)
                 If evidenciaCategoria.Count = 0 Then
                     Continue For

@@ -26,6 +26,7 @@ Partial Class frmMenuPrincipal
         Me.btnSolicitudes = New System.Windows.Forms.Button
         Me.btnCotizaciones = New System.Windows.Forms.Button
         Me.btnOrdenesCompra = New System.Windows.Forms.Button
+        Me.btnReclamos = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -38,6 +39,7 @@ Partial Class frmMenuPrincipal
         Me.flpMenu.Controls.Add(Me.btnSolicitudes)
         Me.flpMenu.Controls.Add(Me.btnCotizaciones)
         Me.flpMenu.Controls.Add(Me.btnOrdenesCompra)
+        Me.flpMenu.Controls.Add(Me.btnReclamos)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -80,6 +82,12 @@ Partial Class frmMenuPrincipal
         Me.btnOrdenesCompra.Size = New System.Drawing.Size(260, 30)
         Me.btnOrdenesCompra.Text = "&Órdenes de compra"
         '
+        'btnReclamos
+        '
+        Me.btnReclamos.Name = "btnReclamos"
+        Me.btnReclamos.Size = New System.Drawing.Size(260, 30)
+        Me.btnReclamos.Text = "BDP - &Reclamos"
+        '
         'btnSalir
         '
         Me.btnSalir.Name = "btnSalir"
@@ -104,5 +112,6 @@ Partial Class frmMenuPrincipal
     Friend WithEvents btnSolicitudes As System.Windows.Forms.Button
     Friend WithEvents btnCotizaciones As System.Windows.Forms.Button
     Friend WithEvents btnOrdenesCompra As System.Windows.Forms.Button
+    Friend WithEvents btnReclamos As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

@@ -27,6 +27,10 @@ Public Class frmMenuPrincipal
         Call New frmPrincipalOrdenesCompra().Show()
     End Sub
 
+    Private Sub btnReclamos_Click(sender As Object, e As EventArgs) Handles btnReclamos.Click
+        Call New frmReclamo().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub

@@ -139,61 +139,46 @@ Public Class CotizacionesTests
     End Sub
 
     ''' <summary>
-    ''' The quotation screen itself: its taxes, lines and totals; its message boxes are closed as
-    ''' they open, and their captions kept.
+    ''' The quotation screen itself: its taxes, lines and totals.
     ''' </summary>
     <Fact>
     Public Sub PantallaDeCotizacionCalculaTotalesYRechazaRfcInvalido()
         Dim solicitud As Solicitud = Nothing
         Dim folio = NuevaCotizacion(2061, solicitud)
-        Dim mensajes As New List(Of String)
-        Dim cierraMensajes As New Timer With {.Interval = 100}
-        AddHandler cierraMensajes.Tick, Sub()
-                                            For Each abierta In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
-                                                mensajes.Add(abierta.Text)
-                                                abierta.Close()
-                                            Next
-                                        End Sub
-        cierraMensajes.Start()
-        Using forma As New frmSolicitudOrdenCompra(solicitud.IdBdp, solicitud.IdSolicitud)
+        Using respuestas As New Dialogos(), forma As New frmSolicitudOrdenCompra(solicitud.IdBdp, solicitud.IdSolicitud)
             forma.Show()
-            Busca(Of ComboBox)(forma, "cbCotizacion").SelectedValue = folio.ToString
+            Dialogos.Busca(Of ComboBox)(forma, "cbCotizacion").SelectedValue = folio.ToString
             For Each cuenta In {"2110-001", "2160-001", "2110-002"}
-                Busca(Of TextBox)(forma, "txtIdImpuesto").Text = cuenta
-                Busca(Of Button)(forma, "btnAgregarImpuesto").PerformClick()
+                Dialogos.Busca(Of TextBox)(forma, "txtIdImpuesto").Text = cuenta
+                Dialogos.Busca(Of Button)(forma, "btnAgregarImpuesto").PerformClick()
             Next
             ' Removing one tax leaves the others in the grid, where the lines take them from.
-            Dim impuestos = Busca(Of DataGridView)(forma, "dgvImpuestos")
+            Dim impuestos = Dialogos.Busca(Of DataGridView)(forma, "dgvImpuestos")
             impuestos.Rows(2).Selected = True
-            Busca(Of Button)(forma, "btnEliminarImpuesto").PerformClick()
+            Dialogos.Busca(Of Button)(forma, "btnEliminarImpuesto").PerformClick()
             Assert.Equal(2, impuestos.Rows.Count)
 
             ' Line 1 modified, then a new line: 100 with 16% and 10% gives 16, 10 and 106.
-            Dim articulos = Busca(Of DataGridView)(forma, "dgvArticulos")
+            Dim articulos = Dialogos.Busca(Of DataGridView)(forma, "dgvArticulos")
             GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
                 articulos, {New DataGridViewCellEventArgs(articulos.Columns("DgvBtnModificarArticulos").Index, 0)})
-            Busca(Of TextBox)(forma, "txtImporteArticulo").Text = "20"
-            Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
+            Dialogos.Busca(Of TextBox)(forma, "txtImporteArticulo").Text = "20"
+            Dialogos.Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
             Captura(forma, "TLE010101AB1", "100")
-            Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
-            Assert.Equal({"16.00", "10.00", "120.00", "126.00"}, {"txtImpuestos", "txtRetenciones", "txtSubtotal", "txtTotal"}.Select(Function(n) Busca(Of TextBox)(forma, n).Text).ToArray())
+            Dialogos.Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
+            Assert.Equal({"16.00", "10.00", "120.00", "126.00"}, {"txtImpuestos", "txtRetenciones", "txtSubtotal", "txtTotal"}.Select(Function(n) Dialogos.Busca(Of TextBox)(forma, n).Text).ToArray())
             Dim lineas = OrdenCompraDe(forma).SolicitudDetalle
             Assert.Equal({1S, 2S, 3S}, lineas.Select(Function(d) d.Renglon).ToArray())
             Assert.Equal({"MATERIAL PROMOCIONAL", "6010-003"}, {lineas(0).Concepto, lineas(0).CtaContableConcepto})
 
             ' An RFC in lowercase is refused.
             Captura(forma, "tle010101ab1", "50")
-            Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
-            Assert.Equal("Error (Añade artículo)", mensajes.Last())
+            Dialogos.Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
+            Assert.Equal("Error (Añade artículo)", respuestas.Mensajes.Last())
             Assert.Equal(3, OrdenCompraDe(forma).SolicitudDetalle.Count)
             forma.Close()
         End Using
-        cierraMensajes.Stop()
     End Sub
-
-    Private Shared Function Busca(Of T As Control)(forma As Form, nombre As String) As T
-        Return CType(forma.Controls.Find(nombre, True).Single(), T)
-    End Function
 
     Private Shared Function OrdenCompraDe(forma As Form) As OrdenCompraController
         Return CType(forma.GetType().GetField("_ordenCompraController", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(forma), OrdenCompraController)
@@ -201,14 +186,14 @@ Public Class CotizacionesTests
 
     ''' <summary>A new line that takes the taxes and the retentions.</summary>
     Private Shared Sub Captura(forma As Form, rfc As String, importe As String)
-        Busca(Of TextBox)(forma, "txtRfcBeneficiario").Text = rfc
-        Busca(Of TextBox)(forma, "txtNombreBeneficiario").Text = "TIENDA LA ESQUINA"
-        Busca(Of TextBox)(forma, "txtConcepto").Text = "6010-003"
-        Busca(Of TextBox)(forma, "txtCantidad").Text = "2"
-        Busca(Of TextBox)(forma, "txtDescripcionProducto").Text = "LONA"
-        Busca(Of TextBox)(forma, "txtImporteArticulo").Text = importe
-        Busca(Of CheckBox)(forma, "cbxAplicaImpuestos").Checked = True
-        Busca(Of CheckBox)(forma, "cbxAplicaRetenciones").Checked = True
+        Dialogos.Busca(Of TextBox)(forma, "txtRfcBeneficiario").Text = rfc
+        Dialogos.Busca(Of TextBox)(forma, "txtNombreBeneficiario").Text = "TIENDA LA ESQUINA"
+        Dialogos.Busca(Of TextBox)(forma, "txtConcepto").Text = "6010-003"
+        Dialogos.Busca(Of TextBox)(forma, "txtCantidad").Text = "2"
+        Dialogos.Busca(Of TextBox)(forma, "txtDescripcionProducto").Text = "LONA"
+        Dialogos.Busca(Of TextBox)(forma, "txtImporteArticulo").Text = importe
+        Dialogos.Busca(Of CheckBox)(forma, "cbxAplicaImpuestos").Checked = True
+        Dialogos.Busca(Of CheckBox)(forma, "cbxAplicaRetenciones").Checked = True
     End Sub
 
 End Class

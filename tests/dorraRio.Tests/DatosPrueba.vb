@@ -44,10 +44,14 @@ Public Module DatosPrueba
 
     ''' <summary>A saved request with a line per subcategory: 1 needs an attachment, 2 an ROI justification.</summary>
     Public Function NuevaSolicitud(anio As Integer, ByRef idBdp As String) As Solicitud
-        Dim solicitudes As New SolicitudController()
         Dim idCategoria = ""
         Dim subcategorias As String() = Nothing
         idBdp = DatosPrueba.BdpAbiertoConConceptos(anio, idCategoria, subcategorias)
+        Return NuevaSolicitud(idCategoria, subcategorias)
+    End Function
+
+    Public Function NuevaSolicitud(idCategoria As String, subcategorias As String()) As Solicitud
+        Dim solicitudes As New SolicitudController()
         Dim solicitud As New Solicitud With {.Categoria = idCategoria, .Observaciones = "CARTELES", .FechaHoraCreacion = Now,
                                              .IdSolicitud = "", .IdVendedor = "V001", .NoAplicaVendedor = False}
         Assert.True(solicitudes.GuardaSolicitud(solicitud, "ADMIN"))
@@ -59,6 +63,32 @@ Public Module DatosPrueba
         Next
         Assert.True(solicitudes.GuardaDetalleSolicitud(solicitud, "ADMIN"))
         Return solicitud
+    End Function
+
+    ''' <summary>
+    ''' A purchase order made the way the quotation screens make it: a quotation of supplier 1 with
+    ''' line 1 at 1,000 plus 16% tax less 10% retention, approved, authorised and converted.
+    ''' </summary>
+    Public Function NuevaOrden(solicitud As Solicitud, idBdp As String, anio As Integer) As String
+        Dim ordenCompra As New OrdenCompraController()
+        Dim solicitudes As New SolicitudController()
+        Dim msg As String = ""
+        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnModificacionUsuario, EnumEstados.EnCotizacion, False, "ADMIN", msg), msg)
+        Dim folio As String = ""
+        Assert.True(ordenCompra.CreaNuevaCotizacion(solicitud.IdSolicitud, "ADMIN", "1", "MORAL", "1", folio, msg), msg)
+        ordenCompra.CargaCotizacion(solicitud.IdSolicitud, CShort(folio))
+        ordenCompra.AnadeImpuesto("2110-001", "IVA 16%", "A", "16")
+        ordenCompra.AnadeImpuesto("2160-001", "RETENCION ISR 10%", "R", "10")
+        Dim linea = ordenCompra.SolicitudDetalle(0)
+        linea.Costo = 1000 : linea.Impuestos = 160 : linea.Retenciones = 100 : linea.CostoNeto = 1060
+        linea.DetalleImpuestos = ordenCompra.GridImpuestos.ToList()
+        Assert.True(ordenCompra.GuardaModificacionesCotizacion(solicitud.IdSolicitud, "ADMIN", msg), msg)
+        Dim cotizaciones As New CotizacionController()
+        Assert.True(cotizaciones.ApruebaCotizacion("ADMIN", idBdp, solicitud.IdSolicitud, anio.ToString, CInt(folio), msg), msg)
+        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnCotizacion, 13, True, "ADMIN", msg), msg)
+        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, 13, 14, True, "ADMIN", msg), msg)
+        Assert.True(ordenCompra.ConvierteCotizacionEnOrdenCompra(folio, "ADMIN", anio.ToString, msg, 1), msg)
+        Return CStr(Ejecuta("SELECT idOrdenCompra FROM bdp.OrdenesCompra WHERE folioCotizacion = @p0", folio))
     End Function
 
 End Module

@@ -2,31 +2,10 @@ Public Class OrdenesCompraTests
 
     Private ReadOnly _ordenCompra As New OrdenCompraController()
 
-    ''' <summary>
-    ''' A purchase order made the way the quotation screens make it: a quotation of supplier 1 with
-    ''' line 1 at 1,000 plus 16% tax less 10% retention, approved, authorised and converted.
-    ''' </summary>
     Private Function NuevaOrden(anio As Integer, ByRef solicitud As Solicitud) As String
         Dim idBdp = ""
         solicitud = DatosPrueba.NuevaSolicitud(anio, idBdp)
-        Dim solicitudes As New SolicitudController()
-        Dim msg As String = ""
-        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnModificacionUsuario, EnumEstados.EnCotizacion, False, "ADMIN", msg), msg)
-        Dim folio As String = ""
-        Assert.True(_ordenCompra.CreaNuevaCotizacion(solicitud.IdSolicitud, "ADMIN", "1", "MORAL", "1", folio, msg), msg)
-        _ordenCompra.CargaCotizacion(solicitud.IdSolicitud, CShort(folio))
-        _ordenCompra.AnadeImpuesto("2110-001", "IVA 16%", "A", "16")
-        _ordenCompra.AnadeImpuesto("2160-001", "RETENCION ISR 10%", "R", "10")
-        Dim linea = _ordenCompra.SolicitudDetalle(0)
-        linea.Costo = 1000 : linea.Impuestos = 160 : linea.Retenciones = 100 : linea.CostoNeto = 1060
-        linea.DetalleImpuestos = _ordenCompra.GridImpuestos.ToList()
-        Assert.True(_ordenCompra.GuardaModificacionesCotizacion(solicitud.IdSolicitud, "ADMIN", msg), msg)
-        Dim cotizaciones As New CotizacionController()
-        Assert.True(cotizaciones.ApruebaCotizacion("ADMIN", idBdp, solicitud.IdSolicitud, anio.ToString, CInt(folio), msg), msg)
-        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnCotizacion, 13, True, "ADMIN", msg), msg)
-        Assert.True(solicitudes.CambiaEstatus(solicitud.IdSolicitud, 13, 14, True, "ADMIN", msg), msg)
-        Assert.True(_ordenCompra.ConvierteCotizacionEnOrdenCompra(folio, "ADMIN", anio.ToString, msg, 1), msg)
-        Return CStr(DatosPrueba.Ejecuta("SELECT idOrdenCompra FROM bdp.OrdenesCompra WHERE folioCotizacion = @p0", folio))
+        Return DatosPrueba.NuevaOrden(solicitud, idBdp, anio)
     End Function
 
     <Fact>

@@ -1,0 +1,47 @@
+''' <summary>
+''' Answers the program's dialogs while a test drives a screen: each message box is closed and its
+''' caption kept; a "Save As" dialog takes the file given (one that does not exist yet: the question
+''' whether to replace it is not answered).
+''' </summary>
+Public Class Dialogos
+    Implements IDisposable
+
+    Public ReadOnly Mensajes As New List(Of String)
+    Public Property Archivo As String
+    Private ReadOnly _reloj As New Timer With {.Interval = 100}
+
+    Public Sub New()
+        AddHandler _reloj.Tick, AddressOf Responde
+        _reloj.Start()
+    End Sub
+
+    Private Sub Responde(sender As Object, e As EventArgs)
+        For Each abierta In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+            If abierta.GetType().Name = "MessageBoxForm" Then
+                Mensajes.Add(abierta.Text)
+                abierta.Close()
+            ElseIf abierta.Text = "Save As" Then
+                Controles(abierta).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = Archivo
+                Controles(abierta).OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+            End If
+        Next
+    End Sub
+
+    Private Shared Iterator Function Controles(padre As Control) As IEnumerable(Of Control)
+        For Each hijo As Control In padre.Controls
+            Yield hijo
+            For Each nieto In Controles(hijo)
+                Yield nieto
+            Next
+        Next
+    End Function
+
+    ''' <summary>A control of the screen, by name.</summary>
+    Public Shared Function Busca(Of T As Control)(forma As Form, nombre As String) As T
+        Return CType(forma.Controls.Find(nombre, True).Single(), T)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _reloj.Dispose()
+    End Sub
+End Class
