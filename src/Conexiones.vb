@@ -5,7 +5,7 @@ Imports System.IO
 ''' <summary>
 ''' The shared connection of the program and the routines that every screen calls.
 ''' </summary>
-Public Module Conexiones
+Partial Public Module Conexiones
     Private _cnnServer As SqlConnection = Nothing
 
     ''' <summary>

@@ -9,4 +9,6 @@ Public Module NetVariables
     Public Glb_Id_Empresa As String = ""
     Public GLb_NombreEmpresa As String = ""
     Public Glb_Periodo_proyeccionVentas As String = ""
+    ' The article chosen in frmSelArticulo.
+    Public Glb_Articulo As String
 End Module

@@ -84,10 +84,10 @@ Public Class frmImportaProyeccionVta
                     fila.Cells("ColUnidadVta").Value = ObtenerCli_Art_Fac(col_id_art, 3)
                     fila.Cells("col_fc").Value = ObtenerCli_Art_Fac(col_id_art, 4)
 
-                    ' Invoiced volume is taken for the current calendar year and month from the
-                    ' system clock, not from the year and period shown on the form.
+                    ' Invoiced volume is taken for the year and month (a month name) shown on the
+                    ' form, as the projection screen takes it.
                     fila.Cells("ColFactor").Value = ConsultaFacturado(col_id_art, idVendedor, _ColId_Cliente, ColId_Sucursal,
-                                                                      Year(Date.Now()), Month(Date.Now()), NetVariables.Glb_Id_Empresa)
+                                                                      Ejerccio, DateTime.ParseExact(Periodo, "MMMM", New CultureInfo("es-MX")).Month, NetVariables.Glb_Id_Empresa)
                     ' Liters are the conversion factor times the projected units, e.g. 1.5 × 20 =
                     ' 30.
                     fila.Cells("ColProyxLts").Value = fila.Cells("col_fc").Value * fila.Cells("ColProyxUnidad").Value

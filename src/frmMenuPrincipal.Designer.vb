@@ -27,6 +27,7 @@ Partial Class frmMenuPrincipal
         Me.btnCotizaciones = New System.Windows.Forms.Button
         Me.btnOrdenesCompra = New System.Windows.Forms.Button
         Me.btnReclamos = New System.Windows.Forms.Button
+        Me.btnProyeccionVentas = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -40,6 +41,7 @@ Partial Class frmMenuPrincipal
         Me.flpMenu.Controls.Add(Me.btnCotizaciones)
         Me.flpMenu.Controls.Add(Me.btnOrdenesCompra)
         Me.flpMenu.Controls.Add(Me.btnReclamos)
+        Me.flpMenu.Controls.Add(Me.btnProyeccionVentas)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -88,6 +90,12 @@ Partial Class frmMenuPrincipal
         Me.btnReclamos.Size = New System.Drawing.Size(260, 30)
         Me.btnReclamos.Text = "BDP - &Reclamos"
         '
+        'btnProyeccionVentas
+        '
+        Me.btnProyeccionVentas.Name = "btnProyeccionVentas"
+        Me.btnProyeccionVentas.Size = New System.Drawing.Size(260, 30)
+        Me.btnProyeccionVentas.Text = "Proyección de &ventas"
+        '
         'btnSalir
         '
         Me.btnSalir.Name = "btnSalir"
@@ -113,5 +121,6 @@ Partial Class frmMenuPrincipal
     Friend WithEvents btnCotizaciones As System.Windows.Forms.Button
     Friend WithEvents btnOrdenesCompra As System.Windows.Forms.Button
     Friend WithEvents btnReclamos As System.Windows.Forms.Button
+    Friend WithEvents btnProyeccionVentas As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

@@ -31,6 +31,10 @@ Public Class frmMenuPrincipal
         Call New frmReclamo().Show()
     End Sub
 
+    Private Sub btnProyeccionVentas_Click(sender As Object, e As EventArgs) Handles btnProyeccionVentas.Click
+        Call New frmProyeccionVtas().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub

@@ -145,7 +145,7 @@ L0:
         End If
     End Sub
 
-    Private Sub GridGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridGral.CellContentDoubleClick
+    Private Sub GridGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridGral.CellDoubleClick
         'validar que si existe al menos un vendedor, al darle doble click
         If GridGral.CurrentRow Is Nothing = False Then
             RellenarTabClientesMod()
@@ -349,9 +349,7 @@ L0:
             Loop
         End If
         Me.lblNumRegistro.Text = num.ToString
-        ' The billed total is the value shown in GridGral, kept in sFacturado, and is not summed
-        ' from the detail.
-        Me.lblFacturadoA.Text = sFacturado
+        Me.lblFacturadoA.Text = GridDet.Rows.Cast(Of DataGridViewRow).Sum(Function(x) Convert.ToDecimal(x.Cells("Facturado").Value)).ToString
         ' This sums the formatted strings after parsing them as decimals. For example, "1,234.50"
         ' and "100.00" give 1334.50 under a culture whose thousands separator is a comma.
         Me.lblProyectadoA.Text = GridDet.Rows.Cast(Of DataGridViewRow).Sum(Function(x) Convert.ToDecimal(x.Cells("Proyectado").Value)).ToString
@@ -391,7 +389,7 @@ L0:
     End Sub
 
 #Region "TAB3"
-    Private Sub GridDet_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridDet.CellContentDoubleClick
+    Private Sub GridDet_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridDet.CellDoubleClick
         If GridDet.CurrentRow Is Nothing = False Then
             RellenarTAB3()
         End If

@@ -116,17 +116,22 @@ Err_Execute:
     End Sub
 
     ''' <summary>
-    ''' This also fires when code assigns a cell, as in cmdAgregaaArt_Click. The recalculation
-    ''' targets the focused row, not e.RowIndex.
+    ''' This also fires when code assigns a cell, as in cmdAgregaaArt_Click, and under Mono while
+    ''' Rows.Add fills a new row whose later cells are still empty. The recalculation targets the
+    ''' focused row, not e.RowIndex.
     ''' </summary>
     Private Sub GridHistorial_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GridHistorial.CellValueChanged
         Dim ProyectadoUxV, ProyectadoLxV, FC As String
         If Me.GridHistorial.CurrentRow IsNot Nothing Then
 
-            ProyectadoUxV = Me.GridHistorial.Item("ColArtProyxUnidad", Me.GridHistorial.CurrentCell.RowIndex).Value.ToString
-            FC = Me.GridHistorial.Item("colFC", Me.GridHistorial.CurrentCell.RowIndex).Value.ToString
+            ProyectadoUxV = Convert.ToString(Me.GridHistorial.Item("ColArtProyxUnidad", Me.GridHistorial.CurrentCell.RowIndex).Value)
+            FC = Convert.ToString(Me.GridHistorial.Item("colFC", Me.GridHistorial.CurrentCell.RowIndex).Value)
 
-            Me.GridHistorial.Item("ColArtProyxLts", Me.GridHistorial.CurrentCell.RowIndex).Value = Val(ProyectadoUxV) * Val(FC)
+            ' Mono raises the event on every assignment, equal or not; assigning only a new value
+            ' ends the recursion where .NET ends it.
+            If Not Object.Equals(Me.GridHistorial.Item("ColArtProyxLts", Me.GridHistorial.CurrentCell.RowIndex).Value, Val(ProyectadoUxV) * Val(FC)) Then
+                Me.GridHistorial.Item("ColArtProyxLts", Me.GridHistorial.CurrentCell.RowIndex).Value = Val(ProyectadoUxV) * Val(FC)
+            End If
         End If
         Contador()
 
@@ -370,6 +375,7 @@ Err_Execute:
             BackgroundWorker1.ReportProgress(100)
         Else
             MsgBox("No hay elementos a exportar")
+            BackgroundWorker1.ReportProgress(100)
         End If
         Exit Sub
 Err_Execute:

@@ -1,13 +1,16 @@
 ''' <summary>
-''' Answers the program's dialogs while a test drives a screen: each message box is closed and its
-''' caption kept; a "Save As" dialog takes the file given (one that does not exist yet: the question
-''' whether to replace it is not answered).
+''' Answers the program's dialogs while a test drives a screen: each message box is closed (or its
+''' button Boton pressed) and its caption and text kept; a "Save As" or "Open File" dialog takes the
+''' file given (to save, one that does not exist yet: the question whether to replace it is not
+''' answered).
 ''' </summary>
 Public Class Dialogos
     Implements IDisposable
 
     Public ReadOnly Mensajes As New List(Of String)
+    Public ReadOnly Textos As New List(Of String)
     Public Property Archivo As String
+    Public Property Boton As String
     Private ReadOnly _reloj As New Timer With {.Interval = 100}
 
     Public Sub New()
@@ -19,10 +22,15 @@ Public Class Dialogos
         For Each abierta In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
             If abierta.GetType().Name = "MessageBoxForm" Then
                 Mensajes.Add(abierta.Text)
-                abierta.Close()
-            ElseIf abierta.Text = "Save As" Then
+                Textos.Add(CStr(abierta.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(abierta)))
+                If Boton Is Nothing Then
+                    abierta.Close()
+                Else
+                    Controles(abierta).OfType(Of Button).First(Function(b) b.Text = Boton).PerformClick()
+                End If
+            ElseIf abierta.Text = "Save As" OrElse abierta.Text = "Open File" Then
                 Controles(abierta).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = Archivo
-                Controles(abierta).OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                Controles(abierta).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
             End If
         Next
     End Sub
