@@ -11,6 +11,8 @@ if ! mariadb -e "SELECT 1" >/dev/null 2>&1; then
 fi
 if [ "${1:-}" = "--recarga" ] || ! mariadb -e "USE dorraRio" >/dev/null 2>&1; then
   db/carga.sh
+  # The stand-in keeps the procedures' parameters it has seen: a reload starts it again.
+  pkill -f SqlServerStandIn.dll || true
 fi
 
 if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then

@@ -27,7 +27,8 @@ CROSS JOIN (SELECT YEAR(CURDATE()) - 1 AS y UNION ALL SELECT YEAR(CURDATE())) a 
 USE dorraRio;
 
 -- One projection per salesperson and month. Estatus: 0 en captura, 1 enviado (pendiente de
--- revisión), 2 aprobado por coordinación, 3 finalizado, 5 correcciones.
+-- revisión), 2 aprobado por coordinación, 3 finalizado, 5 correcciones. Movements have four
+-- digits or more (the review screen takes none shorter than two).
 CREATE TABLE Cli_ProyVtas (
   Movimiento INT AUTO_INCREMENT PRIMARY KEY,
   Id_Empresa VARCHAR(10) NOT NULL,
@@ -39,7 +40,7 @@ CREATE TABLE Cli_ProyVtas (
   Usuario VARCHAR(50) NOT NULL,
   Fecha DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   UNIQUE (Id_Empresa, Id_Vendedor, Ejercicio, Periodo)
-);
+) AUTO_INCREMENT = 1000;
 
 -- Its lines per client and article; a client added without articles yet has one line whose
 -- Articulo is empty.
@@ -166,10 +167,10 @@ BEGIN
   END IF;
 END$$
 
--- 1 the client's name, 2 the article's name, 3 its sales unit, 4 its conversion factor.
+-- 1 the client's name (of a prospect too), 2 the article's name, 3 its sales unit, 4 its conversion factor.
 CREATE PROCEDURE CLI_SP_ObtenerCli_Art_Fac(IN ParCadId VARCHAR(20), IN ParIntOpcion INT)
 BEGIN
-  SELECT CASE ParIntOpcion WHEN 1 THEN (SELECT Nombre FROM cli.Clientes WHERE Id_Cliente = ParCadId)
+  SELECT CASE ParIntOpcion WHEN 1 THEN IFNULL((SELECT Nombre FROM cli.Clientes WHERE Id_Cliente = ParCadId), IF(ParCadId = '---PR1', 'PROSPECTO', NULL))
     WHEN 2 THEN (SELECT Nombre FROM alm.Articulos WHERE Articulo = ParCadId)
     WHEN 3 THEN (SELECT unidadvta FROM alm.Articulos WHERE Articulo = ParCadId)
     WHEN 4 THEN (SELECT CAST(capacidad_operacion AS CHAR) FROM alm.Articulos WHERE Articulo = ParCadId) END;
@@ -224,14 +225,22 @@ BEGIN
   CALL CLI_InsertaLineasProy(ParTblLineas);
 END$$
 
--- The articles of a projection, for its export.
-CREATE PROCEDURE Cli_ObtieneRevisionVend(IN ParCadVendedor VARCHAR(10), IN ParIntMovimiento INT)
+-- The articles of a projection (of one branch, or of all with NULL), with the projection's billed
+-- (PromFct) and projected (FTR) litres. A salesperson without projection has the movement "NA".
+CREATE PROCEDURE CLI_SP_DetalleProyeccion(IN ParCadMovimiento VARCHAR(20), IN ParCadSucursal VARCHAR(10))
 BEGIN
   SELECT l.Id_Sucursal, l.Id_Cliente, l.Nombre AS NombreC, l.Articulo, a.Nombre AS NombreA, a.unidadvta AS Unidad, a.capacidad_operacion,
-         l.Facturado AS TotalFacturado, l.ProyectadoxUnidad AS TotalProyectadoxUnidad, l.ProyectadoxLts AS TotalProyectadoxLts
-  FROM Cli_ProyVtas p JOIN Cli_ProyVtasxClixArt l ON l.Movimiento = p.Movimiento JOIN alm.Articulos a ON a.Articulo = l.Articulo
-  WHERE p.Movimiento = ParIntMovimiento AND p.Id_Vendedor = ParCadVendedor
+         l.Facturado AS TotalFacturado, l.ProyectadoxUnidad AS TotalProyectadoxUnidad, l.ProyectadoxLts AS TotalProyectadoxLts,
+         l.Movimiento, SUM(l.Facturado) OVER () AS PromFct, SUM(l.ProyectadoxLts) OVER () AS FTR
+  FROM Cli_ProyVtasxClixArt l JOIN alm.Articulos a ON a.Articulo = l.Articulo
+  WHERE CAST(l.Movimiento AS CHAR) = ParCadMovimiento AND (ParCadSucursal IS NULL OR l.Id_Sucursal = ParCadSucursal)
   ORDER BY l.Id_Sucursal, l.Nombre, a.Nombre;
+END$$
+
+-- The articles of the salesperson's projection, for its export.
+CREATE PROCEDURE Cli_ObtieneRevisionVend(IN ParCadVendedor VARCHAR(10), IN ParIntMovimiento INT)
+BEGIN
+  CALL CLI_SP_DetalleProyeccion((SELECT Movimiento FROM Cli_ProyVtas WHERE Movimiento = ParIntMovimiento AND Id_Vendedor = ParCadVendedor), NULL);
 END$$
 
 DELIMITER ;

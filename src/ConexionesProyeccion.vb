@@ -14,7 +14,10 @@ Partial Public Module Conexiones
     ''' open while they run other commands, and leave some unclosed when an error stops them.
     ''' </summary>
     Private Function Lector(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As SqlDataReader
-        Dim Cm = ComandoProcedimiento(procedimiento, parametros)
+        Return Lector(ComandoProcedimiento(procedimiento, parametros))
+    End Function
+
+    Private Function Lector(ByVal Cm As SqlCommand) As SqlDataReader
         Cm.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("dorraRio").ConnectionString)
         Cm.Connection.Open()
         Return Cm.ExecuteReader(CommandBehavior.CloseConnection)
@@ -88,16 +91,21 @@ Partial Public Module Conexiones
         ComandoProcedimiento("CLI_SP_ActualizaOperacionAct", "@ParIntOperacion", operacion, "@ParIntMovimiento", movimiento).ExecuteNonQuery()
     End Sub
 
-    ''' <summary>
-    ''' Mails the projection's status to its salesperson, through the SMTP settings of the program
-    ''' (system.net/mailSettings: a server, or a pickup folder).
-    ''' </summary>
+    ''' <summary>Mails the projection's status to its salesperson.</summary>
     Public Sub ComprMailProy(ByVal movimiento As String)
         Dim datos = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_CorreoProyeccion", "@ParIntMovimiento", movimiento)).Tables(0).Rows(0)
+        EnviaCorreo(datos("Correo").ToString, datos("Asunto").ToString, datos("Mensaje").ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Sends a message through the SMTP settings of the program (system.net/mailSettings: a
+    ''' server, or a pickup folder).
+    ''' </summary>
+    Private Sub EnviaCorreo(ByVal para As String, ByVal asunto As String, ByVal mensaje As String)
         Dim correo As New MailMessage()
-        correo.To.Add(datos("Correo").ToString)
-        correo.Subject = datos("Asunto").ToString
-        correo.Body = datos("Mensaje").ToString
+        correo.To.Add(para)
+        correo.Subject = asunto
+        correo.Body = mensaje
         ' Mono's SmtpClient takes only the server and the sender from the settings; the delivery
         ' method and the pickup folder are set from them here.
         Dim ajustes = CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
@@ -132,10 +140,14 @@ Partial Public Module Conexiones
         Return Convert.ToString(ComandoProcedimiento("CLI_SP_InsertarNuevoCliProy", "@ParIntMovimiento", movimiento, "@ParCadSucursal", idSucursal, "@ParCadCliente", idCliente).ExecuteScalar())
     End Function
 
-    Private Sub EjecutaLineasProy(ByVal Cm As SqlCommand, ByVal lineas As DataTable)
-        Dim parametro = Cm.Parameters.AddWithValue("@ParTblLineas", lineas)
+    Private Sub AnadeTablaProy(ByVal Cm As SqlCommand, ByVal nombre As String, ByVal tipo As String, ByVal tabla As DataTable)
+        Dim parametro = Cm.Parameters.AddWithValue(nombre, tabla)
         parametro.SqlDbType = SqlDbType.Structured
-        parametro.TypeName = "TipoProyVtasLineas"
+        parametro.TypeName = tipo
+    End Sub
+
+    Private Sub EjecutaLineasProy(ByVal Cm As SqlCommand, ByVal lineas As DataTable)
+        AnadeTablaProy(Cm, "@ParTblLineas", "TipoProyVtasLineas", lineas)
         Cm.ExecuteNonQuery()
     End Sub
 

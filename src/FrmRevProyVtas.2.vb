@@ -107,10 +107,12 @@ Partial Public Class FrmRevProyVtas
 
         dgv_EditGrid.Rows.Clear()
 
+        _sinRecalculo = True
         If mdrResultados.HasRows Then
             Do While mdrResultados.Read()
-                ' A null billed or projected total is shown as 0 rather than left blank.
-                dgv_EditGrid.Rows.Add(Trim(mdrResultados("Id_Sucursal")), Trim(mdrResultados("Id_Cliente")), Trim(mdrResultados("NombreC")), Trim(mdrResultados("Articulo")), Trim(mdrResultados("NombreA")), Trim(mdrResultados("Unidad")), Trim(mdrResultados("capacidad_operacion")), FormatNumber(IIf(mdrResultados("TotalFacturado") Is DBNull.Value, "0", mdrResultados("TotalFacturado"))), FormatNumber(IIf(mdrResultados("TotalProyectadoxUnidad") Is DBNull.Value, "0", mdrResultados("TotalProyectadoxUnidad"))), FormatNumber(IIf(mdrResultados("TotalProyectadoxLts") Is DBNull.Value, "0", mdrResultados("TotalProyectadoxLts"))))
+                ' A null billed or projected total is shown as 0 rather than left blank. The
+                ' figures carry no thousands separator: btn_Aplicar reads them back with Val.
+                dgv_EditGrid.Rows.Add(Trim(mdrResultados("Id_Sucursal")), Trim(mdrResultados("Id_Cliente")), Trim(mdrResultados("NombreC")), Trim(mdrResultados("Articulo")), Trim(mdrResultados("NombreA")), Trim(mdrResultados("Unidad")), Trim(mdrResultados("capacidad_operacion")), FormatNumber(IIf(mdrResultados("TotalFacturado") Is DBNull.Value, "0", mdrResultados("TotalFacturado")), GroupDigits:=TriState.False), FormatNumber(IIf(mdrResultados("TotalProyectadoxUnidad") Is DBNull.Value, "0", mdrResultados("TotalProyectadoxUnidad")), GroupDigits:=TriState.False), FormatNumber(IIf(mdrResultados("TotalProyectadoxLts") Is DBNull.Value, "0", mdrResultados("TotalProyectadoxLts")), GroupDigits:=TriState.False))
                 ' These labels are overwritten on every row, so they show the values from the last
                 ' row read.
                 lblMov.Text = Trim(mdrResultados("Movimiento"))
@@ -119,6 +121,7 @@ Partial Public Class FrmRevProyVtas
                 Contador = Contador + 1
             Loop
         End If
+        _sinRecalculo = False
 
         Me.Cursor = Cursors.Default
         Me.Text = My.Application.Info.ProductName & " Registros"
@@ -129,6 +132,7 @@ Partial Public Class FrmRevProyVtas
         Exit Sub
 
 ErrHandler:
+        _sinRecalculo = False
         Me.Cursor = Cursors.Default
         mdrResultados = Nothing
         mensaje = Err.Description
@@ -141,7 +145,15 @@ ErrHandler:
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' Mono raises CellValueChanged for each cell that Rows.Add fills and for every assignment,
+    ''' equal or not, where .NET raises it for neither; while this is set the handler leaves the
+    ''' grid alone.
+    ''' </summary>
+    Private _sinRecalculo As Boolean
+
     Private Sub dgv_EditGrid_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgv_EditGrid.CellValueChanged
+        If _sinRecalculo Then Exit Sub
 
         ' Toggling the Revisión column does not recompute the row.
         If dgv_EditGrid.Columns(e.ColumnIndex).HeaderText <> "Revisión" Then
@@ -154,6 +166,7 @@ ErrHandler:
                 Id_Articulo = dgv_EditGrid.Item("col3_4", dgv_EditGrid.CurrentCell.RowIndex).Value.ToString
                 Cantidad = dgv_EditGrid.Item("col3_8", dgv_EditGrid.CurrentCell.RowIndex).Value.ToString
                 Id_Sucursal = dgv_EditGrid.Item("col3_1", dgv_EditGrid.CurrentCell.RowIndex).Value.ToString
+                _sinRecalculo = True
                 dgv_EditGrid.Item("col3_3", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeClienteByProyeccion(cmb_vend.SelectedValue, cmb_selEmpr.Text, Id_Cliente)
                 dgv_EditGrid.Item("col3_5", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloeByProyeccion(cmb_selEmpr.Text, Id_Articulo, 1)
                 dgv_EditGrid.Item("col3_6", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloeByProyeccion(cmb_selEmpr.Text, Id_Articulo, 2)
@@ -165,6 +178,7 @@ ErrHandler:
                 ' The billed amount is looked up for the month after today, not for the period
                 ' chosen in the review combos.
                 dgv_EditGrid.Item("col3_7", dgv_EditGrid.CurrentCell.RowIndex).Value = ConsultaFacturado(Id_Articulo, cmb_vend.SelectedValue, Id_Cliente, Id_Sucursal, DateAdd("m", 1, Date.Now).Year.ToString, DateAdd("m", 1, Date.Now).Month.ToString, cmb_selEmpr.Text)
+                _sinRecalculo = False
 
             End If
         End If
@@ -305,6 +319,7 @@ ErrHandler:
                 ' The sheet must be named "Hoja1".
                 xlWS = xlWB.Worksheets("Hoja1")
                 xlWS.Select()
+                _sinRecalculo = True
                 ' FilaDoble only advances on filled rows, so the first row with an empty column 2
                 ' is read four times in a row, which ends the import. Data starts at row 2, below
                 ' the header row.
@@ -318,13 +333,15 @@ ErrHandler:
                         FilaDoble = FilaDoble + 1
                     End If
                 Loop
+                _sinRecalculo = False
 
                 BackgroundWorker1.ReportProgress(100)
+                MsgBox("Se ha cargado la importacion correctamente", MsgBoxStyle.Information, "Importado con exito")
             End If
-            MsgBox("Se ha cargado la importacion correctamente", MsgBoxStyle.Information, "Importado con exito")
             Exit Sub
 
         Catch ex As Exception
+            _sinRecalculo = False
             BackgroundWorker1.ReportProgress(100)
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error ")
 

@@ -98,12 +98,12 @@ Partial Public Class FrmRevProyVtas
                     dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).DefaultCellStyle.BackColor = Color.MistyRose
                 End If
                 If Glb_PerfilUsuario = "Coordinador vts" Then
-                    If dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(6).Value.ToString = "Finalizado" Then
-                        dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(6).ReadOnly = True
+                    If dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(7).Value.ToString = "Finalizado" Then
+                        dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(7).ReadOnly = True
                     End If
                 End If
-                If dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(6).Value.ToString = "N/A" Then
-                    dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(6).ReadOnly = True
+                If dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(7).Value.ToString = "N/A" Then
+                    dgv_h_main.Rows(dgv_h_main.Rows.Count - 1).Cells(7).ReadOnly = True
                 End If
                 ' The totals add the raw reader values, not the formatted cell text, so thousands
                 ' separators never reach the sum.
@@ -480,9 +480,10 @@ ErrorHandler:
             sortDirectionAscending = True
         End If
         lastSortedColumnIndex = sortedColumnIndex
-        ' Only columns 4 and 5 are sorted, using the decimal comparer. Clicks on other headers
-        ' still record the index, so returning to a sortable column starts ascending.
-        If sortedColumnIndex = 4 Or sortedColumnIndex = 5 Then
+        ' Only columns 5 and 6 (billed and projected) are sorted, using the decimal comparer.
+        ' Clicks on other headers still record the index, so returning to a sortable column
+        ' starts ascending.
+        If sortedColumnIndex = 5 Or sortedColumnIndex = 6 Then
             dgv_h_main.Sort(New DecimalColumnComparer(sortedColumnIndex, sortDirectionAscending))
         End If
     End Sub

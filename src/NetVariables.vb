@@ -11,4 +11,10 @@ Public Module NetVariables
     Public Glb_Periodo_proyeccionVentas As String = ""
     ' The article chosen in frmSelArticulo.
     Public Glb_Articulo As String
+    ' The salesperson chosen in frmSelVendedor, and the client in frmSelCliente.
+    Public sId_VendedorSel As String = ""
+    Public sNombre_VendedorSel As String = ""
+    Public Glb_IdCliente As String = ""
+    Public Glb_NombreCliente As String = ""
+    Public Glb_TipoSucursales_Clientes As String = ""
 End Module

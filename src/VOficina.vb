@@ -21,4 +21,11 @@ Public Module VOficina
         Next
     End Sub
 
+    ''' <summary>Selects every item of the list.</summary>
+    Public Sub seleccionarTodo(ByVal lista As ListBox)
+        For i As Integer = 0 To lista.Items.Count - 1
+            lista.SetSelected(i, True)
+        Next
+    End Sub
+
 End Module

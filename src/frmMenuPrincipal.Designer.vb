@@ -28,6 +28,8 @@ Partial Class frmMenuPrincipal
         Me.btnOrdenesCompra = New System.Windows.Forms.Button
         Me.btnReclamos = New System.Windows.Forms.Button
         Me.btnProyeccionVentas = New System.Windows.Forms.Button
+        Me.btnRevisionProyecciones = New System.Windows.Forms.Button
+        Me.btnTipoRelacionClientes = New System.Windows.Forms.Button
         Me.btnSalir = New System.Windows.Forms.Button
         Me.flpMenu.SuspendLayout()
         Me.SuspendLayout()
@@ -42,6 +44,8 @@ Partial Class frmMenuPrincipal
         Me.flpMenu.Controls.Add(Me.btnOrdenesCompra)
         Me.flpMenu.Controls.Add(Me.btnReclamos)
         Me.flpMenu.Controls.Add(Me.btnProyeccionVentas)
+        Me.flpMenu.Controls.Add(Me.btnRevisionProyecciones)
+        Me.flpMenu.Controls.Add(Me.btnTipoRelacionClientes)
         Me.flpMenu.Controls.Add(Me.btnSalir)
         Me.flpMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flpMenu.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
@@ -96,6 +100,18 @@ Partial Class frmMenuPrincipal
         Me.btnProyeccionVentas.Size = New System.Drawing.Size(260, 30)
         Me.btnProyeccionVentas.Text = "Proyección de &ventas"
         '
+        'btnRevisionProyecciones
+        '
+        Me.btnRevisionProyecciones.Name = "btnRevisionProyecciones"
+        Me.btnRevisionProyecciones.Size = New System.Drawing.Size(260, 30)
+        Me.btnRevisionProyecciones.Text = "Revisión de pro&yecciones"
+        '
+        'btnTipoRelacionClientes
+        '
+        Me.btnTipoRelacionClientes.Name = "btnTipoRelacionClientes"
+        Me.btnTipoRelacionClientes.Size = New System.Drawing.Size(260, 30)
+        Me.btnTipoRelacionClientes.Text = "Tipo de relación de c&lientes"
+        '
         'btnSalir
         '
         Me.btnSalir.Name = "btnSalir"
@@ -104,7 +120,7 @@ Partial Class frmMenuPrincipal
         '
         'frmMenuPrincipal
         '
-        Me.ClientSize = New System.Drawing.Size(290, 420)
+        Me.ClientSize = New System.Drawing.Size(290, 470)
         Me.Controls.Add(Me.flpMenu)
         Me.Name = "frmMenuPrincipal"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -122,5 +138,7 @@ Partial Class frmMenuPrincipal
     Friend WithEvents btnOrdenesCompra As System.Windows.Forms.Button
     Friend WithEvents btnReclamos As System.Windows.Forms.Button
     Friend WithEvents btnProyeccionVentas As System.Windows.Forms.Button
+    Friend WithEvents btnRevisionProyecciones As System.Windows.Forms.Button
+    Friend WithEvents btnTipoRelacionClientes As System.Windows.Forms.Button
     Friend WithEvents btnSalir As System.Windows.Forms.Button
 End Class

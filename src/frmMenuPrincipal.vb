@@ -35,6 +35,14 @@ Public Class frmMenuPrincipal
         Call New frmProyeccionVtas().Show()
     End Sub
 
+    Private Sub btnRevisionProyecciones_Click(sender As Object, e As EventArgs) Handles btnRevisionProyecciones.Click
+        Call New FrmRevProyVtas().Show()
+    End Sub
+
+    Private Sub btnTipoRelacionClientes_Click(sender As Object, e As EventArgs) Handles btnTipoRelacionClientes.Click
+        Call New Frm_modalAsignacion().Show()
+    End Sub
+
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
     End Sub

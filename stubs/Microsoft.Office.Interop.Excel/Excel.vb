@@ -164,15 +164,22 @@ Public Class Range
         End Set
     End Property
 
-    ''' <summary>The cell's content: text, a number (Double), a date or Nothing when it is empty.</summary>
+    ''' <summary>
+    ''' The cell's content: text, a number (Double), a date or Nothing when it is empty. As in
+    ''' Excel, a text that reads as a number (with thousands separators too) is kept as that
+    ''' number, and one that starts with "'" as text.
+    ''' </summary>
     Public Property Value As Object
         Get
             If _celda.IsEmpty() Then Return Nothing
             Return _celda.Value
         End Get
         Set(value As Object)
+            Dim numero As Double
             If value Is Nothing OrElse TypeOf value Is DBNull Then
                 _celda.Clear()
+            ElseIf TypeOf value Is String AndAlso Double.TryParse(CStr(value), Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, numero) Then
+                _celda.Value = numero
             Else
                 _celda.Value = value
             End If

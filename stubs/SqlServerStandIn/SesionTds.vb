@@ -314,6 +314,14 @@ Public Class SesionTds
                     End If
                     cmd.Parameters.Add(mp)
                 Next
+                ' A parameter the call leaves out goes as NULL, as SQL Server sends the default of a
+                ' procedure's parameter.
+                Using plantilla As New MySqlCommand(nombre, _mariaDb) With {.CommandType = CommandType.StoredProcedure}
+                    MySqlCommandBuilder.DeriveParameters(plantilla)
+                    For Each d As MySqlParameter In plantilla.Parameters
+                        If d.Direction = ParameterDirection.Input AndAlso Not cmd.Parameters.Contains(d.ParameterName) Then cmd.Parameters.AddWithValue(d.ParameterName, DBNull.Value)
+                    Next
+                End Using
                 Using lector = cmd.ExecuteReader()
                     Do
                         Dim filas = EscribeResultados(w, lector)

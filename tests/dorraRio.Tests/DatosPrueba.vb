@@ -18,6 +18,26 @@ Public Module DatosPrueba
         Return cmd.ExecuteScalar()
     End Function
 
+    ''' <summary>
+    ''' A new salesperson of branch MTY with a client billed 190 litres of A100 (10 cubetas) in the
+    ''' month of the year before, and a client without billing in branch CUU.
+    ''' </summary>
+    Public Function NuevoVendedor(ByRef cliente As String, mes As Date) As String
+        Dim id = "T" & (Now.Ticks \ 1000 Mod 100000000).ToString()
+        Ejecuta("INSERT INTO cli.Vendedores VALUES (@p0, @p1, @p2, 'MTY', '1', 1)", id, "VENDEDOR " & id, id & "@dorrario.example")
+        cliente = id & "A"
+        Ejecuta("INSERT INTO cli.Clientes VALUES (@p0, 'CLIENTE FACTURADO', 'XAXX010101000', 'MTY', @p1), (@p2, 'CLIENTE NUEVO', 'XAXX010101000', 'CUU', @p1)", cliente, id, id & "B")
+        Ejecuta("INSERT INTO cli.VentasFacturadas VALUES ('1', 'MTY', @p0, @p1, 'A100', @p2, @p3, 190)", cliente, id, mes.Year - 1, mes.Month)
+        Return id
+    End Function
+
+    ''' <summary>The messages in the pickup folder of the program's mail settings.</summary>
+    Public Function Correos() As String()
+        Dim carpeta = CType(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection).SpecifiedPickupDirectory.PickupDirectoryLocation
+        IO.Directory.CreateDirectory(carpeta)
+        Return IO.Directory.GetFiles(carpeta)
+    End Function
+
     Public Function NuevoBdp(anio As Integer) As String
         Return CStr(Ejecuta("INSERT INTO bdp.Bdp (anio, monto, diasValidosPrev, idTipoBdp, empresa, usuario) VALUES (@p0, 100000, 30, 'NAC', '1', 'ADMIN'); SELECT LAST_INSERT_ID()", anio))
     End Function

@@ -49,6 +49,19 @@ Public Class Dialogos
         Return CType(forma.Controls.Find(nombre, True).Single(), T)
     End Function
 
+    ''' <summary>The texts of a column of a grid of the screen.</summary>
+    Public Shared Function Columna(forma As Form, grid As String, nombre As String) As String()
+        Return Busca(Of DataGridView)(forma, grid).Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(nombre).Value)).ToArray()
+    End Function
+
+    ''' <summary>Lets the screen run its pending messages (the loading notice closes then).</summary>
+    Public Shared Sub Espera()
+        For i = 1 To 25
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         _reloj.Dispose()
     End Sub

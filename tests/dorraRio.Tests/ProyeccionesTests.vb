@@ -1,20 +1,9 @@
-Imports System.Net.Configuration
 Imports ClosedXML.Excel
 
 Public Class ProyeccionesTests
 
-    ''' <summary>
-    ''' A new salesperson of branch MTY with a client billed 190 litres of A100 (10 cubetas) in next
-    ''' month of the year before, and a client without billing in branch CUU.
-    ''' </summary>
     Private Shared Function NuevoVendedor(ByRef cliente As String) As String
-        Dim id = "T" & (Now.Ticks \ 1000 Mod 100000000).ToString()
-        Dim siguiente = Today.AddMonths(1)
-        DatosPrueba.Ejecuta("INSERT INTO cli.Vendedores VALUES (@p0, @p1, @p2, 'MTY', '1', 1)", id, "VENDEDOR " & id, id & "@dorrario.example")
-        cliente = id & "A"
-        DatosPrueba.Ejecuta("INSERT INTO cli.Clientes VALUES (@p0, 'CLIENTE FACTURADO', 'XAXX010101000', 'MTY', @p1), (@p2, 'CLIENTE NUEVO', 'XAXX010101000', 'CUU', @p1)", cliente, id, id & "B")
-        DatosPrueba.Ejecuta("INSERT INTO cli.VentasFacturadas VALUES ('1', 'MTY', @p0, @p1, 'A100', @p2, @p3, 190)", cliente, id, siguiente.Year - 1, siguiente.Month)
-        Return id
+        Return DatosPrueba.NuevoVendedor(cliente, Today.AddMonths(1))
     End Function
 
     ''' <summary>The screen listing next month's projections of the salesperson.</summary>
@@ -28,18 +17,6 @@ Public Class ProyeccionesTests
 
     Private Shared Sub Clic(forma As Form, boton As String)
         Dialogos.Busca(Of Button)(forma, boton).PerformClick()
-    End Sub
-
-    Private Shared Function Columna(forma As Form, grid As String, nombre As String) As String()
-        Return Dialogos.Busca(Of DataGridView)(forma, grid).Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(nombre).Value.ToString).ToArray()
-    End Function
-
-    ''' <summary>The loading notice closes when the screen's pending messages run.</summary>
-    Private Shared Sub Espera()
-        For i = 1 To 25
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
     End Sub
 
     Private Shared Function Lineas(movimiento As String) As String
@@ -60,9 +37,9 @@ Public Class ProyeccionesTests
         Dim vendedor = NuevoVendedor(cliente)
         Using respuestas As New Dialogos(), forma = Abre(vendedor)
             Dim movimiento = Genera(forma, vendedor)
-            Assert.Equal({cliente}, Columna(forma, "GridDet", "Id_Cliente"))
+            Assert.Equal({cliente}, Dialogos.Columna(forma, "GridDet", "Id_Cliente"))
             Assert.Equal("MTY|" & cliente & "|A100|10.00|190.00|190.00", Lineas(movimiento))
-            Assert.Equal({"En Captura"}, Columna(forma, "GridGral", "Col_stat"))
+            Assert.Equal({"En Captura"}, Dialogos.Columna(forma, "GridGral", "Col_stat"))
 
             Clic(forma, "CmdCancela")
             Clic(forma, "cmdNuevo")
@@ -86,8 +63,8 @@ Public Class ProyeccionesTests
             Clic(forma, "Button2")
             Clic(forma, "Button2")
             Assert.Equal("Ya existe un prospecto para esta sucursal", respuestas.Textos.Last())
-            Assert.Equal({vendedor & "B", "---PR1", cliente}, Columna(forma, "GridDet", "Id_Cliente"))
-            Assert.Equal({"0.00", "0.00", "190.00"}, Columna(forma, "GridDet", "Facturado"))
+            Assert.Equal({vendedor & "B", "---PR1", cliente}, Dialogos.Columna(forma, "GridDet", "Id_Cliente"))
+            Assert.Equal({"0.00", "0.00", "190.00"}, Dialogos.Columna(forma, "GridDet", "Facturado"))
             forma.Close()
         End Using
     End Sub
@@ -120,7 +97,7 @@ Public Class ProyeccionesTests
             Dim articulos = Dialogos.Busca(Of DataGridView)(forma, "GridHistorial")
             articulos.CurrentCell = articulos.Rows(0).Cells("ColArtProyxUnidad")
             articulos.CurrentCell.Value = "12"
-            Assert.Equal({"228", "624"}, Columna(forma, "GridHistorial", "ColArtProyxLts"))
+            Assert.Equal({"228", "624"}, Dialogos.Columna(forma, "GridHistorial", "ColArtProyxLts"))
             Assert.Equal("852", Dialogos.Busca(Of Label)(forma, "txtProyectadoTArt").Text)
             Clic(forma, "Button1")
             Assert.Equal("Proyección  de cliente CLIENTE FACTURADO actualizada con éxito.", respuestas.Textos.Last())
@@ -138,19 +115,17 @@ Public Class ProyeccionesTests
     Public Sub AlSalirSeEnviaConSuCorreoYYaNoSeElimina()
         Dim cliente = ""
         Dim vendedor = NuevoVendedor(cliente)
-        Dim carpeta = CType(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection).SpecifiedPickupDirectory.PickupDirectoryLocation
-        IO.Directory.CreateDirectory(carpeta)
-        Dim antes = IO.Directory.GetFiles(carpeta)
+        Dim antes = DatosPrueba.Correos()
         Using respuestas As New Dialogos(), forma = Abre(vendedor)
             Genera(forma, vendedor)
             Clic(forma, "CmdCancela")
-            Assert.Equal({"Enviado"}, Columna(forma, "GridGral", "Col_stat"))
+            Assert.Equal({"Enviado"}, Dialogos.Columna(forma, "GridGral", "Col_stat"))
             Clic(forma, "cmdEliminar")
             Assert.Equal("La proyección se encuentra en revisión, no puede ser eliminada.", respuestas.Textos.Last())
-            Assert.Single(Columna(forma, "GridGral", "ColMovimiento"))
+            Assert.Single(Dialogos.Columna(forma, "GridGral", "ColMovimiento"))
             forma.Close()
         End Using
-        Dim correo = IO.File.ReadAllText(IO.Directory.GetFiles(carpeta).Except(antes).Single())
+        Dim correo = IO.File.ReadAllText(DatosPrueba.Correos().Except(antes).Single())
         Assert.Contains("To: " & vendedor & "@dorrario.example", correo)
     End Sub
 
@@ -163,10 +138,10 @@ Public Class ProyeccionesTests
             ' The prospect has no projection yet, so leaving keeps the projection in capture.
             Clic(forma, "Button2")
             Clic(forma, "CmdCancela")
-            Assert.Equal({"En Captura"}, Columna(forma, "GridGral", "Col_stat"))
+            Assert.Equal({"En Captura"}, Dialogos.Columna(forma, "GridGral", "Col_stat"))
             Clic(forma, "cmdEliminar")
             Assert.Equal("¿Realmente desea eliminar esta proyección?", respuestas.Textos.Last())
-            Assert.Empty(Columna(forma, "GridGral", "ColMovimiento"))
+            Assert.Empty(Dialogos.Columna(forma, "GridGral", "ColMovimiento"))
             Assert.Equal("", Lineas(movimiento))
             Assert.Equal("", Conexiones.ObtenerMov(vendedor, Today.AddMonths(1).Year.ToString, Today.AddMonths(1).Month.ToString))
             forma.Close()
@@ -182,7 +157,7 @@ Public Class ProyeccionesTests
         Using respuestas As New Dialogos With {.Archivo = libro}, forma = Abre(vendedor)
             movimiento = Genera(forma, vendedor)
             Clic(forma, "cmdExportarXLS2")
-            Espera()
+            Dialogos.Espera()
             forma.Close()
         End Using
 
@@ -203,7 +178,7 @@ Public Class ProyeccionesTests
                 .Periodo = Dialogos.Busca(Of ComboBox)(New frmProyeccionVtas(), "CboMesConsulta").Items(Today.AddMonths(1).Month - 1).ToString}
             importa.Show()
             Clic(importa, "CmdRevisar")
-            Espera()
+            Dialogos.Espera()
             Clic(importa, "cmdImportar")
             Assert.Equal("Proyección  de vendedor  actualizada con éxito.", respuestas.Textos.Last())
         End Using
@@ -227,7 +202,7 @@ Public Class ProyeccionesTests
         Using respuestas As New Dialogos With {.Archivo = libro}, importa As New frmImportaProyeccionVta With {.Ejerccio = "2027", .Periodo = "Enero"}
             importa.Show()
             Clic(importa, "CmdRevisar")
-            Espera()
+            Dialogos.Espera()
             Assert.StartsWith("Se encontraron valores repetidos (Cliente - Articulo).", respuestas.Textos.Last())
             Assert.False(Dialogos.Busca(Of Button)(importa, "cmdImportar").Enabled)
         End Using
@@ -242,14 +217,14 @@ Public Class ProyeccionesTests
             Genera(forma, vendedor)
             Clic(forma, "CmdCancela")
             Clic(forma, "Button3")
-            Espera()
+            Dialogos.Espera()
             ' A month without projections, twice: the loading notice closes each time.
             Dialogos.Busca(Of ComboBox)(forma, "CboMesConsulta").SelectedIndex = (Today.Month + 6) Mod 12
             Clic(forma, "cmdRefrescar")
             Clic(forma, "Button3")
-            Espera()
+            Dialogos.Espera()
             Clic(forma, "Button3")
-            Espera()
+            Dialogos.Espera()
             Assert.Equal({"No hay elementos a exportar", "No hay elementos a exportar"}, respuestas.Textos.Skip(respuestas.Textos.Count - 2))
             forma.Close()
         End Using
