@@ -12,7 +12,7 @@ fi
 if [ "${1:-}" = "--recarga" ] || ! mariadb -e "USE dorraRio" >/dev/null 2>&1; then
   db/carga.sh
   # The stand-in keeps the procedures' parameters it has seen: a reload starts it again.
-  pkill -f SqlServerStandIn.dll || true
+  if pkill -f SqlServerStandIn.dll; then sleep 2; fi
 fi
 
 if ! (exec 3<>/dev/tcp/127.0.0.1/14330) 2>/dev/null; then
