@@ -55,8 +55,8 @@ Public Class RevisionProyeccionesTests
             Assert.Equal("En Captura", EstatusEnHistorial(forma, vendedor))
             Assert.Equal(cliente & "|A100|10.00|190.00|1", Lineas(movimiento))
 
-            Dialogos.Busca(Of ComboBox)(forma, "cmb_vend").SelectedValue = vendedor
-            Assert.Equal("", Dialogos.Busca(Of Label)(forma, "lblMov").Text)
+            ' Back in capture, the projection leaves the review list.
+            Assert.DoesNotContain(vendedor, CType(Dialogos.Busca(Of ComboBox)(forma, "cmb_vend").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Id_Vendedor").ToString))
             forma.Close()
         End Using
         Assert.Equal(2, DatosPrueba.Correos().Except(antes).Count(Function(c) IO.File.ReadAllText(c).Contains("To: " & vendedor & "@dorrario.example")))
