@@ -33,12 +33,24 @@ Partial Public Module Conexiones
         Return Cm
     End Function
 
+    ''' <summary>Adds the table as a table-valued parameter of the type named.</summary>
+    Public Sub AnadeTabla(ByVal Cm As SqlCommand, ByVal nombre As String, ByVal tipo As String, ByVal tabla As DataTable)
+        Dim parametro = Cm.Parameters.AddWithValue(nombre, tabla)
+        parametro.SqlDbType = SqlDbType.Structured
+        parametro.TypeName = tipo
+    End Sub
+
     ''' <summary>Every result set of the procedure.</summary>
     Public Function ConsultaProcedimiento(ByVal Cm As SqlCommand) As DataSet
         Dim ds As New DataSet
         Dim da As New SqlDataAdapter(Cm)
         da.Fill(ds)
         Return ds
+    End Function
+
+    ''' <summary>The first result set of the procedure given with its input parameters.</summary>
+    Public Function Consulta(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As DataTable
+        Return ConsultaProcedimiento(ComandoProcedimiento(procedimiento, parametros)).Tables(0)
     End Function
 
     ''' <summary>

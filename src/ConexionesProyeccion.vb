@@ -27,7 +27,7 @@ Partial Public Module Conexiones
     Public Sub RellenarVendbyPer(ByVal cbo As ComboBox, ByVal filtro As String)
         cbo.DisplayMember = "Nombre"
         cbo.ValueMember = "Id_Vendedor"
-        cbo.DataSource = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_VendedoresProyeccion", "@ParCadEmpresa", Glb_Id_Empresa, "@ParCadFiltro", filtro)).Tables(0)
+        cbo.DataSource = Consulta("CLI_SP_VendedoresProyeccion", "@ParCadEmpresa", Glb_Id_Empresa, "@ParCadFiltro", filtro)
     End Sub
 
     ''' <summary>The projections of the month, of the salesperson or of all of them ("0").</summary>
@@ -68,12 +68,12 @@ Partial Public Module Conexiones
     Public Sub ObtieneSucursalesVendCli(ByVal cbo As ComboBox, ByVal idVendedor As String)
         cbo.DisplayMember = "Id_Sucursal"
         cbo.ValueMember = "Id_Sucursal"
-        cbo.DataSource = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_SucursalesVendedor", "@ParCadVendedor", idVendedor)).Tables(0)
+        cbo.DataSource = Consulta("CLI_SP_SucursalesVendedor", "@ParCadVendedor", idVendedor)
     End Sub
 
     ''' <summary>The salesperson's clients in the branch that the projection's grid does not hold yet.</summary>
     Public Sub ObtieneSucursalesVendCliNombre(ByVal cbo As ComboBox, ByVal idVendedor As String, ByVal idSucursal As String, ByVal grid As DataGridView)
-        Dim clientes = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_ClientesVendedorSucursal", "@ParCadVendedor", idVendedor, "@ParCadSucursal", idSucursal)).Tables(0)
+        Dim clientes = Consulta("CLI_SP_ClientesVendedorSucursal", "@ParCadVendedor", idVendedor, "@ParCadSucursal", idSucursal)
         For Each fila As DataGridViewRow In grid.Rows
             If fila.Cells("ColId_Sucursal").Value.ToString = idSucursal Then
                 For Each cliente In clientes.Select("Id_Cliente = '" & fila.Cells("Id_Cliente").Value.ToString.Replace("'", "''") & "'")
@@ -93,7 +93,7 @@ Partial Public Module Conexiones
 
     ''' <summary>Mails the projection's status to its salesperson.</summary>
     Public Sub ComprMailProy(ByVal movimiento As String)
-        Dim datos = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_CorreoProyeccion", "@ParIntMovimiento", movimiento)).Tables(0).Rows(0)
+        Dim datos = Consulta("CLI_SP_CorreoProyeccion", "@ParIntMovimiento", movimiento).Rows(0)
         EnviaCorreo(datos("Correo").ToString, datos("Asunto").ToString, datos("Mensaje").ToString)
     End Sub
 
@@ -140,14 +140,8 @@ Partial Public Module Conexiones
         Return Convert.ToString(ComandoProcedimiento("CLI_SP_InsertarNuevoCliProy", "@ParIntMovimiento", movimiento, "@ParCadSucursal", idSucursal, "@ParCadCliente", idCliente).ExecuteScalar())
     End Function
 
-    Private Sub AnadeTablaProy(ByVal Cm As SqlCommand, ByVal nombre As String, ByVal tipo As String, ByVal tabla As DataTable)
-        Dim parametro = Cm.Parameters.AddWithValue(nombre, tabla)
-        parametro.SqlDbType = SqlDbType.Structured
-        parametro.TypeName = tipo
-    End Sub
-
     Private Sub EjecutaLineasProy(ByVal Cm As SqlCommand, ByVal lineas As DataTable)
-        AnadeTablaProy(Cm, "@ParTblLineas", "TipoProyVtasLineas", lineas)
+        AnadeTabla(Cm, "@ParTblLineas", "TipoProyVtasLineas", lineas)
         Cm.ExecuteNonQuery()
     End Sub
 

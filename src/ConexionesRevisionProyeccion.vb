@@ -10,8 +10,8 @@ Partial Public Module Conexiones
     Public Sub pubRellenarCboVendedoresbyProyeccion(ByVal cbo As ComboBox, ByVal idEmpresa As String, ByVal nivelRevisa As String, ByVal ejercicio As String, ByVal periodo As Integer)
         cbo.DisplayMember = "Nombre"
         cbo.ValueMember = "Id_Vendedor"
-        cbo.DataSource = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_VendedoresPorRevisar", "@ParCadEmpresa", idEmpresa, "@ParCadNivel", nivelRevisa,
-                                                                   "@ParIntEjercicio", ejercicio, "@ParIntPeriodo", periodo)).Tables(0)
+        cbo.DataSource = Consulta("CLI_SP_VendedoresPorRevisar", "@ParCadEmpresa", idEmpresa, "@ParCadNivel", nivelRevisa,
+                                  "@ParIntEjercicio", ejercicio, "@ParIntPeriodo", periodo)
     End Sub
 
     ''' <summary>
@@ -47,7 +47,7 @@ Partial Public Module Conexiones
     ''' <summary>The salespeople of the region (by its place in the list, 0 all) without next month's projection.</summary>
     Public Sub TraervendedorePendientesdeCapturar(ByVal dgv As DataGridView, ByVal region As Integer)
         dgv.Rows.Clear()
-        For Each fila As DataRow In ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_VendedoresSinProyeccion", "@ParIntRegion", region)).Tables(0).Rows
+        For Each fila As DataRow In Consulta("CLI_SP_VendedoresSinProyeccion", "@ParIntRegion", region).Rows
             dgv.Rows.Add(fila(0), fila(1), fila(2), fila(3), fila(4), False)
         Next
     End Sub
@@ -76,15 +76,15 @@ Partial Public Module Conexiones
     Private Function Historial(ByVal porSucursal As Boolean, ByVal ejercicio As String, ByVal periodo As Integer, ByVal empresas As DataTable, ByVal sucursales As DataTable, ByVal estatus As Integer, ByVal idVendedor As String) As SqlDataReader
         Dim Cm = ComandoProcedimiento("CLI_SP_HistorialProyecciones", "@ParBitPorSucursal", porSucursal, "@ParIntEjercicio", ejercicio, "@ParIntPeriodo", periodo,
                                       "@ParIntEstatus", estatus, "@ParCadVendedor", idVendedor)
-        AnadeTablaProy(Cm, "@ParTblEmpresas", "TipoCampos", empresas)
-        AnadeTablaProy(Cm, "@ParTblSucursales", "TipoCampos", sucursales)
+        AnadeTabla(Cm, "@ParTblEmpresas", "TipoCampos", empresas)
+        AnadeTabla(Cm, "@ParTblSucursales", "TipoCampos", sucursales)
         Return Lector(Cm)
     End Function
 
     ''' <summary>Saves the statuses of the table: Campo1 the projection, Campo2 its status.</summary>
     Public Sub Cli_ProyVentasActualizarH(ByVal estatus As DataTable)
         Dim Cm = ComandoProcedimiento("Cli_ProyVentasActualizarH")
-        AnadeTablaProy(Cm, "@ParTblEstatus", "TipoCampos", estatus)
+        AnadeTabla(Cm, "@ParTblEstatus", "TipoCampos", estatus)
         Cm.ExecuteNonQuery()
     End Sub
 
@@ -108,7 +108,7 @@ Partial Public Module Conexiones
 
     ''' <summary>Adds the first column of the procedure's rows to the items, as text.</summary>
     Private Sub LlenaItems(ByVal items As IList, ByVal procedimiento As String, ByVal ParamArray parametros() As Object)
-        For Each fila As DataRow In ConsultaProcedimiento(ComandoProcedimiento(procedimiento, parametros)).Tables(0).Rows
+        For Each fila As DataRow In Consulta(procedimiento, parametros).Rows
             items.Add(fila(0).ToString)
         Next
     End Sub
@@ -132,7 +132,7 @@ Partial Public Module Conexiones
 
     ''' <summary>The client of the branch in Glb_IdCliente and Glb_NombreCliente, both empty when it is not there.</summary>
     Public Sub CLI_SP_TraerDatosxClientexSucursal(ByVal idSucursal As String, ByVal idCliente As String)
-        Dim fila = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_BuscaClientes", "@ParCadSugerencia", idCliente, "@ParCadSucursal", idSucursal)).Tables(0).AsEnumerable().FirstOrDefault(Function(f) f("Id_Cliente").ToString = idCliente)
+        Dim fila = Consulta("CLI_SP_BuscaClientes", "@ParCadSugerencia", idCliente, "@ParCadSucursal", idSucursal).AsEnumerable().FirstOrDefault(Function(f) f("Id_Cliente").ToString = idCliente)
         Glb_IdCliente = If(fila Is Nothing, "", idCliente)
         Glb_NombreCliente = If(fila Is Nothing, "", fila("Nombre").ToString)
     End Sub

@@ -6,16 +6,6 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class OrdenCompraConexiones
 
-    Private Function Consulta(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento(procedimiento, parametros)).Tables(0)
-    End Function
-
-    Private Shared Sub AnadeTabla(ByVal Cm As SqlCommand, ByVal nombre As String, ByVal tipo As String, ByVal tabla As DataTable)
-        Dim parametro = Cm.Parameters.AddWithValue(nombre, tabla)
-        parametro.SqlDbType = SqlDbType.Structured
-        parametro.TypeName = tipo
-    End Sub
-
     Public Function Get_ListadoCotizaciones(ByVal idSolicitud As String, ByVal folioProveedor As Integer) As DataTable
         Return Consulta("bdp.CotizacionListado", "@ParCadIdSolicitud", idSolicitud, "@ParIntFolioProveedor", folioProveedor)
     End Function

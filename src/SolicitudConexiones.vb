@@ -5,10 +5,6 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class SolicitudConexiones
 
-    Private Function Consulta(ByVal procedimiento As String, ByVal ParamArray parametros() As Object) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento(procedimiento, parametros)).Tables(0)
-    End Function
-
     Public Function Get_BdpAnio(ByVal anio As Integer) As DataTable
         Return Consulta("bdp.SolicitudBdpAnio", "@ParIntAnio", anio)
     End Function
@@ -43,9 +39,7 @@ Public Class SolicitudConexiones
     ''' <summary>The lines go as a table-valued parameter.</summary>
     Public Function Write_SolicitudDetalle(ByVal idSolicitud As String, ByVal usuario As String, ByVal detalle As DataTable, ByRef msgSalida As String) As Boolean
         Dim Cm = ComandoProcedimiento("bdp.SolicitudDetalleGuarda", "@ParCadIdSolicitud", idSolicitud, "@ParCadUsuario", usuario)
-        Dim tabla = Cm.Parameters.AddWithValue("@ParTblDetalle", detalle)
-        tabla.SqlDbType = SqlDbType.Structured
-        tabla.TypeName = "bdp.TipoSolicitudDetalle"
+        AnadeTabla(Cm, "@ParTblDetalle", "bdp.TipoSolicitudDetalle", detalle)
         Return EjecutaEscritura(Cm, msgSalida)
     End Function
 

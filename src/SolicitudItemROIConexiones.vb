@@ -24,9 +24,7 @@ Public Class SolicitudItemROIConexiones
     ''' <summary>The articles go as a table-valued parameter.</summary>
     Public Function Write_ItemsROI(ByVal idSolicitud As String, ByVal renglonSolicitud As Int16, ByVal dt As DataTable, ByRef msgSalida As String) As Boolean
         Dim Cm = ComandoProcedimiento("bdp.SolicitudROIGuarda", "@ParCadIdSolicitud", idSolicitud, "@ParIntRenglon", renglonSolicitud)
-        Dim tabla = Cm.Parameters.AddWithValue("@ParTblItems", dt)
-        tabla.SqlDbType = SqlDbType.Structured
-        tabla.TypeName = "bdp.TipoItemsROI"
+        AnadeTabla(Cm, "@ParTblItems", "bdp.TipoItemsROI", dt)
         Return EjecutaEscritura(Cm, msgSalida)
     End Function
 

@@ -29,8 +29,8 @@ Public Class frmSelCliente
     End Sub
 
     Private Sub ClientesBuscar(ByRef txtSugerenciaBusqueda As TextBox, ByRef grid As DataGridView) Handles MyBase.Buscar
-        grid.DataSource = ConsultaProcedimiento(ComandoProcedimiento("CLI_SP_BuscaClientes", "@ParCadSugerencia", txtSugerenciaBusqueda.Text.Trim,
-                                                                     "@ParCadSucursal", If(chkValidaSucursal.Checked, txtId_Sucursal.Text.Trim, Nothing))).Tables(0)
+        grid.DataSource = Consulta("CLI_SP_BuscaClientes", "@ParCadSugerencia", txtSugerenciaBusqueda.Text.Trim,
+                                   "@ParCadSucursal", If(chkValidaSucursal.Checked, txtId_Sucursal.Text.Trim, Nothing))
     End Sub
 
     Private Sub ClientesElementoSeleccionado(ByRef grid As DataGridView, ByRef lblRegistro As Label, ByRef txtRegistro As TextBox) Handles MyBase.ElementoSeleccionado
