@@ -7,7 +7,7 @@ Public Class CategoriaBDP
     Public Property NombreCategoria As String
     Public Property PctjeDescuento As Decimal
     Public Property Fum As Date
-    Public Property TotalSubcategorias As Integer
+    Public Property TotalSubcategorias As String
     Public Property Empresa As String
     Public Property Usuario As String
     Public Property Activo As Boolean
