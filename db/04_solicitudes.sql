@@ -303,12 +303,15 @@ BEGIN
     WHERE d.idSolicitud = ParCadIdSolicitud AND s.requiereAnexo = 1 AND d.archivoCapturado IS NULL);
 END$$
 
--- The first line whose subcategory requires an ROI justification.
+-- The first line whose subcategory requires an ROI justification and still lacks its ROI
+-- articles (the first such line once all have them), so each call leads to the next to justify.
 CREATE PROCEDURE SolicitudROIInfo(IN ParCadIdSolicitud VARCHAR(20))
 BEGIN
   SELECT 1 AS aplicaROI, d.renglon, d.concepto AS conceptoGasto, d.descripcion, d.cantidad, sc.nombre
   FROM SolicitudDetalle d JOIN Subcategorias sc ON sc.idSubcategoria = d.idSubcategoria
-  WHERE d.idSolicitud = ParCadIdSolicitud AND sc.requiereJustificacion = 1 ORDER BY d.renglon LIMIT 1;
+  WHERE d.idSolicitud = ParCadIdSolicitud AND sc.requiereJustificacion = 1
+  ORDER BY EXISTS(SELECT 1 FROM SolicitudItemsROI r WHERE r.idSolicitud = d.idSolicitud AND r.renglonSolicitud = d.renglon), d.renglon
+  LIMIT 1;
 END$$
 
 CREATE PROCEDURE SolicitudROIItems(IN ParCadIdSolicitud VARCHAR(20), IN ParIntRenglon SMALLINT)

@@ -36,6 +36,8 @@ Partial Class frmPrincipalSolicitudes
         Me.btnGuardar = New System.Windows.Forms.Button
         Me.btnAutorizar = New System.Windows.Forms.Button
         Me.btnRechazar = New System.Windows.Forms.Button
+        Me.btnEliminarDireccion = New System.Windows.Forms.Button
+        Me.btnRetirarBdp = New System.Windows.Forms.Button
         Me.tlpCapturaBD.SuspendLayout()
         Me.tabPrincipal.SuspendLayout()
         Me.SuspendLayout()
@@ -73,6 +75,8 @@ Partial Class frmPrincipalSolicitudes
         Me.tlpCapturaBD.Controls.Add(Me.btnGuardar, 14, 9)
         Me.tlpCapturaBD.Controls.Add(Me.btnAutorizar, 9, 9)
         Me.tlpCapturaBD.Controls.Add(Me.btnRechazar, 11, 9)
+        Me.tlpCapturaBD.Controls.Add(Me.btnEliminarDireccion, 8, 9)
+        Me.tlpCapturaBD.Controls.Add(Me.btnRetirarBdp, 13, 9)
         Me.tlpCapturaBD.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tlpCapturaBD.Location = New System.Drawing.Point(0, 0)
         Me.tlpCapturaBD.Name = "tlpCapturaBD"
@@ -258,6 +262,30 @@ Partial Class frmPrincipalSolicitudes
         Me.btnRechazar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.btnRechazar.UseVisualStyleBackColor = True
         '
+        'btnEliminarDireccion
+        '
+        Me.btnEliminarDireccion.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnEliminarDireccion.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnEliminarDireccion.Location = New System.Drawing.Point(331, 426)
+        Me.btnEliminarDireccion.Name = "btnEliminarDireccion"
+        Me.btnEliminarDireccion.Size = New System.Drawing.Size(35, 49)
+        Me.btnEliminarDireccion.TabIndex = 11
+        Me.btnEliminarDireccion.Text = "Eli&minar"
+        Me.btnEliminarDireccion.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnEliminarDireccion.UseVisualStyleBackColor = True
+        '
+        'btnRetirarBdp
+        '
+        Me.btnRetirarBdp.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnRetirarBdp.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnRetirarBdp.Location = New System.Drawing.Point(536, 426)
+        Me.btnRetirarBdp.Name = "btnRetirarBdp"
+        Me.btnRetirarBdp.Size = New System.Drawing.Size(35, 49)
+        Me.btnRetirarBdp.TabIndex = 12
+        Me.btnRetirarBdp.Text = "Re&tirar de BDP"
+        Me.btnRetirarBdp.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.btnRetirarBdp.UseVisualStyleBackColor = True
+        '
         'frmPrincipalSolicitudes
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -284,4 +312,6 @@ Partial Class frmPrincipalSolicitudes
     Friend WithEvents btnGuardar As System.Windows.Forms.Button
     Friend WithEvents btnAutorizar As System.Windows.Forms.Button
     Friend WithEvents btnRechazar As System.Windows.Forms.Button
+    Friend WithEvents btnEliminarDireccion As System.Windows.Forms.Button
+    Friend WithEvents btnRetirarBdp As System.Windows.Forms.Button
 End Class

@@ -81,6 +81,8 @@ Public Class frmPrincipalSolicitudes
 
         btnRechazar.Visible = False
         btnAutorizar.Visible = False
+        btnEliminarDireccion.Visible = False
+        btnRetirarBdp.Visible = False
 
         btnNuevaSolicitud.Visible = False
 
@@ -96,6 +98,8 @@ Public Class frmPrincipalSolicitudes
         If ChecaPermisoDeUsuario(NetVariables.Glb_Usuario, "AUTORIZAR_ORDENCOMPRA") = True Then
             btnAutorizar.Visible = True
             btnRechazar.Visible = True
+            btnEliminarDireccion.Visible = True
+            btnRetirarBdp.Visible = True
         End If
 
         If bdpAbierto = True Then 'Solo si está abierto BDP
@@ -281,7 +285,15 @@ Public Class frmPrincipalSolicitudes
     End Sub
 
     Public Sub DireccionRetiraBdp()
+        If _frmDetalleSolicitud IsNot Nothing Then
+            If tabPrincipal.SelectedIndex.Equals(tabDetalle.TabIndex) = True Then
+                _frmDetalleSolicitud.RetiraSolicitudProcesoBdp()
 
+                Exit Sub
+            End If
+        End If
+
+        MsgBox("No se ha seleccionado ningún detalle de solicitud", vbExclamation, "Error (Enviar a cotización)")
     End Sub
 
     ''' <summary>
@@ -325,6 +337,8 @@ Public Class frmPrincipalSolicitudes
 
             btnAutorizar.Enabled = False
             btnRechazar.Enabled = False
+            btnEliminarDireccion.Enabled = False
+            btnRetirarBdp.Enabled = False
             btnGuardar.Enabled = False
             btnEnviarCotizacion.Enabled = False
             btnCancelarSolicitud.Enabled = False
@@ -341,6 +355,8 @@ Public Class frmPrincipalSolicitudes
 
             btnAutorizar.Enabled = True
             btnRechazar.Enabled = True
+            btnEliminarDireccion.Enabled = True
+            btnRetirarBdp.Enabled = True
             btnGuardar.Enabled = True
             btnEnviarCotizacion.Enabled = True
             btnCancelarSolicitud.Enabled = True
@@ -373,6 +389,14 @@ Public Class frmPrincipalSolicitudes
 
     Private Sub btnRechazar_Click(sender As Object, e As EventArgs) Handles btnRechazar.Click
         SolicitudDireccionAUsuario()
+    End Sub
+
+    Private Sub btnEliminarDireccion_Click(sender As Object, e As EventArgs) Handles btnEliminarDireccion.Click
+        DireccionEliimina()
+    End Sub
+
+    Private Sub btnRetirarBdp_Click(sender As Object, e As EventArgs) Handles btnRetirarBdp.Click
+        DireccionRetiraBdp()
     End Sub
 
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click

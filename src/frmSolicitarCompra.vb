@@ -814,6 +814,9 @@ Public Class frmSolicitarCompra
             detalle.Renglon = renglon
             _solicitud.RemueveDetalle(detalle)
 
+            ' The lines left are a new list: _bind takes it from a position still in range (Mono).
+            _bind.Position = 0
+            _bind.DataSource = _solicitud.Detalle
             _bind.ResetBindings(True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error (Eliminar artículo)")

@@ -83,8 +83,11 @@ Public Class SolicitudesTests
 
     <Fact>
     Public Sub JustificacionROIDeLaLineaQueLaRequiere()
-        Dim idBdp = ""
-        Dim solicitud = NuevaSolicitud(2054, idBdp)
+        Dim idCategoria = ""
+        Dim subcategorias As String() = Nothing
+        DatosPrueba.BdpAbiertoConConceptos(2054, idCategoria, subcategorias)
+        ' Lines 2 and 3 need an ROI justification.
+        Dim solicitud = NuevaSolicitud(idCategoria, {subcategorias(0), subcategorias(1), subcategorias(1)})
         Dim roi As New SolicitudItemROIController(solicitud.IdSolicitud, 0)
         Dim info = roi.InfoROI(solicitud.IdSolicitud)
         Assert.Equal({"True", "2"}, {info(0), info(1)})
@@ -100,7 +103,14 @@ Public Class SolicitudesTests
         Assert.Equal({1S, 2S}, roi.Items.Select(Function(i) i.Renglon).ToArray())
         Dim msg As String = ""
         Assert.True(roi.ActualizaJustificacion(msg), msg)
+        ' The next one leads to line 3; once both are justified, to line 2 again.
+        Assert.Equal("3", roi.InfoROI(solicitud.IdSolicitud)(1))
+        Assert.False(_solicitudes.VerificaROINecesarioCapturado(solicitud.IdSolicitud))
+        Dim tercera As New SolicitudItemROIController(solicitud.IdSolicitud, 3)
+        tercera.AnadeItem("A100", "ACEITE", "1500", "10")
+        Assert.True(tercera.ActualizaJustificacion(msg), msg)
         Assert.True(_solicitudes.VerificaROINecesarioCapturado(solicitud.IdSolicitud))
+        Assert.Equal("2", roi.InfoROI(solicitud.IdSolicitud)(1))
 
         ' Reopened, the articles are those of request line 2.
         Dim reabierto As New SolicitudItemROIController(solicitud.IdSolicitud, 2)
