@@ -164,22 +164,18 @@ BEGIN
   DROP TEMPORARY TABLE SucursalesGasto;
 END$$
 
--- Replaces the split of a PRORRATEO order; its percentages must add up to 100.
+-- Replaces the split of an order, whose branch becomes PRORRATEO; its percentages must add up to 100.
 CREATE PROCEDURE OrdenCompraSucursalesGastoGuarda(IN ParCadIdOrdenCompra VARCHAR(20), IN ParTblRelacion LONGTEXT, OUT ParBitOpExitosa BOOLEAN,
   OUT ParCadMsg VARCHAR(300))
 proc: BEGIN
   DECLARE vConfirmada BOOLEAN;
-  DECLARE vSucursal VARCHAR(10);
   SET ParBitOpExitosa = 0;
-  SELECT o.confirmada, o.sucursal INTO vConfirmada, vSucursal FROM OrdenesCompra o WHERE CAST(o.idOrdenCompra AS CHAR) = ParCadIdOrdenCompra;
+  SELECT o.confirmada INTO vConfirmada FROM OrdenesCompra o WHERE CAST(o.idOrdenCompra AS CHAR) = ParCadIdOrdenCompra;
   IF vConfirmada IS NULL THEN
     SET ParCadMsg = CONCAT('No existe la orden de compra ', ParCadIdOrdenCompra); LEAVE proc;
   END IF;
   IF vConfirmada THEN
     SET ParCadMsg = CONCAT('La orden de compra ', ParCadIdOrdenCompra, ' ya fue confirmada; no es posible modificarla'); LEAVE proc;
-  END IF;
-  IF IFNULL(vSucursal, '') <> 'PRORRATEO' THEN
-    SET ParCadMsg = 'La orden de compra no está asignada a PRORRATEO'; LEAVE proc;
   END IF;
   CREATE OR REPLACE TEMPORARY TABLE RelacionNueva AS
   SELECT * FROM JSON_TABLE(ParTblRelacion, '$[*]' COLUMNS(idSucursal VARCHAR(10) PATH '$[1]', idRegion VARCHAR(10) PATH '$[2]',
@@ -187,6 +183,7 @@ proc: BEGIN
   IF (SELECT IFNULL(SUM(porcentajeGastos), 0) FROM RelacionNueva) <> 100 THEN
     SET ParCadMsg = 'La suma de los porcentajes de las sucursales debe ser 100%'; LEAVE proc;
   END IF;
+  UPDATE OrdenesCompra SET sucursal = 'PRORRATEO' WHERE idOrdenCompra = ParCadIdOrdenCompra;
   DELETE FROM OrdenCompraSucursales WHERE idOrdenCompra = ParCadIdOrdenCompra;
   INSERT INTO OrdenCompraSucursales (idOrdenCompra, idSucursal, idRegion, porcentajeGastos)
   SELECT ParCadIdOrdenCompra, idSucursal, idRegion, porcentajeGastos FROM RelacionNueva;

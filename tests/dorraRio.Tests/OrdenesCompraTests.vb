@@ -55,7 +55,7 @@ Public Class OrdenesCompraTests
         Dim solicitud As Solicitud = Nothing
         Dim idOrden = NuevaOrden(2071, solicitud)
         Dim msg As String = ""
-        Assert.True(_ordenCompra.OrdenCompraModifica(idOrden, "PRORRATEO", msg), msg)
+        ' The split is saved right after PRORRATEO is chosen, before the order itself is saved.
         Dim sucursales = _ordenCompra.ObtenRelacionSucursalesGastos(idOrden).Rows.Cast(Of DataRow).ToList()
         Dim relacion = _ordenCompra.CreaTablaRelacionSucursalesGastos()
         _ordenCompra.AnadeRenglonSucursalGastos(idOrden, sucursales(0)("Id_Sucursal"), sucursales(0)("Id_Region"), 60, relacion)
@@ -67,6 +67,7 @@ Public Class OrdenesCompraTests
         Assert.True(_ordenCompra.GuardaRelacionSucursalesGastos(idOrden, relacion, msg), msg)
         Dim guardada = _ordenCompra.ObtenRelacionSucursalesGastos(idOrden).Rows.Cast(Of DataRow).Where(Function(r) CBool(r("activa"))).ToList()
         Assert.Equal({636D, 424D}, guardada.Select(Function(r) Math.Round(CDec(r("totalGastos")), 2)).ToArray())
+        Assert.True(_ordenCompra.OrdenCompraModifica(idOrden, "PRORRATEO", msg), msg)
         Assert.True(_ordenCompra.OrdenCompraConfirma(idOrden, msg), msg)
     End Sub
 
