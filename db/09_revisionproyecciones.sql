@@ -152,4 +152,13 @@ BEGIN
   ORDER BY Nombre;
 END$$
 
+-- The registered relation types of the clients whose id or name holds the text.
+CREATE PROCEDURE CLI_SP_RelacionesClientes(IN ParCadSugerencia VARCHAR(100))
+BEGIN
+  SELECT a.Id_Cliente, c.Nombre, a.Sucursal, a.EmpleadoAsesor AS Vendedor, a.TipoRelacion
+  FROM cli.AsignacionTipoCuenta a LEFT JOIN cli.Clientes c ON c.Id_Cliente = a.Id_Cliente
+  WHERE a.Id_Cliente LIKE CONCAT('%', ParCadSugerencia, '%') OR c.Nombre LIKE CONCAT('%', ParCadSugerencia, '%')
+  ORDER BY c.Nombre, a.Sucursal;
+END$$
+
 DELIMITER ;

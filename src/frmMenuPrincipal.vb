@@ -40,7 +40,7 @@ Public Class frmMenuPrincipal
     End Sub
 
     Private Sub btnTipoRelacionClientes_Click(sender As Object, e As EventArgs) Handles btnTipoRelacionClientes.Click
-        Call New Frm_modalAsignacion().Show()
+        Call New frmSelRelacion().Show()
     End Sub
 
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click

@@ -200,12 +200,28 @@ Public Class RevisionProyeccionesTests
             End Using
         Next
 
-        Using respuestas As New Dialogos(), forma As New Frm_modalAsignacion With {
-                .sAccion = "Modificar", .sSucursal = "MTY", .sIdCliente = cliente, .sCliente = "CLIENTE RELACION", .sRelacion = "ASIGNADA", .sEmpleado = "V001"}
-            forma.Show()
-            Dialogos.Busca(Of ComboBox)(forma, "CboTipo").Text = "PROPIA"
-            Clic(forma, "CmdAceptar")
+        ' The menu's list opens the form on the selected relation for "Modificar".
+        Dim abierta As Frm_modalAsignacion = Nothing
+        Using respuestas As New Dialogos(), lista As New frmSelRelacion(), reloj As New Timer With {.Interval = 100}
+            AddHandler reloj.Tick, Sub()
+                                       abierta = Application.OpenForms.OfType(Of Frm_modalAsignacion).FirstOrDefault()
+                                       If abierta Is Nothing Then Return
+                                       reloj.Stop()
+                                       Dialogos.Busca(Of ComboBox)(abierta, "CboTipo").Text = "PROPIA"
+                                       Dialogos.Busca(Of Button)(abierta, "CmdAceptar").PerformClick()
+                                   End Sub
+            lista.Show()
+            Dialogos.Busca(Of TextBox)(lista, "txtSugerenciaBusqueda").Text = "#"
+            Clic(lista, "btnBuscar")
+            Clic(lista, "btnModificar")
+            Assert.Equal("Es necesario que seleccione una relación para modificar", respuestas.Textos.Last())
+            Dialogos.Busca(Of TextBox)(lista, "txtSugerenciaBusqueda").Text = cliente
+            Clic(lista, "btnBuscar")
+            reloj.Start()
+            Clic(lista, "btnModificar")
+            Assert.Equal({cliente, "MTY", "V001"}, {abierta.sIdCliente, abierta.sSucursal, abierta.sEmpleado})
             Assert.Equal("Estatus: Exito" & vbCrLf & vbCrLf & "Mensaje: Relación actualizada.", respuestas.Textos.Last())
+            Assert.Equal({"PROPIA"}, Dialogos.Columna(lista, "dgvBusqueda", "TipoRelacion"))
         End Using
         Assert.Equal("PROPIA", DatosPrueba.Ejecuta("SELECT TipoRelacion FROM cli.AsignacionTipoCuenta WHERE Id_Cliente = @p0 AND Sucursal = 'MTY'", cliente))
     End Sub
