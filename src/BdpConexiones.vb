@@ -4,15 +4,15 @@
 Public Class BdpConexiones
 
     Public Function Get_Combo(ByVal procedimiento As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento(procedimiento)).Tables(0)
+        Return Consulta(procedimiento)
     End Function
 
     Public Function Get_BdpPorAnio(ByVal anio As String, ByVal estatus As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.BdpListaPorAnio", "@ParCadAnio", anio, "@ParCadEstatus", estatus)).Tables(0)
+        Return Consulta("bdp.BdpListaPorAnio", "@ParCadAnio", anio, "@ParCadEstatus", estatus)
     End Function
 
     Public Function Get_BdpDetalle(ByVal idBdp As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.BdpDetalle", "@ParCadIdBdp", idBdp)).Tables(0)
+        Return Consulta("bdp.BdpDetalle", "@ParCadIdBdp", idBdp)
     End Function
 
     Public Function Get_Resumen(ByVal idBdp As String) As DataSet

@@ -5,7 +5,7 @@
 Public Class CatalogoConexiones
 
     Public Function Get_Catalogos(ByVal opcion As Integer, ByVal sugerencia As String, ByVal usuario As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.Catalogos", "@ParIntOpcion", opcion, "@ParCadSugerencia", sugerencia, "@ParCadUsuario", usuario)).Tables(0)
+        Return Consulta("bdp.Catalogos", "@ParIntOpcion", opcion, "@ParCadSugerencia", sugerencia, "@ParCadUsuario", usuario)
     End Function
 
     Public Function Get_Descripcion(ByVal opcion As Integer, ByVal clave As String) As String
@@ -16,7 +16,7 @@ Public Class CatalogoConexiones
     End Function
 
     Public Function Get_FiltrosArchivos(ByVal clave As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.FiltrosArchivos", "@ParCadClave", clave)).Tables(0)
+        Return Consulta("bdp.FiltrosArchivos", "@ParCadClave", clave)
     End Function
 
 End Class

@@ -4,15 +4,15 @@
 Public Class CategoriaConexiones
 
     Public Function Get_CategoriaCatalogos(ByVal idBdp As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.CategoriasCatalogo", "@ParCadIdBdp", idBdp)).Tables(0)
+        Return Consulta("bdp.CategoriasCatalogo", "@ParCadIdBdp", idBdp)
     End Function
 
     Public Function Get_TotalSubcategorias(ByVal idCategoria As String) As Int16
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.CategoriaTotalSubcategorias", "@ParCadIdCategoria", idCategoria)).Tables(0).Rows(0)(0)
+        Return Consulta("bdp.CategoriaTotalSubcategorias", "@ParCadIdCategoria", idCategoria).Rows(0)(0)
     End Function
 
     Public Function Get_CategoriaDetalle(ByVal idCategoria As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.CategoriaDetalle", "@ParCadIdCategoria", idCategoria)).Tables(0)
+        Return Consulta("bdp.CategoriaDetalle", "@ParCadIdCategoria", idCategoria)
     End Function
 
     ''' <summary>An empty idCategoria inserts a new category.</summary>

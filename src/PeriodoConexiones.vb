@@ -5,11 +5,11 @@
 Public Class PeriodoConexiones
 
     Public Function Get_PeriodoCatalogos(ByVal idBdp As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.PeriodosCatalogo", "@ParCadIdBdp", idBdp)).Tables(0)
+        Return Consulta("bdp.PeriodosCatalogo", "@ParCadIdBdp", idBdp)
     End Function
 
     Public Function Get_PeriodoDetalle(ByVal idPeriodo As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.PeriodoDetalle", "@ParCadIdPeriodo", idPeriodo)).Tables(0)
+        Return Consulta("bdp.PeriodoDetalle", "@ParCadIdPeriodo", idPeriodo)
     End Function
 
     ''' <summary>An empty idPeriodo inserts a new period.</summary>

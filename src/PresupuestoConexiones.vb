@@ -4,15 +4,15 @@
 Public Class PresupuestoConexiones
 
     Public Function Get_Regiones(ByVal idBdp As String, ByVal usuario As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.PresupuestoRegiones", "@ParCadIdBdp", idBdp, "@ParCadUsuario", usuario)).Tables(0)
+        Return Consulta("bdp.PresupuestoRegiones", "@ParCadIdBdp", idBdp, "@ParCadUsuario", usuario)
     End Function
 
     Public Function Get_DatosGlobales(ByVal idBdp As String, ByVal usuario As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.PresupuestoDatosGlobales", "@ParCadIdBdp", idBdp, "@ParCadUsuario", usuario)).Tables(0)
+        Return Consulta("bdp.PresupuestoDatosGlobales", "@ParCadIdBdp", idBdp, "@ParCadUsuario", usuario)
     End Function
 
     Public Function Get_PresupuestoRegion(ByVal idBdp As String, ByVal idRegion As String, ByVal usuario As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.PresupuestoRegion", "@ParCadIdBdp", idBdp, "@ParCadIdRegion", idRegion, "@ParCadUsuario", usuario)).Tables(0)
+        Return Consulta("bdp.PresupuestoRegion", "@ParCadIdBdp", idBdp, "@ParCadIdRegion", idRegion, "@ParCadUsuario", usuario)
     End Function
 
     Public Function Write_Presupuesto(ByVal idBdp As String, ByVal idRegion As String, ByVal idCategoria As String, ByVal idSubcategoria As String,

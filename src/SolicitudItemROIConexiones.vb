@@ -10,7 +10,7 @@ Public Class SolicitudItemROIConexiones
     ''' number, concept of expense, description, quantity and subcategory name.
     ''' </summary>
     Public Function InfoROI(ByVal idSolicitud As String) As List(Of String)
-        Dim tabla = ConsultaProcedimiento(ComandoProcedimiento("bdp.SolicitudROIInfo", "@ParCadIdSolicitud", idSolicitud)).Tables(0)
+        Dim tabla = Consulta("bdp.SolicitudROIInfo", "@ParCadIdSolicitud", idSolicitud)
         If tabla.Rows.Count = 0 Then Return New List(Of String) From {"False", "0", "", "", "", ""}
         Dim dtr = tabla.Rows(0)
         Return New List(Of String) From {"True", dtr("renglon").ToString, dtr("conceptoGasto").ToString, dtr("descripcion").ToString,
@@ -18,7 +18,7 @@ Public Class SolicitudItemROIConexiones
     End Function
 
     Public Function Get_ItemsROI(ByVal idSolicitud As String, ByVal renglon As Int16) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.SolicitudROIItems", "@ParCadIdSolicitud", idSolicitud, "@ParIntRenglon", renglon)).Tables(0)
+        Return Consulta("bdp.SolicitudROIItems", "@ParCadIdSolicitud", idSolicitud, "@ParIntRenglon", renglon)
     End Function
 
     ''' <summary>The articles go as a table-valued parameter.</summary>

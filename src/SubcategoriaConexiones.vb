@@ -4,11 +4,11 @@
 Public Class SubcategoriaConexiones
 
     Public Function Write_GetSubcategoriasCatalogo(ByVal idCategoria As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.SubcategoriasCatalogo", "@ParCadIdCategoria", idCategoria)).Tables(0)
+        Return Consulta("bdp.SubcategoriasCatalogo", "@ParCadIdCategoria", idCategoria)
     End Function
 
     Public Function Get_SubcategoriaDetalle(ByVal idSubcategoria As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.SubcategoriaDetalle", "@ParCadIdSubcategoria", idSubcategoria)).Tables(0)
+        Return Consulta("bdp.SubcategoriaDetalle", "@ParCadIdSubcategoria", idSubcategoria)
     End Function
 
     ''' <summary>An empty idSubcategoria inserts a new subcategory.</summary>
@@ -49,8 +49,8 @@ Public Class SubcategoriaConexiones
     End Function
 
     Public Function Get_AnexoDescarga(ByVal idBdp As String, ByVal idCategoria As String, ByVal idSubcategoria As String) As DataTable
-        Return ConsultaProcedimiento(ComandoProcedimiento("bdp.SubcategoriaAnexoDescarga", "@ParCadIdBdp", idBdp, "@ParCadIdCategoria", idCategoria,
-                                                          "@ParCadIdSubcategoria", idSubcategoria)).Tables(0)
+        Return Consulta("bdp.SubcategoriaAnexoDescarga", "@ParCadIdBdp", idBdp, "@ParCadIdCategoria", idCategoria,
+                        "@ParCadIdSubcategoria", idSubcategoria)
     End Function
 
 End Class

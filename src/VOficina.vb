@@ -8,10 +8,10 @@ Public Module VOficina
     ''' lacks on the form. A slot may be Nothing.
     ''' </summary>
     Public Sub EvaluarAcciones(ByVal nombreForma As String, ByVal btnAlta As Button, ByVal btnCambio As Button, ByVal btnConsulta As Button, ByVal btnBaja As Button)
-        Dim ds = ConsultaProcedimiento(ComandoProcedimiento("AccionesPerfilForma", "@ParCadUsuario", NetVariables.Glb_Usuario, "@ParCadForma", nombreForma))
+        Dim tabla = Consulta("AccionesPerfilForma", "@ParCadUsuario", NetVariables.Glb_Usuario, "@ParCadForma", nombreForma)
 
         Dim acciones As DataRow = Nothing
-        If ds.Tables(0).Rows.Count > 0 Then acciones = ds.Tables(0).Rows(0)
+        If tabla.Rows.Count > 0 Then acciones = tabla.Rows(0)
         Dim botones() As Button = {btnAlta, btnCambio, btnConsulta, btnBaja}
         Dim columnas() As String = {"alta", "cambio", "consulta", "baja"}
         For i As Integer = 0 To botones.Length - 1
