@@ -17,10 +17,10 @@ Public Class DecimalColumnComparer
         Dim secondCell As DataGridViewCell = CType(y, DataGridViewRow).Cells(Me.columnIndex)
 
         Dim d1, d2 As Decimal
-        ' Only digits survive, so "1,234" parses as 1234; a cell with no digits fails to parse and
-        ' compares as 0.
-        Decimal.TryParse(Regex.Replace(firstCell.Value.ToString(), "[^\d]", ""), NumberStyles.Any, CultureInfo.InvariantCulture, d1)
-        Decimal.TryParse(Regex.Replace(secondCell.Value.ToString(), "[^\d]", ""), NumberStyles.Any, CultureInfo.InvariantCulture, d2)
+        ' Only digits, the decimal point and the minus sign survive, so "1,234.50" parses as
+        ' 1234.50; a cell with no digits, or no value, fails to parse and compares as 0.
+        Decimal.TryParse(Regex.Replace(Convert.ToString(firstCell.Value), "[^\d.\-]", ""), NumberStyles.Any, CultureInfo.InvariantCulture, d1)
+        Decimal.TryParse(Regex.Replace(Convert.ToString(secondCell.Value), "[^\d.\-]", ""), NumberStyles.Any, CultureInfo.InvariantCulture, d2)
 
         Dim result As Integer = d1.CompareTo(d2)
         ' Descending order is the ascending result negated.

@@ -46,10 +46,10 @@ Public Class Frm_modalAsignacion
         End If
     End Sub
 
-    Private Sub TxtCliente_TextChanged(sender As Object, e As EventArgs) Handles TxtCliente.TextChanged
-        ' sIdCliente is only filled in "Modificar" mode, so the Load prefill of TxtCliente does
-        ' not trigger a lookup. Clearing the text here raises this event again, but the length
-        ' check ends it.
+    Private Sub TxtCliente_Leave(sender As Object, e As EventArgs) Handles TxtCliente.Leave
+        ' The id is looked up once typed, on leaving the box. sIdCliente is only filled in
+        ' "Modificar" mode, where the box is locked and never looked up.
+
         If String.IsNullOrEmpty(sIdCliente) Then
             If TxtCliente.Text.Trim.Length > 0 Then
                 CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))

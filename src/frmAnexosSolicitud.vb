@@ -160,8 +160,13 @@ Public Class frmAnexosSolicitud
         End Try
 
         Dim fileWriteFullName As String = String.Empty
-        ' If the query returns no rows, Rows(0) throws IndexOutOfRangeException.
+        ' Without the line or its subcategory's template there is nothing to download.
+        If datosAnexo.Rows.Count = 0 OrElse IsDBNull(datosAnexo.Rows(0)("archivoAnexoPlantilla")) Then
+            MsgBox("Error: La subcategoría no tiene anexo de muestra, No es posible descargar", MsgBoxStyle.Exclamation, "Error (Descargar anexos)")
+            Exit Sub
+        End If
         Dim fileWriteName As String = datosAnexo.Rows(0)("nombreAnexoPlantilla").ToString
+
         Dim fileWriteBytes As Byte() = datosAnexo.Rows(0)("archivoAnexoPlantilla")
 
         Dim carpetaInicio As String = String.Empty

@@ -70,10 +70,26 @@ Public Class frmCapturaPeriodo
         CargaDetallesPeriodo()
     End Sub
 
+    ''' <summary>
+    ''' The year limits follow the record chosen in the combo. Both pickers are first opened to any
+    ''' date, so no limit crosses the other while they move to the new year.
+    ''' </summary>
+    Private Sub cbSeleccionarBDP_SelectedValueChanged(sender As Object, e As EventArgs) Handles cbSeleccionarBDP.SelectedValueChanged
+        If _utils.ObtenValorCombo(cbSeleccionarBDP).Equals("-01") Then Exit Sub
+        Dim anio As Integer = _bdp.Get_DetalleBdp(_utils.ObtenValorCombo(cbSeleccionarBDP)).Anio
+        If anio = dtFechaInicio.MinDate.Year Then Exit Sub
+        For Each fecha In {dtFechaFin, dtFechaInicio}
+            fecha.MinDate = DateTimePicker.MinimumDateTime
+            fecha.MaxDate = New Date(anio, 12, 31, 0, 0, 0)
+            fecha.MinDate = New Date(anio, 1, 1, 0, 0, 0)
+        Next
+    End Sub
+
     Private Sub CargaDetallesPeriodo()
         Dim nuevaBdp As BdpDetalle
-        ' The year limits come from the record passed to the constructor, not from the one later
-        ' chosen in the combo.
+        ' The year limits come from the record passed to the constructor; choosing another record
+        ' in the combo moves them to its year.
+
         nuevaBdp = _bdp.Get_DetalleBdp(_idBdp)
         'Debemos obtener el año de trabajo de las fechas del periodo
         Dim anio As Integer

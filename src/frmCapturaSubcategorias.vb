@@ -124,9 +124,9 @@ Public Class frmCapturaSubcategorias
         ' uppercase. {1,...} also rejects an empty name or description.
         Dim nombreRegex As String = "^[A-Z Á-Ü\-0-9.\(\):]{1,100}$"
         Dim descRegex As String = "^[A-Z Á-Ü\-0-9.,:\(\)\\]{1,2000}$"
-        ' The dot is unescaped, so it matches any character. "15", "7.50" and "100.00" match;
-        ' "0.5" and "7.5" do not.
-        Dim pctjeRegex As String = "^([1-9]{1}[0-9]{0,2}|[1-9]{1}[0-9]{0,1}.[0-9]{2}|100.[0]{1,2})$"
+        ' "15", "7.50" and "100.00" match; "0.5", "7.5", "7,50" and "150" do not.
+        Dim pctjeRegex As String = "^([1-9]{1}[0-9]{0,1}|[1-9]{1}[0-9]{0,1}\.[0-9]{2}|100(\.[0]{1,2})?)$"
+
 
         ' "-01" from ObtenValorCombo is treated as no selection.
         If cat.Equals("-01") Then

@@ -162,30 +162,28 @@ Public Class frmEvidenciaCompra
 
         alerta = String.Empty
 
-        If Not nombreArchivoNormalizado = "XML" Then
-            Try
-                nombreArchivo = Path.GetFileName(_nombreArchivo)
+        Try
+            nombreArchivo = Path.GetFileName(_nombreArchivo)
 
-                ' On False, alerta is shown as the error message.
-                If _ordenCompra.EvidenciaGuarda(_idOrdenCompra, tipoEvidencia, nombreArchivoNormalizado, nombreArchivo, archivo, Glb_Usuario, anio, numFactura, fechaFactura, alerta) Then
-                    MsgBox("Archivo guardado exitosamente", vbInformation + vbOKOnly, "Éxito (Guarda archivo)")
+            ' On False, alerta is shown as the error message.
+            If _ordenCompra.EvidenciaGuarda(_idOrdenCompra, tipoEvidencia, nombreArchivoNormalizado, nombreArchivo, archivo, Glb_Usuario, anio, numFactura, fechaFactura, alerta) Then
+                MsgBox("Archivo guardado exitosamente", vbInformation + vbOKOnly, "Éxito (Guarda archivo)")
 
-                    'Repoblar el datagrid
-                    Dim ds As DataSet
+                'Repoblar el datagrid
+                Dim ds As DataSet
 
-                    ' Reloads the whole list but rebinds only the grid table; the combo keeps its
-                    ' items.
-                    ds = _ordenCompra.EvidenciaLista(_idOrdenCompra, Glb_Usuario)
-                    BindGrid(ds.Tables(1))
-                Else
-                    MsgBox(alerta, vbExclamation + vbOKOnly, "Error (Guarda archivo)")
-                    Return
-                End If
-            Catch ex As Exception
-                MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error (Guarda archivo)")
+                ' Reloads the whole list but rebinds only the grid table; the combo keeps its
+                ' items.
+                ds = _ordenCompra.EvidenciaLista(_idOrdenCompra, Glb_Usuario)
+                BindGrid(ds.Tables(1))
+            Else
+                MsgBox(alerta, vbExclamation + vbOKOnly, "Error (Guarda archivo)")
                 Return
-            End Try
-        End If
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error (Guarda archivo)")
+            Return
+        End Try
     End Sub
 
     Private Sub cbArticulo_SelectedValueChanged(sender As Object, e As EventArgs) Handles cbArticulo.SelectedValueChanged

@@ -120,7 +120,12 @@ Public Class frmImportaProyeccionVta
         Catch ex As Exception
             BackgroundWorker1.ReportProgress(100)
             MsgBox(ex.Message, 0, "Error, Verifique que el nombre de la Hoja sea 'Hoja1' y que sean las 10 columnas solicitadas. ")
+        Finally
+            ' The workbook is only read: it is closed, and Excel quit, whether the load succeeds or not.
+            If wb IsNot Nothing Then wb.Close(False)
+            If app IsNot Nothing Then app.Quit()
         End Try
+
     End Sub
     Private Function ValidarValoresUnicosEnColumnas() As List(Of String)
         Dim valoresUnicos As New HashSet(Of Object)() ' Conjunto para almacenar los valores únicos

@@ -162,7 +162,8 @@ Public Class frmSolicitarCompra
     Private Sub ConfiguraAcordeAPermisos()
     End Sub
 
-    Public Sub BotonGuardarClickeado()
+    ''' <summary>True when the request, or its lines, were saved.</summary>
+    Public Function BotonGuardarClickeado() As Boolean
         If String.IsNullOrWhiteSpace(_idSolicitud) Then
             'Solicitud nueva
             Dim categoria As String = _utils.ObtenValorCombo(cbCategoria)
@@ -178,20 +179,20 @@ Public Class frmSolicitarCompra
             ' "-01" is the value for no selection; LimpiaParaNuevaOrden resets the combos to it.
             If categoria.Equals("-01") Then
                 MsgBox("Es necesario que seleccione una categoría", MsgBoxStyle.Exclamation, "Error (Captura solicitud)")
-                Return
+                Return False
             End If
 
             Dim patternObserva As String = "^[0-9A-Z \-]+$"
             If Not Regex.IsMatch(observacion, patternObserva) OrElse observacion.Length > 500 OrElse observacion.Length < 1 Then
                 MsgBox("La descripción de la solicitud solo acepta letras, números, espacios y guión(-) No debe exceder 500 caracteres", MsgBoxStyle.Exclamation, "Error (Captura solicitud)")
-                Return
+                Return False
             End If
 
             ' This checks the resolved name in txtVendedor, which txtIdVendedor_TextChanged fills
             ' from the catalog. An id that resolves to no name counts as no salesperson.
             If String.IsNullOrWhiteSpace(vendedor) AndAlso cbxNoSolicitaVendedor.Checked = False Then
                 MsgBox("Es necesario especificar el vendedor que solicitó este gasto, o active el checkbox indicando que dicho campo no aplica", MsgBoxStyle.Exclamation, "Error (Captura solicitud)")
-                Return
+                Return False
             End If
 
             _solicitud = New Solicitud
@@ -215,6 +216,7 @@ Public Class frmSolicitarCompra
                     ' The reload switches the form into edit mode: category and description are
                     ' locked, and the item fields are enabled.
                     frmSolicitarCompra_Load(Nothing, Nothing)
+                    Return True
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error (Captura solicitud)")
@@ -223,7 +225,7 @@ Public Class frmSolicitarCompra
             'Nuevo detalle
             If Not _solicitud.UsuarioPuedeModificar Then
                 MsgBox("No es posible realizar la operación. Esta solicitud ya no está abierta a ser modificada por el usuario", MsgBoxStyle.Exclamation, "Error (Modifica solicitud)")
-                Return
+                Return False
             End If
 
             ' This branch saves the in-memory detail lines built by btnAgregarArticulo_Click and
@@ -233,12 +235,14 @@ Public Class frmSolicitarCompra
                 If _solicitudController.GuardaDetalleSolicitud(_solicitud, Glb_Usuario) Then
                     MsgBox("Solicitud " & _solicitud.IdSolicitud & " actualizada exitosamente", MsgBoxStyle.Information, "Éxito (Captura solicitud)")
                     frmSolicitarCompra_Load(Nothing, Nothing)
+                    Return True
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error (Captura solicitud)")
             End Try
         End If
-    End Sub
+        Return False
+    End Function
 
     Public Sub EnviarACotizacion()
         Try
@@ -252,17 +256,17 @@ Public Class frmSolicitarCompra
                 Return
             End If
 
-            ' If ROI is required and missing, the send stops before anything is saved or its
-            ' status is changed.
+            MsgBox("Se guardarán los últimos cambios antes de continuar", MsgBoxStyle.Information, "Enviar a cotización")
+            ' This saves the current line list before the ROI check and the status dialog. It
+            ' reports its own outcome by message box; a failed save stops the send.
+            If Not BotonGuardarClickeado() Then Return
+
+            ' If ROI is required and missing, the send stops before its status is changed.
             If Not _solicitudController.VerificaROINecesarioCapturado(_idSolicitud) Then
                 MsgBox($"Es necesario que ingrese una justificación ROI, debido a que existen artículos de instalación de equipo", MsgBoxStyle.Exclamation, "Error (Enviar a cotización)")
                 Return
             End If
 
-            MsgBox("Se guardarán los últimos cambios antes de continuar", MsgBoxStyle.Information, "Enviar a cotización")
-            ' This saves the current line list before the status dialog runs. It reports its own
-            ' outcome by message box and returns nothing.
-            BotonGuardarClickeado()
 
             Dim datosObjeto As New Dictionary(Of String, Object)
             datosObjeto.Add("IdSolicitud", _idSolicitud)

@@ -55,6 +55,15 @@ Public Class BdpTests
         Assert.Empty(periodos.ListaPeriodosDeBpd(id))
         Assert.True(_bdp.EliminaRegistroBdp(id))
         Assert.DoesNotContain(_bdp.ObtenRegistrosBdpPorAnio("2033", "-01"), Function(b) b.IdBdp = id)
+
+        ' The capture screen keeps the dates within the year of the BDP chosen in its combo.
+        Dim otroAnio = NuevoBdp(2037)
+        Using captura As New frmCapturaPeriodo(NuevoBdp(2036))
+            captura.Show()
+            Dialogos.Busca(Of ComboBox)(captura, "cbSeleccionarBDP").SelectedValue = otroAnio
+
+            Assert.Equal({#1/1/2037#, #12/31/2037#}, {Dialogos.Busca(Of DateTimePicker)(captura, "dtFechaInicio").MinDate, Dialogos.Busca(Of DateTimePicker)(captura, "dtFechaFin").MaxDate})
+        End Using
     End Sub
 
     <Fact>
@@ -83,6 +92,32 @@ Public Class BdpTests
 
         Assert.True(subcategorias.EliminaSubcategoria(subcategoria.IdSubcategoria))
         Assert.Equal(0, categorias.GetTotalSubcategorias(categoria.IdCategoria))
+
+        ' The capture screens take a whole percentage up to 100, or one with two decimals after a point.
+        Using respuestas As New Dialogos(), captura As New frmCapturaSubcategorias(id, categoria.IdCategoria)
+            captura.Show()
+            Dialogos.Busca(Of TextBox)(captura, "txtNombre").Text = "CARTELES"
+            Dialogos.Busca(Of TextBox)(captura, "txtDescripcion").Text = "IMPRESOS"
+            Dialogos.Busca(Of RadioButton)(captura, "rbReembolsoPersonalizado").Checked = True
+            For Each pctje In {"150", "7,50"}
+                Dialogos.Busca(Of TextBox)(captura, "txtReembolsoPersonalizado").Text = pctje
+                Dialogos.Busca(Of Button)(captura, "btnGuardarSubcategoria").PerformClick()
+            Next
+            Assert.Equal(Enumerable.Repeat("El campo PORCENTAJE DE REEMBOLSO solo acepta números entre 0.1 y 100", 2), respuestas.Textos)
+        End Using
+        Assert.Equal(0, categorias.GetTotalSubcategorias(categoria.IdCategoria))
+        Using respuestas As New Dialogos(), captura As New frmCapturaCategoria(id)
+            captura.Show()
+            Dialogos.Busca(Of ComboBox)(captura, "cbBDP").SelectedValue = id
+            Dialogos.Busca(Of TextBox)(captura, "txtNombre").Text = "VOLANTES"
+            For Each pctje In {"150", "0.50"}
+                Dialogos.Busca(Of TextBox)(captura, "txtPorcentajeReembolso").Text = pctje
+                Dialogos.Busca(Of Button)(captura, "btnGuardarCategoria").PerformClick()
+            Next
+            Assert.Equal({"El campo PORCENTAJE DESCUENTO solo acepta números decimales entre 0.01 y 100"}, respuestas.Textos)
+        End Using
+        Assert.Equal(0.5D, categorias.BuscaCategoriasPorBdp(id).Single(Function(c) c.NombreCategoria = "VOLANTES").PctjeDescuento)
+
         Assert.True(categorias.EliminaCategoria(categoria.IdCategoria))
         Assert.Throws(Of Exception)(Sub() categorias.GetCategoriaDetalle(categoria.IdCategoria))
     End Sub

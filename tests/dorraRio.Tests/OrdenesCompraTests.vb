@@ -92,6 +92,19 @@ Public Class OrdenesCompraTests
         Assert.True(_ordenCompra.EvidenciaElimina(folio, alerta), alerta)
         Assert.False(_ordenCompra.EvidenciaElimina(folio, alerta))
         Assert.Equal(0, _ordenCompra.EvidenciaLista(idOrden, "ADMIN").Tables(1).Rows.Count)
+
+        ' The screen stores the invoice's XML as well.
+        Dim xml = IO.Path.Combine(IO.Path.GetTempPath(), "factura.xml")
+        IO.File.WriteAllText(xml, "<Comprobante Folio=""2072"" />")
+        Using respuestas As New Dialogos(), forma As New frmEvidenciaCompra(idOrden)
+            forma.Show()
+            Dialogos.Busca(Of ComboBox)(forma, "cbArticulo").SelectedValue = "FACTURAXML"
+            GetType(frmEvidenciaCompra).GetField("_nombreArchivo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(forma, xml)
+            Dialogos.Busca(Of Button)(forma, "btnGuardar").PerformClick()
+            Assert.Equal({"Archivo guardado exitosamente"}, respuestas.Textos)
+            Assert.Equal({"factura.xml"}, Dialogos.Columna(forma, "dgvArticulos", "DgvArchivo"))
+        End Using
+
     End Sub
 
 End Class

@@ -168,14 +168,17 @@ Public Class RevisionProyeccionesTests
             Dim historial = Dialogos.Busca(Of DataGridView)(forma, "dgv_h_main")
             historial.Rows.Add("1", "1", "MTY", "V1", "A", "1,234.50", "999.00", "N/A")
             historial.Rows.Add("2", "1", "MTY", "V2", "B", "12.00", "1,000.00", "N/A")
-            historial.Rows.Add("3", "1", "MTY", "V3", "C", "999.00", "12.00", "N/A")
+            historial.Rows.Add("3", "1", "MTY", "V3", "C", "999.00", "-12.00", "N/A")
+            historial.Rows.Add("4", "1", "MTY", "V4", "D", Nothing, "0.50", "N/A")
             Dim ordena = Sub(columna As Integer) GetType(FrmRevProyVtas).GetMethod("dgv_h_main_ColumnHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {historial, New DataGridViewCellMouseEventArgs(columna, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+            ' An empty cell counts as 0; decimals and signs keep their value.
             ordena(5)
-            Assert.Equal({"2", "3", "1"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
+            Assert.Equal({"4", "2", "3", "1"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
             ordena(6)
-            Assert.Equal({"3", "1", "2"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
+            Assert.Equal({"3", "4", "1", "2"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
             ordena(6)
-            Assert.Equal({"2", "1", "3"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
+            Assert.Equal({"2", "1", "4", "3"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
+
             forma.Close()
         End Using
     End Sub
@@ -190,8 +193,15 @@ Public Class RevisionProyeccionesTests
                 Clic(forma, "CmdAceptar")
                 Assert.Equal("No se puede registrar un cliente vacio.", respuestas.Textos.Last())
                 Dialogos.Busca(Of ComboBox)(forma, "cboSucursal").Text = "MTY"
-                Dialogos.Busca(Of TextBox)(forma, "TxtCliente").Text = cliente
+                ' The id is typed a digit at a time and looked up on leaving the box.
+                Dim caja = Dialogos.Busca(Of TextBox)(forma, "TxtCliente")
+                forma.ActiveControl = caja
+                For Each digito In cliente
+                    caja.Text &= digito
+                Next
+                forma.ActiveControl = Dialogos.Busca(Of ComboBox)(forma, "CboTipo")
                 Assert.Equal("CLIENTE RELACION", Dialogos.Busca(Of TextBox)(forma, "TxtNombreCliente").Text)
+
                 Assert.Contains("V001", Dialogos.Busca(Of ComboBox)(forma, "CboVendedor").Items.Cast(Of String))
                 Dialogos.Busca(Of ComboBox)(forma, "CboTipo").Text = "ASIGNADA"
                 Dialogos.Busca(Of ComboBox)(forma, "CboVendedor").Text = "V001"

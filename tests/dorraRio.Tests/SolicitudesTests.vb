@@ -61,7 +61,49 @@ Public Class SolicitudesTests
     End Sub
 
     <Fact>
+    Public Sub EnviarACotizacionGuardaLasLineasYSeDetieneSiFaltaElROIOSiNoSeGuardan()
+        Dim idCategoria = ""
+        Dim subcategorias As String() = Nothing
+        Dim idBdp = DatosPrueba.BdpAbiertoConConceptos(2055, idCategoria, subcategorias)
+        Dim solicitud = NuevaSolicitud(idCategoria, {subcategorias(0)})
+        Dim cambiosDeEstatus = 0
+        Using respuestas As New Dialogos(), forma As New frmSolicitarCompra(solicitud.IdSolicitud, idBdp), reloj As New Timer With {.Interval = 100}
+            AddHandler reloj.Tick, Sub()
+                                       For Each abierta In Application.OpenForms.OfType(Of frmCambiaEstatus).ToList()
+                                           cambiosDeEstatus += 1
+                                           abierta.Close()
+                                       Next
+                                   End Sub
+            reloj.Start()
+            forma.Show()
+            ' A line that needs an ROI justification, added on the screen and not saved yet.
+            Dialogos.Busca(Of ComboBox)(forma, "cbSubcategoria").SelectedValue = subcategorias(1)
+            Dialogos.Busca(Of TextBox)(forma, "txtConcepto").Text = "6010-003"
+            Dialogos.Busca(Of TextBox)(forma, "txtDescripcionConcepto").Text = "MATERIAL PROMOCIONAL"
+            GetType(frmSolicitarCompra).GetField("_concepto", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(forma, "MATERIAL PROMOCIONAL")
+            GetType(frmSolicitarCompra).GetField("_ctaContable", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(forma, "6010-003")
+            Dialogos.Busca(Of TextBox)(forma, "txtCantidad").Text = "1"
+            Dialogos.Busca(Of TextBox)(forma, "txtDescripcion").Text = "EXHIBIDOR"
+            Dialogos.Busca(Of ComboBox)(forma, "cbBeneficiario").SelectedValue = "OTRO"
+            Dialogos.Busca(Of TextBox)(forma, "txtNombreCliente").Text = "TIENDA"
+            Dialogos.Busca(Of Button)(forma, "btnAgregarArticulo").PerformClick()
+
+            forma.EnviarACotizacion()
+            Assert.Equal("Es necesario que ingrese una justificación ROI, debido a que existen artículos de instalación de equipo", respuestas.Textos.Last())
+            Assert.Equal(2, _solicitudes.CargaSolicitud(solicitud.IdSolicitud).Detalle.Count)
+
+            ' Lines that can no longer be saved stop the send as well.
+            Dim msg As String = ""
+            Assert.True(_solicitudes.CambiaEstatus(solicitud.IdSolicitud, EnumEstados.EnModificacionUsuario, EnumEstados.EnCotizacion, False, "ADMIN", msg), msg)
+            forma.EnviarACotizacion()
+            Dialogos.Espera()
+        End Using
+        Assert.Equal(0, cambiosDeEstatus)
+    End Sub
+
+    <Fact>
     Public Sub AnexoDeLaLineaRegresaLosMismosBytes()
+
         Dim idBdp = ""
         Dim solicitud = NuevaSolicitud(2053, idBdp)
         Dim listado = _solicitudes.AnexoListadoArticulos(solicitud.IdSolicitud)
@@ -79,6 +121,16 @@ Public Class SolicitudesTests
         Assert.True(_solicitudes.AnexoElimina(solicitud.IdSolicitud, 1, msg), msg)
         Assert.True(IsDBNull(_solicitudes.AnexoDescarga(solicitud.IdSolicitud, 1, False, True, False).Rows(0)("archivoCapturado")))
         Assert.False(_solicitudes.AnexoElimina(solicitud.IdSolicitud, 1, msg))
+
+        ' Without a template in its subcategory, the screen says there is none to download.
+        DatosPrueba.Ejecuta("UPDATE bdp.Subcategorias SET nombreArchivoAnexo = NULL, archivoAnexo = NULL WHERE idSubcategoria = @p0", linea("idSubcategoria"))
+        Using respuestas As New Dialogos(), anexos As New frmAnexosSolicitud(Nothing, solicitud.IdSolicitud)
+            anexos.Show()
+            Dialogos.Busca(Of DataGridView)(anexos, "dgvListadoAnexos").Rows(0).Selected = True
+            Dialogos.Busca(Of Button)(anexos, "btnDescargarMuestra").PerformClick()
+            Assert.Equal({"Error: La subcategoría no tiene anexo de muestra, No es posible descargar"}, respuestas.Textos)
+        End Using
+
     End Sub
 
     <Fact>
