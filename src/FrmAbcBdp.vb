@@ -178,6 +178,7 @@ Public Class frmAbcBdp
         AddHandler frmCapturaElemento.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacioBdp)
         AddHandler frmCapturaElemento.FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         frmCapturaElemento.ShowDialog()
+        frmCapturaElemento.Dispose()
     End Sub
 
     Private Sub btnEditarBdp_Click(sender As Object, e As EventArgs) Handles btnEditarBdp.Click
@@ -191,6 +192,7 @@ Public Class frmAbcBdp
         AddHandler frmCapturaElemento.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacioBdp)
         AddHandler frmCapturaElemento.FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         frmCapturaElemento.ShowDialog()
+        frmCapturaElemento.Dispose()
     End Sub
     Public Sub EsperaModificacioBdp(ByVal sender As frmCapturaBDP)
         'Recargar grid principal
@@ -257,9 +259,7 @@ Public Class frmAbcBdp
         End If
 
         Dim idPeriodo As String = dgvInfoPeriodos.SelectedRows(0).Cells("DgvPerIdPeriodo").Value
-        If _periodo.EliminaPeriodo(idPeriodo) Then
-            btnRefrescarPeriodos_Click(Nothing, Nothing)
-        End If
+        EliminaPeriodo(idPeriodo)
     End Sub
 
     Private Sub EliminaPeriodo(ByRef idPeriodo As String)
@@ -278,6 +278,7 @@ Public Class frmAbcBdp
         AddHandler frmElementoPeriodo.ModificacionTerminada, New frmCapturaPeriodo.ModificacionTerminadaEventHandler(AddressOf AtrapaModificacionPeriodo)
         AddHandler frmElementoPeriodo.FormClosing, New FormClosingEventHandler(AddressOf Me.CierraModificacionPeriodos)
         frmElementoPeriodo.ShowDialog()
+        frmElementoPeriodo.Dispose()
     End Sub
 
     Private Sub btnModificarPeriodo_Click(sender As Object, e As EventArgs) Handles btnModificarPeriodo.Click
@@ -298,6 +299,7 @@ Public Class frmAbcBdp
         AddHandler frmElementoPeriodo.ModificacionTerminada, New frmCapturaPeriodo.ModificacionTerminadaEventHandler(AddressOf AtrapaModificacionPeriodo)
         AddHandler frmElementoPeriodo.FormClosing, New FormClosingEventHandler(AddressOf Me.CierraModificacionPeriodos)
         frmElementoPeriodo.ShowDialog()
+        frmElementoPeriodo.Dispose()
     End Sub
     Private Sub AtrapaModificacionPeriodo(ByRef sender As frmCapturaPeriodo)
         ' The dialog is closed here, which raises its FormClosing. CierraModificacionPeriodos then
@@ -383,6 +385,7 @@ Public Class frmAbcBdp
         AddHandler frmElemento.CategoriaModificada, New frmCapturaCategoria.CategoriaModificadaEventHandler(AddressOf Me.TerminaModificacionCategoria)
         AddHandler frmElemento.FormClosing, New FormClosingEventHandler(AddressOf ModificacionCategoriaCierra)
         frmElemento.ShowDialog()
+        frmElemento.Dispose()
     End Sub
 
     Private Sub btnModificarCategoria_Click(sender As Object, e As EventArgs) Handles btnModificarCategoria.Click
@@ -403,6 +406,7 @@ Public Class frmAbcBdp
         AddHandler frmElemento.CategoriaModificada, New frmCapturaCategoria.CategoriaModificadaEventHandler(AddressOf Me.TerminaModificacionCategoria)
         AddHandler frmElemento.FormClosing, New FormClosingEventHandler(AddressOf ModificacionCategoriaCierra)
         frmElemento.ShowDialog()
+        frmElemento.Dispose()
     End Sub
 
     Private Sub BindGridSubCategorias(ByRef list As List(Of SubcategoriaBDP))
@@ -479,14 +483,13 @@ Public Class frmAbcBdp
 
     Private Sub dgvSubcategorias_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dgvSubcategorias.CellFormatting
         ' Column index 1 is DgvSubCatCategoria, the second column in the designer's AddRange. If
-        ' the columns are reordered, this index must follow it. The column shows the selected
-        ' category's name in place of IdCategoria.
+        ' the columns are reordered, this index must follow it. The column shows the category's
+        ' name in place of IdCategoria.
         If dgvSubcategorias.DataSource Is Nothing OrElse dgvSubcategorias.Rows Is Nothing OrElse dgvSubcategorias.Rows.Count = 0 OrElse e.ColumnIndex <> 1 Then Exit Sub
 
-        ' All rows loaded here come from ListaSubcategorias for the selected category, so every
-        ' row gets that one category name. This needs a category row to be selected while the grid
-        ' has rows.
-        e.Value = dgvCategoria.SelectedRows(0).Cells("DgvCatNombreCategoria").Value
+        ' Each row's name is that of its own category in the category grid, whichever category row
+        ' is selected now.
+        e.Value = dgvCategoria.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("DgvCatIdCategoria").Value.ToString = e.Value.ToString).Select(Function(r) r.Cells("DgvCatNombreCategoria").Value).FirstOrDefault()
     End Sub
 
     'Maneja el cambio de pestañas
@@ -525,6 +528,7 @@ Public Class frmAbcBdp
         AddHandler frmElemento.TerminoModificacionSubcategoria, New frmCapturaSubcategorias.TerminoModificacionSubcategoriaEventHandler(AddressOf TerminoModificacionSubcategorias)
         AddHandler frmElemento.FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         frmElemento.ShowDialog()
+        frmElemento.Dispose()
     End Sub
     Private Sub btnModificarSubcategoria_Click(sender As Object, e As EventArgs) Handles btnModificarSubcategoria.Click
         Dim idCategoria, idBdp, idSubcategoria As String
@@ -554,6 +558,7 @@ Public Class frmAbcBdp
         AddHandler frmElemento.TerminoModificacionSubcategoria, New frmCapturaSubcategorias.TerminoModificacionSubcategoriaEventHandler(AddressOf TerminoModificacionSubcategorias)
         AddHandler frmElemento.FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         frmElemento.ShowDialog()
+        frmElemento.Dispose()
     End Sub
     Private Sub btnEliminarSubcategoria_Click(sender As Object, e As EventArgs) Handles btnEliminarSubcategoria.Click
         Dim idSubcategoria As String

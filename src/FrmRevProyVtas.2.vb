@@ -134,6 +134,7 @@ Partial Public Class FrmRevProyVtas
 ErrHandler:
         _sinRecalculo = False
         Me.Cursor = Cursors.Default
+        If mdrResultados IsNot Nothing Then mdrResultados.Close()
         mdrResultados = Nothing
         mensaje = Err.Description
         MsgBox(mensaje, MsgBoxStyle.OkOnly, "Error ( " & "ProyeccionRevisar" & " )")
@@ -267,6 +268,7 @@ ErrHandler:
 ErrHandler:
         BackgroundWorker1.ReportProgress(100)
         Me.Cursor = Cursors.Default
+        If mdrResultados IsNot Nothing Then mdrResultados.Close()
         mdrResultados = Nothing
         mensaje = Err.Description
         MsgBox(mensaje, MsgBoxStyle.OkOnly, "Error ( " & "cmdExportarXLS2_Click" & " )")
@@ -285,6 +287,8 @@ ErrHandler:
     End Sub
 
     Private Sub btn_Remplazar_Click(sender As Object, e As EventArgs) Handles btn_Remplazar.Click
+        Dim xlWB As Excel.Workbook = Nothing
+        Dim xlApp As Excel.Application = Nothing
         Try
             Dim fd As OpenFileDialog = New OpenFileDialog()
             Dim strFileName As String
@@ -297,14 +301,12 @@ ErrHandler:
             If fd.FileName.ToString <> "" Then
                 BackgroundWorker1.RunWorkerAsync()
                 strFileName = fd.FileName.ToString
-                Dim xlWB As Excel.Workbook
                 Dim xlWS As Excel.Worksheet
                 Dim I As Integer
                 Dim FilaDoble As Integer
                 I = 0
                 FilaDoble = 2
 
-                Dim xlApp As Excel.Application
                 xlApp = New Excel.Application
 
                 ' The grid is cleared before reading, so the import replaces the whole forecast
@@ -347,6 +349,10 @@ ErrHandler:
 
 
             Exit Sub
+        Finally
+            ' The workbook is only read: it is closed, and Excel quit, whether the import succeeds or not.
+            If xlWB IsNot Nothing Then xlWB.Close(False)
+            If xlApp IsNot Nothing Then xlApp.Quit()
         End Try
     End Sub
 

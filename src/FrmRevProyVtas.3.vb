@@ -134,6 +134,7 @@ Partial Public Class FrmRevProyVtas
         Exit Sub
 ErrorHandler:
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaHistorial )")
     End Sub
@@ -276,6 +277,7 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         Me.Cursor = Cursors.Default
+        If RsMain IsNot Nothing Then RsMain.Close()
         RsMain = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( ProyeccionRevisar )")
     End Sub
@@ -350,6 +352,7 @@ ErrorHandler:
 ErrorHandler:
         BackgroundWorker1.ReportProgress(100)
         Me.Cursor = Cursors.Default
+        If Rs IsNot Nothing Then Rs.Close()
         Rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( cmdExportarXLS2_Click_Historial )")
     End Sub
@@ -417,6 +420,7 @@ ErrorHandler:
 
     Private Sub btn_H_aplicar_Click(sender As Object, e As EventArgs) Handles btn_H_aplicar.Click
         BackgroundWorker1.RunWorkerAsync()
+        On Error GoTo ErrorHandler
         Dim dtEstatus As DataTable = New DataTable()
         Dim estatus As Integer
         dtEstatus.Columns.Add("Campo1")
@@ -449,6 +453,10 @@ ErrorHandler:
             Cli_ProyVentasActualizarH(dtEstatus)
         End If
         BackgroundWorker1.ReportProgress(100)
+        Exit Sub
+ErrorHandler:
+        BackgroundWorker1.ReportProgress(100)
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( Aplicar estatus historial )")
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click

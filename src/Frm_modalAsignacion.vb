@@ -49,7 +49,6 @@ Public Class Frm_modalAsignacion
     Private Sub TxtCliente_Leave(sender As Object, e As EventArgs) Handles TxtCliente.Leave
         ' The id is looked up once typed, on leaving the box. sIdCliente is only filled in
         ' "Modificar" mode, where the box is locked and never looked up.
-
         If String.IsNullOrEmpty(sIdCliente) Then
             If TxtCliente.Text.Trim.Length > 0 Then
                 CLI_SP_TraerDatosxClientexSucursal(Trim(cboSucursal.Text), Trim(TxtCliente.Text))

@@ -166,7 +166,6 @@ Public Class frmAnexosSolicitud
             Exit Sub
         End If
         Dim fileWriteName As String = datosAnexo.Rows(0)("nombreAnexoPlantilla").ToString
-
         Dim fileWriteBytes As Byte() = datosAnexo.Rows(0)("archivoAnexoPlantilla")
 
         Dim carpetaInicio As String = String.Empty

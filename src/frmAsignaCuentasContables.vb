@@ -192,11 +192,13 @@ Public Class frmAsignaCuentasContables
             'Si sí tiene permisos realizar la eliminación
             mensaje = String.Empty
             ' The grid is reloaded only when the controller returns True. Otherwise the row stays
-            ' visible.
+            ' visible and its message is shown.
             If (_cuentasController.EliminaRelacionCategoriaCuentaContable(idBdp, idUnidadNeg,
                                                                           idCategoria, ctaContableEliminar,
                                                                           esCategoria, esSubcategoria, mensaje)) Then
                 BindGrid()
+            Else
+                MsgBox(mensaje, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error (Eliminar cuenta contable)")
             End If
         End If
 

@@ -59,7 +59,6 @@ Public Class frmCapturaCategoria
         ' Accepts, for example, "50", "12.50", "0.25" or "100.00". A value with one decimal, such
         ' as "5.5", does not match.
         Dim Reg_porcen As String = "^([1-9]{1}[0-9]{0,1}|[1-9]{1}[0-9]{0,1}\.[0-9]{2}|0\.(0[1-9]|[1-9][0-9])|100(\.[0]{1,2})?)$"
-
         'si entra es porque no paso la validacion, vice-versa
 
         If (v_id_bdp.Equals("-01")) Then

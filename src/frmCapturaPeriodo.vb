@@ -89,7 +89,6 @@ Public Class frmCapturaPeriodo
         Dim nuevaBdp As BdpDetalle
         ' The year limits come from the record passed to the constructor; choosing another record
         ' in the combo moves them to its year.
-
         nuevaBdp = _bdp.Get_DetalleBdp(_idBdp)
         'Debemos obtener el año de trabajo de las fechas del periodo
         Dim anio As Integer

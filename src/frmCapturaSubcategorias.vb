@@ -103,9 +103,9 @@ Public Class frmCapturaSubcategorias
         Dim MaxArticulos As String = _utils.ObtenValorTextbox(txtMaxJustificacion)
         Dim maxArtJustificNum As Int16 = 0
 
-        ' AndAlso binds tighter than OrElse. When no justification is required, the count is not
-        ' parsed and 0 is saved. Values above 32767 fail Int16.TryParse.
-        If repJus AndAlso Not Int16.TryParse(MaxArticulos, maxArtJustificNum) OrElse maxArtJustificNum < 0 Then
+        ' When no justification is required, the count is not parsed and 0 is saved. Values above
+        ' 32767 fail Int16.TryParse.
+        If repJus AndAlso (Not Int16.TryParse(MaxArticulos, maxArtJustificNum) OrElse maxArtJustificNum <= 0) Then
             MsgBox("Error: La cantidad máxima de artículos para justificación debe ser un número mayor a 0",
                                    MsgBoxStyle.Exclamation,
                                    "Error (Modificar subcategoría)")
@@ -126,7 +126,6 @@ Public Class frmCapturaSubcategorias
         Dim descRegex As String = "^[A-Z Á-Ü\-0-9.,:\(\)\\]{1,2000}$"
         ' "15", "7.50" and "100.00" match; "0.5", "7.5", "7,50" and "150" do not.
         Dim pctjeRegex As String = "^([1-9]{1}[0-9]{0,1}|[1-9]{1}[0-9]{0,1}\.[0-9]{2}|100(\.[0]{1,2})?)$"
-
 
         ' "-01" from ObtenValorCombo is treated as no selection.
         If cat.Equals("-01") Then

@@ -125,9 +125,8 @@ Public Class frmEspecifiqueSucursalesGasto
                 End If
             Next
 
-            ' Decimal.ToInt32 truncates, so any total from 100 up to just under 101 passes: 100.75
-            ' becomes 100 and is accepted, while 99.99 becomes 99 and is rejected.
-            If Decimal.ToInt32(porcentajeTotal) <> 100 Then
+            ' The total must be exactly 100: 100.75 and 99.99 are both rejected.
+            If porcentajeTotal <> 100 Then
                 MsgBox("Error: La suma de todos los porcentajes activos debe de ser 100%", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Error (Asigna porcentaje)")
                 Exit Sub
             End If

@@ -64,7 +64,7 @@ Public Class frmGeneracionPowerPoint
                 If totalOCCategoria = 0 Then
                     renglonesFacturas = 0
                 Else
-                    renglonesFacturas = Math.Floor(Decimal.Divide(totalOCCategoria, Decimal.Parse(_renglonesFacturas)))
+                    renglonesFacturas = Math.Floor(Decimal.Divide(totalOCCategoria - 1, Decimal.Parse(_renglonesFacturas)))
                 End If
 
                 lblDescripcionActividadDetalle.Text = "Recuperando lista de órdenes de compra de la categoría"

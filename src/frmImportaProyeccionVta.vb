@@ -125,7 +125,6 @@ Public Class frmImportaProyeccionVta
             If wb IsNot Nothing Then wb.Close(False)
             If app IsNot Nothing Then app.Quit()
         End Try
-
     End Sub
     Private Function ValidarValoresUnicosEnColumnas() As List(Of String)
         Dim valoresUnicos As New HashSet(Of Object)() ' Conjunto para almacenar los valores únicos

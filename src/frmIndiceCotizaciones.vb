@@ -240,6 +240,7 @@ Public Class frmIndiceCotizaciones
         AddHandler frm.Cancelar, AddressOf ClientesCancelar
         AddHandler frm.Cerrar, AddressOf ClientesCerrar
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 
@@ -336,6 +337,7 @@ Public Class frmIndiceCotizaciones
         AddHandler frm.Cancelar, AddressOf ProveedorCancelar
         AddHandler frm.Cerrar, AddressOf ProveedorCerrar
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub ProveedorModalCargado(ByRef lblPrincipal As Label, ByRef grid As DataGridView, ByRef lblSugerenciaBusqueda As Label, ByRef txtSugerenciaBusqueda As TextBox, ByRef lblRegistro As Label)
@@ -418,6 +420,7 @@ Public Class frmIndiceCotizaciones
         AddHandler frm.Cancelar, AddressOf VendedorCancelar
         AddHandler frm.Cerrar, AddressOf VendedorCerrar
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub VendedorModalCargado(ByRef lblPrincipal As Label, ByRef grid As DataGridView, ByRef lblSugerenciaBusqueda As Label, ByRef txtSugerenciaBusqueda As TextBox, ByRef lblRegistro As Label)

@@ -157,6 +157,7 @@ Public Class frmIndiceOrdenesCompra
                 .Height = CInt(Screen.PrimaryScreen.Bounds.Height * 0.6)
             }
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -214,6 +215,7 @@ Public Class frmIndiceOrdenesCompra
         AddHandler frmSeleccionCliente.Cancelar, AddressOf ClientesCancelar
         AddHandler frmSeleccionCliente.Cerrar, AddressOf ClientesCerrar
         frmSeleccionCliente.ShowDialog()
+        frmSeleccionCliente.Dispose()
     End Sub
     Private Sub ClientesModalCargado(ByRef lblPrincipal As Label, ByRef grid As DataGridView, ByRef lblSugerenciaBusqueda As Label, ByRef txtSugerenciaBusqueda As TextBox, ByRef lblRegistro As Label)
 

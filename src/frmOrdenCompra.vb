@@ -247,6 +247,7 @@ Public Class frmOrdenCompra
         ' afterwards.
         Dim frm As New frmEspecifiqueSucursalesGasto(_idOrdenCompra)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cbxFacturaDolares_CheckedChanged(sender As Object, e As EventArgs) Handles cbxFacturaDolares.CheckedChanged

@@ -169,6 +169,7 @@ Public Class frmPresupuesto
     End Sub
 
     Private Sub LimpiaDesactivaBdpGlobal()
+        _utils.LimpiaDesactivaTextbox(Me.txtMontoRecibidoBDP)
         _utils.LimpiaDesactivaTextbox(Me.txtMontoDisponibleBDP)
         _utils.LimpiaDesactivaTextbox(Me.txtMontoAsignadoBDP)
         _utils.LimpiaDesactivaTextbox(Me.txtMontoSinAsignar)
@@ -242,6 +243,7 @@ Public Class frmPresupuesto
         AddHandler modal.ModificacionTerminada, AddressOf ModificacionPresupuesto
         AddHandler modal.FormClosing, AddressOf ModificacionPresupuestoCierra
         modal.ShowDialog()
+        modal.Dispose()
     End Sub
 
     Private Sub dgvPresupuesto_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dgvPresupuesto.CellFormatting
@@ -314,6 +316,8 @@ Public Class frmPresupuesto
 
         Dim id_bdp As String = _utils.ObtenValorCombo(cbSeleccioneBdpResumen)
         If id_bdp.Equals("-01") Then
+            _datosTablaCategorias = Nothing
+            _datosTablaPresupuesto = Nothing
             MsgBox("Seleccione un registor de BDP", MsgBoxStyle.Exclamation, "Error (Consultar resumen BDP)")
             Return
         End If

@@ -237,6 +237,7 @@ Public Class frmPrincipalSolicitudes
         _frmDetalleSolicitud = New frmSolicitarCompra(idSolicitud, _idBdp)
         _frmDetalleSolicitud.TopLevel = False
         _frmDetalleSolicitud.Dock = DockStyle.Fill
+        _frmDetalleSolicitud.Show()
         tabDetalle.Controls.Add(_frmDetalleSolicitud)
 
         _frmDetalleSolicitud.DesactivaAcciones()

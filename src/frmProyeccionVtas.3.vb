@@ -136,6 +136,7 @@ Partial Public Class frmProyeccionVtas
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridGral )")
     End Sub
@@ -240,10 +241,10 @@ L0:
             Case "Diciembre" : intPeriodo = 12
         End Select
 
-        ' Only a projection for next month stays editable; any other month is forced to "3"
-        ' (read-only) unless it is in corrections. Month Mod 12 makes December wrap to January: 12
-        ' Mod 12 = 0, plus 1 gives 1.
-        If intPeriodo <> (DateTime.Now.Month Mod 12) + 1 And Statu <> 5 Then
+        ' Only a projection for next month stays editable; any other month, or the same month of
+        ' another year, is forced to "3" (read-only) unless it is in corrections. Month Mod 12
+        ' makes December wrap to January: 12 Mod 12 = 0, plus 1 gives 1.
+        If (intPeriodo <> (DateTime.Now.Month Mod 12) + 1 Or StrEjercicio <> DateTime.Now.AddMonths(1).Year.ToString) And Statu <> 5 Then
             Statu = 3
         End If
 
@@ -303,11 +304,12 @@ L0:
         If GridDet.Rows.Count = 0 Then
             bandera = 1
         End If
-        ' Select Case True takes the first true case. A zero or empty projection always goes to
-        ' state 3, and mail is sent only when bandera is 0 and the status is "0" or "5". Any other
-        ' status leaves the projection unchanged.
+        ' Select Case True takes the first true case. A zero or empty projection in capture ("0"
+        ' or "5") goes to state 3, and mail is sent only when bandera is 0 and the status is "0"
+        ' or "5". Any other status, as a sent projection or one not generated yet, is left
+        ' unchanged.
         Select Case True
-            Case bandera = 1
+            Case (bandera = 1) And (Statu = "0" Or Statu = "5")
                 Conexiones.ActualizaOperacionAct(3, mov)
             Case (bandera = 0) And (Statu = "0")
                 Conexiones.ActualizaOperacionAct(0, mov)
@@ -360,6 +362,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridCli )")
     End Sub
@@ -439,6 +442,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenarTableCom )")
     End Sub
@@ -466,6 +470,7 @@ L0:
         Exit Sub
 L0:
         Me.Cursor = Cursors.Default
+        If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridCliente )")
     End Sub

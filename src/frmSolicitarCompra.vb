@@ -189,8 +189,9 @@ Public Class frmSolicitarCompra
             End If
 
             ' This checks the resolved name in txtVendedor, which txtIdVendedor_TextChanged fills
-            ' from the catalog. An id that resolves to no name counts as no salesperson.
-            If String.IsNullOrWhiteSpace(vendedor) AndAlso cbxNoSolicitaVendedor.Checked = False Then
+            ' from the catalog, and the id. An id that resolves to no name, or a name typed without
+            ' an id, counts as no salesperson.
+            If (String.IsNullOrWhiteSpace(vendedor) OrElse String.IsNullOrWhiteSpace(_utils.ObtenValorTextbox(txtIdVendedor))) AndAlso cbxNoSolicitaVendedor.Checked = False Then
                 MsgBox("Es necesario especificar el vendedor que solicitó este gasto, o active el checkbox indicando que dicho campo no aplica", MsgBoxStyle.Exclamation, "Error (Captura solicitud)")
                 Return False
             End If
@@ -960,7 +961,7 @@ Public Class frmSolicitarCompra
 
     Private Sub cbxNoSolicitaVendedor_CheckedChanged(sender As Object, e As EventArgs) Handles cbxNoSolicitaVendedor.CheckedChanged
         If cbxNoSolicitaVendedor.Checked Then
-            ' Clearing the id also clears the name through txtIdVendedor_TextChanged. The name is
+            ' Clearing the id also clears the name through txtIdVendedor_TextChanged. Both are
             ' what the creation check in BotonGuardarClickeado looks at.
             _utils.LimpiaDesactiva(txtIdVendedor)
             _utils.LimpiaDesactivaTextbox(txtVendedor)

@@ -195,6 +195,8 @@ Partial Public Class frmSolicitudOrdenCompra
         Dim colModificar As Integer = dgvArticulos.Columns("DgvBtnModificarArticulos").Index
         Dim colEliminar As Integer = dgvArticulos.Columns("DgvBtnEliminarArticulo").Index
         Dim renSeleccionado As Short = -1
+        ' A click on the column header comes with row -1.
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = colModificar Then
             renSeleccionado = Short.Parse(dgvArticulos.Rows(e.RowIndex).Cells("DgvArtRen").Value.ToString())
             ' FirstOrDefault gives Nothing when no line has this number. EliminaDetalleArticulo

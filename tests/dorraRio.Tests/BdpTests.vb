@@ -51,6 +51,20 @@ Public Class BdpTests
         ex = Assert.Throws(Of Exception)(Sub() _bdp.EliminaRegistroBdp(id))
         Assert.Equal("No es posible eliminar el registro de BDP: ya cuenta con períodos", ex.Message)
 
+        ' On the screen, deleting a period asks first.
+        Using respuestas As New Dialogos(), forma As New frmAbcBdp()
+            forma.Show()
+            Dialogos.Busca(Of ComboBox)(forma, "cbAnio").SelectedValue = "2033"
+            Dialogos.Busca(Of ComboBox)(forma, "cbEstatusBDP").SelectedValue = "-01"
+            Dialogos.Busca(Of Button)(forma, "btnRecargarListaBdp").PerformClick()
+            Dialogos.Busca(Of DataGridView)(forma, "dgvListaBdp").Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("DgvIdBdp").Value.ToString = id).Selected = True
+            Dialogos.Busca(Of Button)(forma, "btnPeriodosBdp").PerformClick()
+            Dialogos.Busca(Of DataGridView)(forma, "dgvInfoPeriodos").Rows(0).Selected = True
+            respuestas.Boton = "No"
+            Dialogos.Busca(Of Button)(forma, "btnEliminarPeriodo").PerformClick()
+            Assert.Equal({"¿Está seguro de que desea eliminar el período seleccionado? Esta acción no se podrá deshacer"}, respuestas.Textos)
+            Assert.Single(periodos.ListaPeriodosDeBpd(id))
+        End Using
         Assert.True(periodos.EliminaPeriodo(periodo.IdPeriodo))
         Assert.Empty(periodos.ListaPeriodosDeBpd(id))
         Assert.True(_bdp.EliminaRegistroBdp(id))
@@ -61,7 +75,6 @@ Public Class BdpTests
         Using captura As New frmCapturaPeriodo(NuevoBdp(2036))
             captura.Show()
             Dialogos.Busca(Of ComboBox)(captura, "cbSeleccionarBDP").SelectedValue = otroAnio
-
             Assert.Equal({#1/1/2037#, #12/31/2037#}, {Dialogos.Busca(Of DateTimePicker)(captura, "dtFechaInicio").MinDate, Dialogos.Busca(Of DateTimePicker)(captura, "dtFechaFin").MaxDate})
         End Using
     End Sub
@@ -117,7 +130,6 @@ Public Class BdpTests
             Assert.Equal({"El campo PORCENTAJE DESCUENTO solo acepta números decimales entre 0.01 y 100"}, respuestas.Textos)
         End Using
         Assert.Equal(0.5D, categorias.BuscaCategoriasPorBdp(id).Single(Function(c) c.NombreCategoria = "VOLANTES").PctjeDescuento)
-
         Assert.True(categorias.EliminaCategoria(categoria.IdCategoria))
         Assert.Throws(Of Exception)(Sub() categorias.GetCategoriaDetalle(categoria.IdCategoria))
     End Sub

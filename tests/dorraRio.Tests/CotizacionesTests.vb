@@ -158,8 +158,13 @@ Public Class CotizacionesTests
             Dialogos.Busca(Of Button)(forma, "btnEliminarImpuesto").PerformClick()
             Assert.Equal(2, impuestos.Rows.Count)
 
-            ' Line 1 modified, then a new line: 100 with 16% and 10% gives 16, 10 and 106.
+            ' A click on the header of the button columns does nothing; line 1 modified, then a
+            ' new line: 100 with 16% and 10% gives 16, 10 and 106.
             Dim articulos = Dialogos.Busca(Of DataGridView)(forma, "dgvArticulos")
+            For Each boton In {"DgvBtnModificarArticulos", "DgvBtnEliminarArticulo"}
+                GetType(frmSolicitudOrdenCompra).GetMethod("dgvArticulos_CellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
+                    forma, {articulos, New DataGridViewCellEventArgs(articulos.Columns(boton).Index, -1)})
+            Next
             GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(
                 articulos, {New DataGridViewCellEventArgs(articulos.Columns("DgvBtnModificarArticulos").Index, 0)})
             Dialogos.Busca(Of TextBox)(forma, "txtImporteArticulo").Text = "20"

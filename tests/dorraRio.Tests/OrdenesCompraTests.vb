@@ -62,6 +62,17 @@ Public Class OrdenesCompraTests
         _ordenCompra.AnadeRenglonSucursalGastos(idOrden, sucursales(1)("Id_Sucursal"), sucursales(1)("Id_Region"), 30, relacion)
         Assert.False(_ordenCompra.GuardaRelacionSucursalesGastos(idOrden, relacion, msg))
         Assert.Equal("La suma de los porcentajes de las sucursales debe ser 100%", msg)
+        ' The screen refuses a total just over 100 itself.
+        Using respuestas As New Dialogos(), forma As New frmEspecifiqueSucursalesGasto(idOrden)
+            forma.Show()
+            Dim filas = Dialogos.Busca(Of DataGridView)(forma, "dgvSucursalesGasto").Rows
+            For Each fila In {(0, 60.5D), (1, 40D)}
+                filas(fila.Item1).Cells("DgvActivo").Value = True
+                filas(fila.Item1).Cells("DgvPctjeGastos").Value = fila.Item2
+            Next
+            Dialogos.Busca(Of Button)(forma, "btnGuardar").PerformClick()
+            Assert.Equal({"Error: La suma de todos los porcentajes activos debe de ser 100%"}, respuestas.Textos)
+        End Using
 
         relacion.Rows(1)("porcentajeGastos") = 40D
         Assert.True(_ordenCompra.GuardaRelacionSucursalesGastos(idOrden, relacion, msg), msg)
@@ -104,7 +115,6 @@ Public Class OrdenesCompraTests
             Assert.Equal({"Archivo guardado exitosamente"}, respuestas.Textos)
             Assert.Equal({"factura.xml"}, Dialogos.Columna(forma, "dgvArticulos", "DgvArchivo"))
         End Using
-
     End Sub
 
 End Class

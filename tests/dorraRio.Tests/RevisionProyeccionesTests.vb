@@ -178,7 +178,6 @@ Public Class RevisionProyeccionesTests
             Assert.Equal({"3", "4", "1", "2"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
             ordena(6)
             Assert.Equal({"2", "1", "4", "3"}, Dialogos.Columna(forma, "dgv_h_main", "Col_H_Movimientos"))
-
             forma.Close()
         End Using
     End Sub
@@ -201,7 +200,6 @@ Public Class RevisionProyeccionesTests
                 Next
                 forma.ActiveControl = Dialogos.Busca(Of ComboBox)(forma, "CboTipo")
                 Assert.Equal("CLIENTE RELACION", Dialogos.Busca(Of TextBox)(forma, "TxtNombreCliente").Text)
-
                 Assert.Contains("V001", Dialogos.Busca(Of ComboBox)(forma, "CboVendedor").Items.Cast(Of String))
                 Dialogos.Busca(Of ComboBox)(forma, "CboTipo").Text = "ASIGNADA"
                 Dialogos.Busca(Of ComboBox)(forma, "CboVendedor").Text = "V001"

@@ -99,11 +99,17 @@ Public Class SolicitudesTests
             Dialogos.Espera()
         End Using
         Assert.Equal(0, cambiosDeEstatus)
+
+        ' Opened for authorisation, the request shows in the detail tab.
+        Using respuestas As New Dialogos(), principal As New frmPrincipalSolicitudes()
+            principal.Show()
+            principal.RevisaSolicitudAutorizacion(solicitud.IdSolicitud)
+            Assert.True(Dialogos.Busca(Of TabPage)(principal, "tabDetalle").Controls.OfType(Of frmSolicitarCompra).Single().Visible)
+        End Using
     End Sub
 
     <Fact>
     Public Sub AnexoDeLaLineaRegresaLosMismosBytes()
-
         Dim idBdp = ""
         Dim solicitud = NuevaSolicitud(2053, idBdp)
         Dim listado = _solicitudes.AnexoListadoArticulos(solicitud.IdSolicitud)
@@ -130,7 +136,6 @@ Public Class SolicitudesTests
             Dialogos.Busca(Of Button)(anexos, "btnDescargarMuestra").PerformClick()
             Assert.Equal({"Error: La subcategoría no tiene anexo de muestra, No es posible descargar"}, respuestas.Textos)
         End Using
-
     End Sub
 
     <Fact>
