@@ -1,12 +1,3 @@
-Imports eBase
-Imports eLibrary.eData
-Imports Newtonsoft.Json
-Imports ThoughtWorks.QRCode.Codec
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.ReportSource
-Imports CrystalDecisions.Shared
-Imports eLibrary.eSunat
-
 Partial Public Class FrmRevProyVtas
     Inherits System.Windows.Forms.Form
 

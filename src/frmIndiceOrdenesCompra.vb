@@ -1,4 +1,3 @@
-Imports ENet.Bdp.Controllers
 ''' <summary>
 ''' Order list screen. Filters are filled on load; the grid is filled only when Refrescar is called.
 ''' </summary>

@@ -1,8 +1,4 @@
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.Shared
 Imports System.Data.SqlClient
-Imports Newtonsoft.Json
-
 
 Partial Public Class frmProyeccionVtas
     Inherits System.Windows.Forms.Form

@@ -1,13 +1,9 @@
 Imports System.Data.SqlClient
-Imports Newtonsoft.Json
 Imports Microsoft.VisualBasic
 Imports System.Drawing.Printing
 Imports System
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports Microsoft.VisualBasic.ApplicationServices
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.Windows.Forms
-Imports CrystalDecisions.Shared
 Imports System.Drawing.Imaging
 Imports System.Drawing
 Imports System.Net.Mime.MediaTypeNames

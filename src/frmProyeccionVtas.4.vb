@@ -1,6 +1,5 @@
 Imports dorraRio.NetVariables
 Imports System.Globalization
-Imports PuppeteerSharp
 
 Partial Public Class frmProyeccionVtas
     Inherits System.Windows.Forms.Form

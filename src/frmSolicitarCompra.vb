@@ -1,6 +1,5 @@
 Imports System.Text.RegularExpressions
 Imports dorraRio.CatalogoController
-Imports Newtonsoft.Json.Linq
 ''' <summary>
 ''' Capture screen for one purchase request. It works in creation mode while _idSolicitud is empty
 ''' and in detail-editing mode after that. The public methods drive saving and status changes.

@@ -1,7 +1,4 @@
-Imports dorraRio.Facturacion_Talvira
-
 Imports System.Text.RegularExpressions
-Imports Newtonsoft.Json
 
 Partial Public Class frmSolicitudOrdenCompra
     Inherits System.Windows.Forms.Form

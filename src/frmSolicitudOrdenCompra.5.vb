@@ -1,8 +1,5 @@
 Imports System.Data.SqlClient
-Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Drawing.Printing
-Imports System.Windows.Forms.DataVisualization.Charting
-Imports ThoughtWorks.QRCode.Codec
 
 Partial Public Class frmSolicitudOrdenCompra
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,3 @@
-Imports eNetUtils
-Imports dorraRio.SolicitudDataService
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmSolicitudOrdenCompra
     Inherits System.Windows.Forms.Form
