@@ -79,7 +79,7 @@ Public Class CategoriaCuentaConexiones
     End Function
 
     Public Function Write_RelacionCuentasContablesCreaRelacion(ByRef idBdp As String, ByRef idCategoria As String, ByRef idSubcategoria As String, ByRef cuentaContable As String,
-                                                               ByVal esCAtegoria As Boolean, ByVal esSubcategoria As Boolean, ByRef usuario As String, ByRef msgSalida As String) As Boolean
+                                                               ByVal esCategoria As Boolean, ByVal esSubcategoria As Boolean, ByRef usuario As String, ByRef msgSalida As String) As Boolean
         Cm = New SqlClient.SqlCommand("bdp.RelacionCatCtasContablesCrearRelacion", Me.obtenConexion)
         Cm.CommandType = CommandType.StoredProcedure
 
@@ -95,7 +95,7 @@ Public Class CategoriaCuentaConexiones
         Cm.Parameters.AddWithValue("@ParCadCuentaContable", cuentaContable)
         Cm.Parameters("@ParCadCuentaContable").Direction = ParameterDirection.Input
 
-        Cm.Parameters.AddWithValue("@ParBitEsCategoria", esCAtegoria)
+        Cm.Parameters.AddWithValue("@ParBitEsCategoria", esCategoria)
         Cm.Parameters("@ParBitEsCategoria").Direction = ParameterDirection.Input
 
         Cm.Parameters.AddWithValue("@ParBitEsSubcategoria", esSubcategoria)

@@ -35,7 +35,7 @@ Partial Public Module Conexiones
     End Function
 
     ''' <summary>1 the article's name, 2 its sales unit, 3 its conversion factor.</summary>
-    Public Function TraeArticuloeByProyeccion(ByVal idEmpresa As String, ByVal idArticulo As String, ByVal campo As Integer) As String
+    Public Function TraeArticuloByProyeccion(ByVal idEmpresa As String, ByVal idArticulo As String, ByVal campo As Integer) As String
         Return ObtenerCli_Art_Fac(idArticulo, campo + 1)
     End Function
 
@@ -45,7 +45,7 @@ Partial Public Module Conexiones
     End Function
 
     ''' <summary>The salespeople of the region (by its place in the list, 0 all) without next month's projection.</summary>
-    Public Sub TraervendedorePendientesdeCapturar(ByVal dgv As DataGridView, ByVal region As Integer)
+    Public Sub TraerVendedoresPendientesDeCapturar(ByVal dgv As DataGridView, ByVal region As Integer)
         dgv.Rows.Clear()
         For Each fila As DataRow In Consulta("CLI_SP_VendedoresSinProyeccion", "@ParIntRegion", region).Rows
             dgv.Rows.Add(fila(0), fila(1), fila(2), fila(3), fila(4), False)

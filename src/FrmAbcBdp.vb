@@ -175,7 +175,7 @@ Public Class frmAbcBdp
         Dim frmCapturaElemento As New frmCapturaBDP()
         ' ModificacionTerminada reloads the BDP list. frmClosing detaches both handlers when the
         ' dialog closes, so each dialog instance is wired only while it is open.
-        AddHandler frmCapturaElemento.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacioBdp)
+        AddHandler frmCapturaElemento.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacionBdp)
         AddHandler frmCapturaElemento.FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         frmCapturaElemento.ShowDialog()
         frmCapturaElemento.Dispose()
@@ -189,17 +189,17 @@ Public Class frmAbcBdp
 
         Dim keyIdBpd As String = dgvListaBdp.SelectedRows(0).Cells("DgvIdBdp").Value.ToString()
         Dim frmCapturaElemento As New frmCapturaBDP(keyIdBpd)
-        AddHandler frmCapturaElemento.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacioBdp)
+        AddHandler frmCapturaElemento.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacionBdp)
         AddHandler frmCapturaElemento.FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         frmCapturaElemento.ShowDialog()
         frmCapturaElemento.Dispose()
     End Sub
-    Public Sub EsperaModificacioBdp(ByVal sender As frmCapturaBDP)
+    Public Sub EsperaModificacionBdp(ByVal sender As frmCapturaBDP)
         'Recargar grid principal
         btnRecargarListaBdp_Click(Nothing, Nothing)
     End Sub
     Public Sub FormaCerrando(ByVal sender As dorraRio.frmCapturaBDP)
-        RemoveHandler My.Forms.frmCapturaBDP.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacioBdp)
+        RemoveHandler My.Forms.frmCapturaBDP.ModificacionTerminada, New dorraRio.frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacionBdp)
     End Sub
     Private Sub BindGridPeriodos(ByRef listaPeriodos As List(Of PeriodoBDP))
         _utils.LimpiaGrid(dgvInfoPeriodos)
@@ -227,7 +227,7 @@ Public Class frmAbcBdp
         dgvInfoPeriodos.DataSource = listaPeriodos
     End Sub
     Private Sub EncuentraPeriodosBdp(ByRef idBdp As String)
-        Dim listaPeriodos As List(Of PeriodoBDP) = _periodo.ListaPeriodosDeBpd(idBdp)
+        Dim listaPeriodos As List(Of PeriodoBDP) = _periodo.ListaPeriodosDeBdp(idBdp)
 
         _utils.LimpiaGrid(dgvInfoPeriodos)
 
@@ -599,7 +599,7 @@ Public Class frmAbcBdp
         End If
 
         If sender.GetType Is GetType(frmCapturaBDP) Then
-            RemoveHandler CType(sender, frmCapturaBDP).ModificacionTerminada, New frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacioBdp)
+            RemoveHandler CType(sender, frmCapturaBDP).ModificacionTerminada, New frmCapturaBDP.ModificacionTerminadaEventHandler(AddressOf Me.EsperaModificacionBdp)
             RemoveHandler CType(sender, frmCapturaBDP).FormClosing, New FormClosingEventHandler(AddressOf frmClosing)
         End If
     End Sub

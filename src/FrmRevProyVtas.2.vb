@@ -169,9 +169,9 @@ ErrHandler:
                 Id_Sucursal = dgv_EditGrid.Item("col3_1", dgv_EditGrid.CurrentCell.RowIndex).Value.ToString
                 _sinRecalculo = True
                 dgv_EditGrid.Item("col3_3", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeClienteByProyeccion(cmb_vend.SelectedValue, cmb_selEmpr.Text, Id_Cliente)
-                dgv_EditGrid.Item("col3_5", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloeByProyeccion(cmb_selEmpr.Text, Id_Articulo, 1)
-                dgv_EditGrid.Item("col3_6", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloeByProyeccion(cmb_selEmpr.Text, Id_Articulo, 2)
-                dgv_EditGrid.Item("col_fc", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloeByProyeccion(cmb_selEmpr.Text, Id_Articulo, 3)
+                dgv_EditGrid.Item("col3_5", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloByProyeccion(cmb_selEmpr.Text, Id_Articulo, 1)
+                dgv_EditGrid.Item("col3_6", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloByProyeccion(cmb_selEmpr.Text, Id_Articulo, 2)
+                dgv_EditGrid.Item("col_fc", dgv_EditGrid.CurrentCell.RowIndex).Value = TraeArticuloByProyeccion(cmb_selEmpr.Text, Id_Articulo, 3)
                 ' Liters are the conversion factor times the quantity: a factor of 20 and a
                 ' quantity of 5 give 100.
                 dgv_EditGrid.Item("col3_9", dgv_EditGrid.CurrentCell.RowIndex).Value = Val(dgv_EditGrid.Item("col_fc", dgv_EditGrid.CurrentCell.RowIndex).Value * Val(Cantidad))
@@ -404,7 +404,7 @@ ErrHandler:
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         On Error GoTo ErrHandler
         ' The pending list is filtered by the region's index, not its text.
-        TraervendedorePendientesdeCapturar(DGV_Pendientes, cmb_Region.SelectedIndex)
+        TraerVendedoresPendientesDeCapturar(DGV_Pendientes, cmb_Region.SelectedIndex)
         Exit Sub
 ErrHandler:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( " & "LlenarPendientesdeCapturar " & " )")

@@ -7,7 +7,7 @@ Public Module NetVariables
     Public Glb_TipoPerfil As String = ""
     Public Glb_PerfilUsuario As String = ""
     Public Glb_Id_Empresa As String = ""
-    Public GLb_NombreEmpresa As String = ""
+    Public Glb_NombreEmpresa As String = ""
     Public Glb_Periodo_proyeccionVentas As String = ""
     ' The article chosen in frmSelArticulo.
     Public Glb_Articulo As String

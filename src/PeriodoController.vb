@@ -1,7 +1,7 @@
 Public Class PeriodoController
     Private _perConn As New PeriodoConexiones
     Private _listaPeriodos As New List(Of PeriodoBDP)
-    Public Function ListaPeriodosDeBpd(ByRef idBdp As String) As List(Of PeriodoBDP)
+    Public Function ListaPeriodosDeBdp(ByRef idBdp As String) As List(Of PeriodoBDP)
         Dim dtPeriodos As DataTable
         dtPeriodos = _perConn.Get_PeriodoCatalogos(idBdp)
         ' A new list per call, so a list returned earlier is not changed by a later call. No rows

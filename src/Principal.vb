@@ -29,7 +29,7 @@ Public Module Principal
         Glb_TipoPerfil = valores("TipoPerfil")
         Glb_PerfilUsuario = valores("PerfilUsuario")
         Glb_Id_Empresa = valores("IdEmpresa")
-        GLb_NombreEmpresa = valores("NombreEmpresa")
+        Glb_NombreEmpresa = valores("NombreEmpresa")
         Glb_Periodo_proyeccionVentas = valores("PeriodoProyeccionVentas")
     End Sub
 

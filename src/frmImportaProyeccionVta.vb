@@ -4,16 +4,16 @@ Imports Microsoft.Office.Interop
 
 Public Class frmImportaProyeccionVta
 
-    Public Movimimiento, idVendedor As String
+    Public Movimiento, idVendedor As String
 
-    Public VendedorName, Ejerccio As String
+    Public VendedorName, Ejercicio As String
     Public Periodo As String
     Private Sub frmImportaProyeccionVta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         lblVendedor.Text = VendedorName & " (" & idVendedor & ")"
-        lblEjercicio.Text = Ejerccio
+        lblEjercicio.Text = Ejercicio
         lblMes.Text = Periodo
-        Label1.Text = "Movimiento: " + Movimimiento
+        Label1.Text = "Movimiento: " + Movimiento
     End Sub
     Private Sub CmdCancela_Click(sender As Object, e As EventArgs) Handles CmdCancela.Click
         Close()
@@ -87,7 +87,7 @@ Public Class frmImportaProyeccionVta
                     ' Invoiced volume is taken for the year and month (a month name) shown on the
                     ' form, as the projection screen takes it.
                     fila.Cells("ColFactor").Value = ConsultaFacturado(col_id_art, idVendedor, _ColId_Cliente, ColId_Sucursal,
-                                                                      Ejerccio, DateTime.ParseExact(Periodo, "MMMM", New CultureInfo("es-MX")).Month, NetVariables.Glb_Id_Empresa)
+                                                                      Ejercicio, DateTime.ParseExact(Periodo, "MMMM", New CultureInfo("es-MX")).Month, NetVariables.Glb_Id_Empresa)
                     ' Liters are the conversion factor times the projected units, e.g. 1.5 × 20 =
                     ' 30.
                     fila.Cells("ColProyxLts").Value = fila.Cells("col_fc").Value * fila.Cells("ColProyxUnidad").Value
@@ -175,13 +175,13 @@ Public Class frmImportaProyeccionVta
 
                 ' Nombre gets cell 2 and Articulo gets cell 3, the item id. The item name in cell
                 ' 4 is not sent.
-                Dt.Rows.Add(Movimimiento, fila.Cells(0).Value, fila.Cells(1).Value, fila.Cells(2).Value, fila.Cells(3).Value, fila.Cells(5).Value,
+                Dt.Rows.Add(Movimiento, fila.Cells(0).Value, fila.Cells(1).Value, fila.Cells(2).Value, fila.Cells(3).Value, fila.Cells(5).Value,
                             Convert.ToDouble(FC), Convert.ToDouble(TotalProyectadoxUnidad), Convert.ToDouble(TotalProyectadoxLts),
                             Convert.ToDouble(TotalFacturado), 1, 0)
             Next
 
             ' Any return other than 1 is reported as success.
-            Dim val = ActualizarDatosProyCliRev(Dt, Movimimiento)
+            Dim val = ActualizarDatosProyCliRev(Dt, Movimiento)
             If val <> 1 Then
                 MsgBox("Proyección  de vendedor  actualizada con éxito.")
                 Close()

@@ -40,7 +40,7 @@ Public Class frmOrdenCompra
         _utils.LimpiaDesactivaCombobox(cbSucursal)
         _utils.LimpiaDesactivaCombobox(cbBeneficiario)
 
-        _utils.BindCombobox(cbCategoria, _solicitudCont.ObtenPosiblesCategorias(_idBdp, glb_Usuario))
+        _utils.BindCombobox(cbCategoria, _solicitudCont.ObtenPosiblesCategorias(_idBdp, Glb_Usuario))
         _utils.BindCombobox(cbBeneficiario, _solicitudCont.ObtenCatalogoBeneficiarios())
 
         ' Traer las sucursales
@@ -238,7 +238,7 @@ Public Class frmOrdenCompra
 
         ' For -01, the subcategory combo is left as LimpiaDesactivaCombobox set it.
         If Not (categoria.Equals("-01")) Then
-            _utils.BindCombobox(cbSubcategoria, _solicitudCont.ObtenPosiblesSubcategorias(_idBdp, glb_Usuario, _utils.ObtenValorCombo(cbCategoria)))
+            _utils.BindCombobox(cbSubcategoria, _solicitudCont.ObtenPosiblesSubcategorias(_idBdp, Glb_Usuario, _utils.ObtenValorCombo(cbCategoria)))
         End If
     End Sub
 

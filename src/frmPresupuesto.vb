@@ -72,7 +72,7 @@ Public Class frmPresupuesto
         ' call. The existing instance is still the one kept when present.
         _presupuesto = IIf(_presupuesto Is Nothing, New PresupuestoController(id_bdp), _presupuesto)
         'Carga datos y guarda lista original
-        Dim items = _presupuesto.GetPresupuesto(id_bdp, id_region, Glb_usuario)
+        Dim items = _presupuesto.GetPresupuesto(id_bdp, id_region, Glb_Usuario)
 
         CargaDatosRegion(items)
     End Sub
@@ -97,7 +97,7 @@ Public Class frmPresupuesto
 
         ' This must run before the Monto*Bdp properties are read below, because they hold the
         ' figures for this id_bdp.
-        _presupuesto.InicializaDatosGlobales(id_bdp, Glb_usuario)
+        _presupuesto.InicializaDatosGlobales(id_bdp, Glb_Usuario)
         'Mostrar los datos de la BDP
         txtMontoRecibidoBDP.Text = _presupuesto.MontoTotalBdp.ToString("N2")
         txtMontoDisponibleBDP.Text = _presupuesto.MontoDisponibleBdp.ToString("N2")

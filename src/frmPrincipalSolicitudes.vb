@@ -273,7 +273,7 @@ Public Class frmPrincipalSolicitudes
         MsgBox("No se ha seleccionado ningún detalle de solicitud", vbExclamation, "Error (Enviar a cotización)")
     End Sub
 
-    Public Sub DireccionEliimina()
+    Public Sub DireccionElimina()
         If _frmDetalleSolicitud IsNot Nothing Then
             If tabPrincipal.SelectedIndex.Equals(tabDetalle.TabIndex) = True Then
                 _frmDetalleSolicitud.DireccionCancela()
@@ -393,7 +393,7 @@ Public Class frmPrincipalSolicitudes
     End Sub
 
     Private Sub btnEliminarDireccion_Click(sender As Object, e As EventArgs) Handles btnEliminarDireccion.Click
-        DireccionEliimina()
+        DireccionElimina()
     End Sub
 
     Private Sub btnRetirarBdp_Click(sender As Object, e As EventArgs) Handles btnRetirarBdp.Click

@@ -12,7 +12,7 @@ Partial Public Class frmProyeccionVtas
     Public WithEvents Label28 As System.Windows.Forms.Label
     Private WithEvents txtPoyUVta As System.Windows.Forms.TextBox
 
-    Private Sub frmProyeccionCob_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmProyeccionVtas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Only the "INCLUYENTE" profile, compared trimmed and case-insensitively, runs the
         ' permission check on the create, edit and delete buttons. Other profiles keep the buttons

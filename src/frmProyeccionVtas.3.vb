@@ -75,7 +75,7 @@ Partial Public Class frmProyeccionVtas
         RellenaGridGral()
     End Sub
     Private Sub RellenaGridGral()
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         Dim rs As SqlDataReader
         Dim Vendedor As String
         ' An empty combo or "TODAS" sends "0", which brings every salesperson.
@@ -130,7 +130,7 @@ Partial Public Class frmProyeccionVtas
         rs.Close()
         rs = Nothing
         Exit Sub
-L0:
+ErrHandler:
         Me.Cursor = Cursors.Default
         If rs IsNot Nothing Then rs.Close()
         rs = Nothing
@@ -142,7 +142,7 @@ L0:
         End If
     End Sub
 
-    Private Sub GridGral_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridGral.CellDoubleClick
+    Private Sub GridGral_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridGral.CellDoubleClick
         'validar que si existe al menos un vendedor, al darle doble click
         If GridGral.CurrentRow Is Nothing = False Then
             RellenarTabClientesMod()
@@ -327,7 +327,7 @@ L0:
         RellenaGridGral()
     End Sub
     Private Sub RellenaGridCli(ByVal Movimiento As String)
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         ' mov is set before the query, so drill-down and CmdCancela use this movement even if
         ' loading fails.
         mov = Movimiento
@@ -356,14 +356,14 @@ L0:
         rs.Close()
         rs = Nothing
         Exit Sub
-L0:
+ErrHandler:
         Me.Cursor = Cursors.Default
         If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridCli )")
     End Sub
     Private Sub CmdAceptar_Click(sender As Object, e As EventArgs) Handles CmdAceptar.Click
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         ' The parameter order is company, salesperson, year, month 1–12, user. Id(0) returns the
         ' movement, and Id(1) = 1 means generation failed.
         Dim Id As String() = Conexiones.CLI_SP_InsertaProyVtas({Glb_Id_Empresa, CvVendedor, CboEjercicioConsulta.Text.ToString, (CboMesConsulta.SelectedIndex + 1).ToString, CStr(Glb_Id_Usuario)})
@@ -381,14 +381,14 @@ L0:
         RellenaGridGral()
         Conexiones.ObtieneSucursalesVendCli(Me.cmb_Suc, CvVendedor)
         Exit Sub
-L0:
+ErrHandler:
         Me.Cursor = Cursors.Default
         Id = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( GENERAR PROYECCION AUTOMATICA )")
     End Sub
 
 #Region "TAB3"
-    Private Sub GridDet_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridDet.CellDoubleClick
+    Private Sub GridDet_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridDet.CellDoubleClick
         If GridDet.CurrentRow Is Nothing = False Then
             RellenarTAB3()
         End If
@@ -414,7 +414,7 @@ L0:
     ''' GridHistorial.
     ''' </summary>
     Private Sub RellenarTableCom(ByVal cliente As String, ByVal Sucursal As String)
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         '06-05-2019
         DTableComp.Rows.Clear()
         DTableComp.Columns.Clear()
@@ -436,14 +436,14 @@ L0:
         rs.Close()
         rs = Nothing
         Exit Sub
-L0:
+ErrHandler:
         Me.Cursor = Cursors.Default
         If rs IsNot Nothing Then rs.Close()
         rs = Nothing
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenarTableCom )")
     End Sub
     Private Sub RellenaGridCliente(ByVal cliente As String, ByVal Sucursal As String)
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         Dim rs As SqlDataReader
         rs = Conexiones.CLI_SP_ProyVtasGrl_2(mov, cliente, Sucursal)
         Me.Cursor = Cursors.WaitCursor
@@ -464,7 +464,7 @@ L0:
         rs.Close()
         rs = Nothing
         Exit Sub
-L0:
+ErrHandler:
         Me.Cursor = Cursors.Default
         If rs IsNot Nothing Then rs.Close()
         rs = Nothing

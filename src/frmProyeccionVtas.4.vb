@@ -219,9 +219,9 @@ Err_Execute:
     ''' </summary>
     Private Sub cmdImportar_Click(sender As Object, e As EventArgs) Handles cmdImportar.Click
         Dim ProyImportado As New frmImportaProyeccionVta
-        ProyImportado.Movimimiento = mov
+        ProyImportado.Movimiento = mov
         ProyImportado.idVendedor = CvVendedor
-        ProyImportado.Ejerccio = CboEjercicioConsulta.Text
+        ProyImportado.Ejercicio = CboEjercicioConsulta.Text
         ProyImportado.Periodo = CboMesConsulta.Text
         ProyImportado.VendedorName = CvVendedorNom
         ProyImportado.ShowDialog()

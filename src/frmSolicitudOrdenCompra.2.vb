@@ -12,7 +12,7 @@ Partial Public Class frmSolicitudOrdenCompra
         _tipoProveedor = String.Empty
         ' The company comes from the global session value, not from the supplier. It is set again
         ' each time a quotation loads.
-        _empresaProveedor = GLb_NombreEmpresa
+        _empresaProveedor = Glb_NombreEmpresa
         _rfcProveedor = String.Empty
         _nombreProveedor = String.Empty
         _ordenCompraController = New OrdenCompraController()
@@ -250,7 +250,7 @@ Partial Public Class frmSolicitudOrdenCompra
             Me.txtSolicitud.Text = infoSolicitud.IdSolicitud
             _idProveedor = infoSolicitud.IdProveedor
             _tipoProveedor = infoSolicitud.TipoProveedor
-            _empresaProveedor = GLb_NombreEmpresa
+            _empresaProveedor = Glb_NombreEmpresa
             _rfcProveedor = infoSolicitud.RfcProveedor
             _nombreProveedor = infoSolicitud.NombreProveedor
 

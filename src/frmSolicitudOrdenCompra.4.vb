@@ -211,7 +211,7 @@ Partial Public Class frmSolicitudOrdenCompra
         End If
     End Sub
 
-    Private Sub btnMarcarSolicitudEnviadaIxrario_Click(sender As Object, e As EventArgs) Handles btnMarcarSolicitudEnviadaChevron.Click
+    Private Sub btnMarcarSolicitudEnviadaChevron_Click(sender As Object, e As EventArgs) Handles btnMarcarSolicitudEnviadaChevron.Click
         Dim valEstCot As String = _utils.ObtenValorCombo(cbCotizacion)
         ' With no quote selected the combo gives "-01", which parses to -1. The check below
         ' therefore also catches "no selection", as well as 0.

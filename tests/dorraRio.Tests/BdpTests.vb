@@ -40,7 +40,7 @@ Public Class BdpTests
         Dim id = NuevoBdp(2033)
         Dim periodos As New PeriodoController()
         Assert.True(periodos.GuardaNuevoPeriodo(id, #1/1/2033#, #3/31/2033#, #4/30/2033#, "ADMIN", "1"))
-        Dim periodo = periodos.ListaPeriodosDeBpd(id).Single()
+        Dim periodo = periodos.ListaPeriodosDeBdp(id).Single()
         Assert.Equal(#3/31/2033#, periodo.FechaFin)
         Assert.True(periodos.GuardaCambioPeriodo(periodo.IdPeriodo, id, #1/1/2033#, #2/28/2033#, #3/31/2033#, "ADMIN", "1"))
         Assert.Equal(#2/28/2033#, periodos.GetDetallePeriodo(periodo.IdPeriodo).FechaFin)
@@ -63,10 +63,10 @@ Public Class BdpTests
             respuestas.Boton = "No"
             Dialogos.Busca(Of Button)(forma, "btnEliminarPeriodo").PerformClick()
             Assert.Equal({"¿Está seguro de que desea eliminar el período seleccionado? Esta acción no se podrá deshacer"}, respuestas.Textos)
-            Assert.Single(periodos.ListaPeriodosDeBpd(id))
+            Assert.Single(periodos.ListaPeriodosDeBdp(id))
         End Using
         Assert.True(periodos.EliminaPeriodo(periodo.IdPeriodo))
-        Assert.Empty(periodos.ListaPeriodosDeBpd(id))
+        Assert.Empty(periodos.ListaPeriodosDeBdp(id))
         Assert.True(_bdp.EliminaRegistroBdp(id))
         Assert.DoesNotContain(_bdp.ObtenRegistrosBdpPorAnio("2033", "-01"), Function(b) b.IdBdp = id)
 

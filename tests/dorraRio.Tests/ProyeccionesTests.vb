@@ -174,7 +174,7 @@ Public Class ProyeccionesTests
         End Using
 
         Using respuestas As New Dialogos With {.Archivo = libro}, importa As New frmImportaProyeccionVta With {
-                .Movimimiento = movimiento, .idVendedor = vendedor, .Ejerccio = Today.AddMonths(1).Year.ToString,
+                .Movimiento = movimiento, .idVendedor = vendedor, .Ejercicio = Today.AddMonths(1).Year.ToString,
                 .Periodo = Dialogos.Busca(Of ComboBox)(New frmProyeccionVtas(), "CboMesConsulta").Items(Today.AddMonths(1).Month - 1).ToString}
             importa.Show()
             Clic(importa, "CmdRevisar")
@@ -199,7 +199,7 @@ Public Class ProyeccionesTests
             Next
             hojas.SaveAs(libro)
         End Using
-        Using respuestas As New Dialogos With {.Archivo = libro}, importa As New frmImportaProyeccionVta With {.Ejerccio = "2027", .Periodo = "Enero"}
+        Using respuestas As New Dialogos With {.Archivo = libro}, importa As New frmImportaProyeccionVta With {.Ejercicio = "2027", .Periodo = "Enero"}
             importa.Show()
             Clic(importa, "CmdRevisar")
             Dialogos.Espera()
