@@ -32,10 +32,6 @@ Partial Public Class FrmRevProyVtas
             SumaValue = SumaValue + 1
         Loop
 
-        Dim Siguiente_Ano As Date
-
-        Siguiente_Ano = DateAdd(DateInterval.Year, 1, Date.Now)
-
         cmb_H_ejercicio.Text = Date.Now.Year
         ' Month 1 maps to index 0, so the period list must hold the twelve months in order.
         cmb_H_periodo.SelectedIndex = Date.Now.Month - 1
@@ -74,7 +70,6 @@ Partial Public Class FrmRevProyVtas
         Dim mdrResultados As SqlClient.SqlDataReader
 
         Dim mensaje As String
-        Dim confirmar As MsgBoxResult
         On Error GoTo ErrHandler
 
 
@@ -102,7 +97,6 @@ Partial Public Class FrmRevProyVtas
             mdrResultados = Cli_ObtieneRevision(UserPerfil, cmb_vend.SelectedValue, cmb_selEmpr.Text, cmb_Ejercicio_Rev.Text, cmb_Periodo_Rev.SelectedIndex + 1)
         End If
 
-        Dim Contador As Integer = 0
         Cursor = Cursors.WaitCursor
 
         dgv_EditGrid.Rows.Clear()
@@ -118,7 +112,6 @@ Partial Public Class FrmRevProyVtas
                 lblMov.Text = Trim(mdrResultados("Movimiento"))
                 lbl_R_F.Text = Format(IIf(mdrResultados("PromFct") Is DBNull.Value, "0.00", mdrResultados("PromFct")), "#,##0.00 L")
                 lbl_R_P.Text = Format(IIf(mdrResultados("FTR") Is DBNull.Value, "0.00", mdrResultados("FTR")), "#,##0.00 L")
-                Contador = Contador + 1
             Loop
         End If
         _sinRecalculo = False
@@ -212,7 +205,6 @@ ErrHandler:
 
         mdrResultados = Cli_ObtieneRevisionVend(cmb_vend.SelectedValue, lblMov.Text)
 
-        Dim Contador As Integer = 0
         Cursor = Cursors.WaitCursor
 
 
@@ -243,7 +235,6 @@ ErrHandler:
                                         FormatNumber(IIf(mdrResultados("TotalFacturado") Is DBNull.Value, "0", mdrResultados("TotalFacturado"))),
                                         FormatNumber(IIf(mdrResultados("TotalProyectadoxUnidad") Is DBNull.Value, "0", mdrResultados("TotalProyectadoxUnidad"))),
                                         FormatNumber(IIf(mdrResultados("TotalProyectadoxLts") Is DBNull.Value, "0", mdrResultados("TotalProyectadoxLts"))))
-                Contador = Contador + 1
 
             Loop
 

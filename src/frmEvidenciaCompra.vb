@@ -104,7 +104,6 @@ Public Class frmEvidenciaCompra
         Dim tipoEvidencia As Short
         Dim nombreArchivo As String
         Dim nombreArchivoNormalizado As String
-        Dim tipoArchivo As String
         Dim anio As String
         Dim numFactura As String
 

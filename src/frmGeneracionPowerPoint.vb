@@ -217,7 +217,6 @@ Public Class frmGeneracionPowerPoint
         lblDescripcionActividad.Text = "Recuperando imágenes"
         Dim mensage As String = "Recuperando: {0}"
         Dim archivo As DataRow
-        Dim nuevaRuta As String = String.Empty
         Dim nombre As String = String.Empty
         Dim carpetaGalteNix As String = Directory.GetParent(ruta).ToString
 
@@ -242,7 +241,6 @@ Public Class frmGeneracionPowerPoint
     End Sub
 
     Private Function ObtenerComprasCategoria(ByRef idCategoria As String) As List(Of DataRow)
-        Dim nombre As String = String.Empty
         Dim compraOrdenRenglon As DataRow
         Dim dataRowList As New List(Of DataRow)
 
@@ -258,7 +256,6 @@ Public Class frmGeneracionPowerPoint
     End Function
 
     Private Function ObtenerEvidenciaCategoria(ByRef idCategoria As String) As List(Of DataRow)
-        Dim nombre As String = String.Empty
         Dim evidenciaRecuperada As DataRow
         Dim dataRowList As New List(Of DataRow)
 

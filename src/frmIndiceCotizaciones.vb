@@ -31,9 +31,7 @@ Public Class frmIndiceCotizaciones
         Dim ds As DataSet = _controller.Filtros(Glb_Usuario, "-01", "-01")
 
         Dim dtRegion As DataTable = ds.Tables(0)
-        Dim dtZona As DataTable = ds.Tables(1)
         Dim dtCategoria As DataTable = ds.Tables(2)
-        Dim dtSubcategoria As DataTable = ds.Tables(3)
 
         ' Setting these to True fires cbxCliente_CheckedChanged, which clears and enables
         ' txtIdCliente and disables txtRfcCliente.

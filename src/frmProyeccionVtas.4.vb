@@ -120,7 +120,7 @@ Err_Execute:
     ''' focused row, not e.RowIndex.
     ''' </summary>
     Private Sub GridHistorial_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GridHistorial.CellValueChanged
-        Dim ProyectadoUxV, ProyectadoLxV, FC As String
+        Dim ProyectadoUxV, FC As String
         If Me.GridHistorial.CurrentRow IsNot Nothing Then
 
             ProyectadoUxV = Convert.ToString(Me.GridHistorial.Item("ColArtProyxUnidad", Me.GridHistorial.CurrentCell.RowIndex).Value)
