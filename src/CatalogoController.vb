@@ -16,11 +16,11 @@ Public Class CatalogoController
 
     Public Function ObtenCatalogo(opcion As Catalogos, ByRef sugerencia As String, ByRef usuario As String) As DataTable
         ' The enum's numeric value is sent, e.g. Proveedores sends 3.
-        Return _conexiones.Get_Catalogos(Integer.Parse(opcion), sugerencia, usuario)
+        Return _conexiones.Get_Catalogos(opcion, sugerencia, usuario)
     End Function
 
     Public Function ObtenCatalogosClave(opcion As Catalogos, ByRef clave As String) As String
-        Return _conexiones.Get_Descripcion(Integer.Parse(opcion), clave)
+        Return _conexiones.Get_Descripcion(opcion, clave)
     End Function
 
     Public Function FiltrosArchivos(ByRef clave As String) As DataTable

@@ -238,7 +238,7 @@ Partial Public Class frmSolicitudOrdenCompra
         Dim parametros As New Dictionary(Of String, Object)
         parametros.Add("IdSolicitud", _idSolicitud)
         parametros.Add("IdEstatusAnterior", Integer.Parse(_ordenCompraController.Solicitud.Estado))
-        parametros.Add("IdEstatusNuevo", Integer.Parse(5))
+        parametros.Add("IdEstatusNuevo", 5)
         parametros.Add("RequiereAutorizacion", False)
         parametros.Add("TextoBoton", "Enviar a revisión por Ixrario")
 
@@ -270,7 +270,7 @@ Partial Public Class frmSolicitudOrdenCompra
         Dim parametros As New Dictionary(Of String, Object)
         parametros.Add("IdSolicitud", _idSolicitud)
         parametros.Add("IdEstatusAnterior", Integer.Parse(_ordenCompraController.Solicitud.Estado))
-        parametros.Add("IdEstatusNuevo", Integer.Parse(10))
+        parametros.Add("IdEstatusNuevo", CInt(EnumEstados.AutorizadaPorIxrario))
         parametros.Add("RequiereAutorizacion", False)
         parametros.Add("TextoBoton", "Marcar como aceptada por Ixrario")
 
@@ -440,7 +440,7 @@ Partial Public Class frmSolicitudOrdenCompra
         ' The previous state is read through CargaSolicitud here, not from
         ' _ordenCompraController.Solicitud as in the Ixrario buttons.
         parametros.Add("IdEstatusAnterior", Integer.Parse(_solicitudController.CargaSolicitud(_idSolicitud).Estado))
-        parametros.Add("IdEstatusNuevo", Integer.Parse(13))
+        parametros.Add("IdEstatusNuevo", 13)
         parametros.Add("RequiereAutorizacion", True)
         parametros.Add("TextoBoton", "Enviar cotización a autorización")
 
@@ -463,7 +463,7 @@ Partial Public Class frmSolicitudOrdenCompra
         Dim parametros As New Dictionary(Of String, Object)
         parametros.Add("IdSolicitud", _idSolicitud)
         parametros.Add("IdEstatusAnterior", Integer.Parse(_solicitudController.CargaSolicitud(_idSolicitud).Estado))
-        parametros.Add("IdEstatusNuevo", Integer.Parse(14))
+        parametros.Add("IdEstatusNuevo", 14)
         parametros.Add("RequiereAutorizacion", True)
         parametros.Add("TextoBoton", "Autorizar cotización")
 
