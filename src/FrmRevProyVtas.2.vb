@@ -50,7 +50,7 @@ Partial Public Class FrmRevProyVtas
     End Sub
     Public Sub CargarVendedores()
         If Not (cmb_revisa.SelectedIndex = -1 Or cmb_revisa.Text = "") Then
-            If cmb_Ejercicio_Rev.SelectedIndex <> -1 = True And cmb_Periodo_Rev.SelectedIndex <> -1 = True Then
+            If cmb_Ejercicio_Rev.SelectedIndex <> -1 And cmb_Periodo_Rev.SelectedIndex <> -1 Then
                 ' The period is passed 1-based: index 0 is sent as period 1.
                 pubRellenarCboVendedoresbyProyeccion(cmb_vend, cmb_selEmpr.Text, cmb_revisa.Text, cmb_Ejercicio_Rev.Text, cmb_Periodo_Rev.SelectedIndex + 1)
 
@@ -75,7 +75,7 @@ Partial Public Class FrmRevProyVtas
 
         ' An empty salesperson clears the grid and the movement and average labels, so accept,
         ' reject and export see no movement.
-        If cmb_vend.Text.Length > 0 = False Or cmb_vend.SelectedIndex = -1 Or cmb_vend.Text = "" Then
+        If cmb_vend.Text = "" Or cmb_vend.SelectedIndex = -1 Then
             dgv_EditGrid.Rows.Clear()
             lblMov.Text = ""
             lbl_R_F.Text = ""
@@ -93,7 +93,7 @@ Partial Public Class FrmRevProyVtas
                 UserPerfil = 3
         End Select
 
-        If cmb_Ejercicio_Rev.SelectedIndex <> -1 = True And cmb_Periodo_Rev.SelectedIndex <> -1 = True Then
+        If cmb_Ejercicio_Rev.SelectedIndex <> -1 And cmb_Periodo_Rev.SelectedIndex <> -1 Then
             mdrResultados = Cli_ObtieneRevision(UserPerfil, cmb_vend.SelectedValue, cmb_selEmpr.Text, cmb_Ejercicio_Rev.Text, cmb_Periodo_Rev.SelectedIndex + 1)
         End If
 

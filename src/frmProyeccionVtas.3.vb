@@ -137,14 +137,14 @@ ErrHandler:
         MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error ( RellenaGridGral )")
     End Sub
     Private Sub cmdModificar_Click(sender As Object, e As EventArgs) Handles cmdModificar.Click
-        If GridGral.CurrentRow Is Nothing = False Then
+        If GridGral.CurrentRow IsNot Nothing Then
             RellenarTabClientesMod()
         End If
     End Sub
 
     Private Sub GridGral_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridGral.CellDoubleClick
         'validar que si existe al menos un vendedor, al darle doble click
-        If GridGral.CurrentRow Is Nothing = False Then
+        If GridGral.CurrentRow IsNot Nothing Then
             RellenarTabClientesMod()
         End If
     End Sub
@@ -177,7 +177,7 @@ ErrHandler:
 
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
         '8-8-2019
-        If GridGral.CurrentRow Is Nothing = False Then
+        If GridGral.CurrentRow IsNot Nothing Then
             ' Only projections still "En Captura" can be deleted.
             If GridGral.Item("Col_stat", GridGral.CurrentCell.RowIndex).Value.ToString = "En Captura" Then
                 If MessageBox.Show("¿Realmente desea eliminar esta proyección?", "Confirmación",
@@ -389,7 +389,7 @@ ErrHandler:
 
 #Region "TAB3"
     Private Sub GridDet_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridDet.CellDoubleClick
-        If GridDet.CurrentRow Is Nothing = False Then
+        If GridDet.CurrentRow IsNot Nothing Then
             RellenarTAB3()
         End If
     End Sub
