@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Every method replaces the shared Cm field, so it only ever holds the most recent command.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Stored procedures of the quotation index, the approval of a quotation, its ROI data and its
 ''' authorisation file.

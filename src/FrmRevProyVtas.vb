@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmRevProyVtas
     Inherits System.Windows.Forms.Form

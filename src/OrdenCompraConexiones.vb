@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Stored procedures of the quotations of a purchase request and of turning one into a purchase
 ''' order.

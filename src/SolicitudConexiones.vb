@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Stored procedures of the purchase requests, their lines, attachments and status changes.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Stored procedures of the ROI justification of a request line.
 ''' </summary>

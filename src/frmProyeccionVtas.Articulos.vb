@@ -1,4 +1,3 @@
-Imports dorraRio.NetVariables
 Imports System.Globalization
 
 Partial Public Class frmProyeccionVtas

@@ -1,16 +1,4 @@
 Imports System.Data.SqlClient
-Imports Microsoft.VisualBasic
-Imports System.Drawing.Printing
-Imports System
-Imports Excel = Microsoft.Office.Interop.Excel
-Imports Microsoft.VisualBasic.ApplicationServices
-Imports System.Drawing.Imaging
-Imports System.Drawing
-Imports System.Net.Mime.MediaTypeNames
-Imports System.Net.Mail
-Imports Microsoft.Office.Interop
-Imports System.Linq
-Imports System.Diagnostics.Eventing.Reader
 Partial Public Class frmProyeccionVtas
     Inherits System.Windows.Forms.Form
 #Region "funciones generales"

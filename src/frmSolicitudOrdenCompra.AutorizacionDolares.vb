@@ -1,6 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Drawing.Printing
-
 Partial Public Class frmSolicitudOrdenCompra
     Inherits System.Windows.Forms.Form
 
