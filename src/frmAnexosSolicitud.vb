@@ -116,7 +116,7 @@ Public Class frmAnexosSolicitud
             exito = _solicitudController.AnexoGuardaArchivo(idBdp, idSubcategoria, idSolicitud, renglon, nombreAnexoPlantillaBdp, nombreAnexoCapturado, extensionAnexoCapturado, archivoReadBytes, pmsg)
 
             msgTitulo = IIf(exito, "Éxito (Modificar anexos)", "Error (Modificar anexos")
-            msgEstilo = CType(IIf(exito, MsgBoxStyle.Information, MsgBoxStyle.Exclamation), MsgBoxStyle)
+            msgEstilo = IIf(exito, MsgBoxStyle.Information, MsgBoxStyle.Exclamation)
             ' The controller's text in pmsg is shown on both success and failure. Only the title
             ' and icon depend on exito.
             MsgBox(pmsg, msgEstilo, msgTitulo)
@@ -263,7 +263,7 @@ Public Class frmAnexosSolicitud
         Try
             exito = _solicitudController.AnexoElimina(idSolicitud, renglon, pmsg)
             msgTitulo = IIf(exito, "Éxito (Eliminar anexo)", "Error (Eliminar anexo)")
-            msgEstilo = CType(IIf(exito, MsgBoxStyle.Information, MsgBoxStyle.Exclamation), MsgBoxStyle)
+            msgEstilo = IIf(exito, MsgBoxStyle.Information, MsgBoxStyle.Exclamation)
             MsgBox(pmsg, msgEstilo, msgTitulo)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error (Eliminar anexo)")
