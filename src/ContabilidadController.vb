@@ -51,9 +51,8 @@ Public Class ContabilidadController
     End Sub
 
     Public Function ObtenComboCategoriasSubcategorias(idBdp As String) As List(Of CategoriaCuenta)
-        ' VB names are case-insensitive, so this writes the backing field of the IdBdp property.
-        ' IdBdp then follows the last id loaded.
-        _idBdp = idBdp
+        ' IdBdp follows the last id loaded.
+        Me.IdBdp = idBdp
         ' Assigned before the row check, so after an empty result ListaCombo returns an empty list
         ' instead of throwing.
         _listaCombo = New List(Of CategoriaCuenta)
@@ -79,7 +78,7 @@ Public Class ContabilidadController
     ''' empty list.
     ''' </summary>
     Public Function ObtenRelacionCategoriasConCuentaContable(idBdp As String) As List(Of CategoriaCuenta)
-        _idBdp = idBdp
+        Me.IdBdp = idBdp
         _detalleTabla = New List(Of CategoriaCuenta)
         Dim dmt = _cuentaConexiones.Get_ObtenRelacionCuentasContables(idBdp)
         Dim dtr As DataRow
