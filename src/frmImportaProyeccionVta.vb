@@ -119,7 +119,7 @@ Public Class frmImportaProyeccionVta
 
         Catch ex As Exception
             BackgroundWorker1.ReportProgress(100)
-            MsgBox(ex.Message, 0, "Error, Verifique que el nombre de la Hoja sea 'Hoja1' y que sean las 10 columnas solicitadas. ")
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error, Verifique que el nombre de la Hoja sea 'Hoja1' y que sean las 10 columnas solicitadas. ")
         Finally
             ' The workbook is only read: it is closed, and Excel quit, whether the load succeeds or not.
             If wb IsNot Nothing Then wb.Close(False)
